@@ -1,0 +1,246 @@
+Option Compare Text
+
+Imports Newtonsoft.Json
+
+Partial Public Class Compras
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox23 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox22 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents TextBox21 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents TextBox43 As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents TextBox42 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox40 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox41 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox38 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox39 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox37 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox36 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox34 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox35 As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents TextBox44 As System.Windows.Forms.TextBox
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+
+    Public Sub Botones(habilitar As Boolean)
+        TextBox1.Enabled = habilitar
+        DataGridView1.Enabled = habilitar
+    End Sub
+    ''' <summary>
+    ''' Asks the web service for the highest CodIdBasico and returns one more, e.g. a max of 41
+    ''' gives 42. When the status is not 100 or no row comes back, it returns "1". The raw response
+    ''' is also left in TextBox2.
+    ''' </summary>
+    Public Function NewID()
+        Dim dt As ApiResponseProductosT
+        TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Max(a.CodIdBasico) as CodIdBasico &where=")
+        dt = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
+        If dt.status = 100 Then
+            Dim resultados As List(Of ProductosT) = dt.data
+            If resultados.Count > 0 Then
+                Return (resultados(0).CodIdBasico + 1)
+            Else
+                Return "1"
+            End If
+        Else
+            Return "1"
+        End If
+    End Function
+    Public Sub devolverprod()
+        ' Users with AutorizaDvta = "1" switch return mode directly. Anyone else needs AuUser to
+        ' supply an authorised user. If that fails, the mode and the recorded user stay unchanged.
+        If UserActual.AutorizaDvta = "1" Then
+            ' TextBox14 holds the sign of the purchase: 1 is normal and -1 is return. Any value
+            ' other than 1 becomes 1.
+            If TextBox14.Text = 1 Then TextBox14.Text = -1 Else TextBox14.Text = 1
+            ' TextBox15/TextBox16 record who authorised the current mode.
+            TextBox15.Text = UserActual.Login
+            TextBox16.Text = UserActual.IdCompany
+        Else
+            Dim modUser As New UserAutorizado
+            modUser = AuUser("AutorizaDvta")
+            If modUser.OK = True Then
+                If TextBox14.Text = 1 Then TextBox14.Text = -1 Else TextBox14.Text = 1
+                TextBox15.Text = modUser.Login
+                TextBox16.Text = modUser.IdCompany
+            End If
+        End If
+        TextBox1.Focus()
+    End Sub
+    Public Sub LlenarGrid()
+        ' Nothing is reloaded or recalculated unless noCargar is True.
+        If noCargar = True Then
+            ' Pending lines live in "<transaction>.melmetec" beside the executable. Without that file
+            ' the grid is cleared.
+            If IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec") Then
+                Dim listaTexto As String
+                Dim lineaActual As String = ""
+                ' Each non-empty line is one JSON object. The lines are joined with commas into a
+                ' Ventas array, e.g. lines {a} and {b} give { Ventas: [{a},{b}]}. An empty file
+                ' gives an empty list and no rows.
+                listaTexto = "{ Ventas: ["
+                Dim objStreamReader As New IO.StreamReader(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
+                Dim x As Integer
+                x = 0
+                Do
+                    lineaActual = objStreamReader.ReadLine
+                    If lineaActual IsNot Nothing And lineaActual <> "" Then
+                        x = x + 1
+
+                        If x = 1 Then
+                            listaTexto = listaTexto & lineaActual
+                        Else
+                            listaTexto = listaTexto & "," & lineaActual
+                        End If
+
+                    End If
+                Loop While Not lineaActual Is Nothing
+                listaTexto = listaTexto & "]}"
+                objStreamReader.Close()
+                Dim empresaList As ComprasT
+                Dim empresas As List(Of ItemCompra)
+                empresaList = JsonConvert.DeserializeObject(Of ComprasT)(listaTexto)
+
+                empresas = empresaList.Ventas
+                DataGridView1.DataSource = empresas
+            Else
+                DataGridView1.DataSource = Nothing
+            End If
+            ' The column indexes follow the property order of ItemCompra and need at least 17
+            ' columns. They are only touched when rows exist, because an unbound grid has no
+            ' columns to index.
+            If DataGridView1.RowCount > 0 Then
+                DataGridView1.Columns(0).Width = 70
+                DataGridView1.Columns(1).Width = 200
+                DataGridView1.Columns(2).Width = 70
+                DataGridView1.Columns(3).Width = 70
+                DataGridView1.Columns(4).Width = 70
+                DataGridView1.Columns(5).Width = 70
+                DataGridView1.Columns(8).Width = 70
+
+                DataGridView1.Columns(2).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+                DataGridView1.Columns(3).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+                DataGridView1.Columns(4).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+                DataGridView1.Columns(5).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+                DataGridView1.Columns(8).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+                DataGridView1.Columns(16).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+
+                DataGridView1.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                DataGridView1.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                DataGridView1.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                DataGridView1.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                DataGridView1.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                DataGridView1.Columns(16).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+
+                DataGridView1.Columns(6).Visible = False
+                DataGridView1.Columns(9).Visible = False
+                DataGridView1.Columns(10).Visible = False
+                DataGridView1.Columns(11).Visible = False
+                DataGridView1.Columns(12).Visible = False
+                DataGridView1.Columns(13).Visible = False
+                DataGridView1.Columns(14).Visible = False
+                DataGridView1.Columns(15).Visible = False
+
+            End If
+            ' Each reload turns return mode off and gives the lines back to the current user.
+            TextBox14.Text = 1
+            TextBox15.Text = UserActual.Login
+            TextBox16.Text = UserActual.IdCompany
+            If DataGridView1.RowCount > 0 Then
+
+                Dim T1, T2 As Single
+                Dim CeldaActual As Integer
+                Dim FilaActual As Integer
+                FilaActual = 0
+                CeldaActual = DataGridView1.CurrentCell.ColumnIndex
+
+
+                ' Column 8 is summed into T2 and column 2 into T1, each value first rounded to 2
+                ' decimals. Rows with a negative column 8 are highlighted.
+                For Each Row As DataGridViewRow In DataGridView1.Rows
+                    T2 = T2 + FormatRegion(CStr(Row.Cells(8).Value), 2)
+                    T1 = T1 + FormatRegion(CStr(Row.Cells(2).Value), 2)
+                    If CDbl(Row.Cells(8).Value) < 0 Then
+                        Row.DefaultCellStyle.BackColor = Color.DeepPink
+                    Else
+                        Row.DefaultCellStyle.BackColor = Color.White
+                    End If
+                Next
+                TextBox3.Text = FormatNumber(T2.ToString, Cd)
+                TextBox10.Text = FormatNumber(T1.ToString, Cd)
+
+                ' Margin = TextBox3 - TextBox10, and percent = margin / TextBox10 * 100, e.g. 150
+                ' and 100 give 50 and 50.00. These are computed from the formatted texts, so they
+                ' depend on FormatNumber output converting back under the current culture.
+                TextBox11.Text = FormatNumber(TextBox3.Text - TextBox10.Text, Cd)
+                ' A TextBox10 total of zero shows 0.00 instead of a percentage.
+                TextBox12.Text = IIf(TextBox10.Text = 0, FormatNumber("0", 2), FormatNumber(TextBox11.Text / TextBox10.Text * 100, 2))
+
+                ' No discount is applied on load, so TextBox5 starts equal to TextBox3.
+                TextBox4.Text = FormatNumber(0, Cd)
+
+                TextBox5.Text = FormatNumber(TextBox3.Text - TextBox4.Text, Cd)
+
+
+                TextBox6.Text = ""
+
+                TextBox7.Text = ""
+                TextBox13.Text = ""
+
+            Else
+                TextBox3.Text = FormatNumber(0, Cd)
+                TextBox4.Text = FormatNumber(0, Cd)
+
+                TextBox5.Text = FormatNumber(0, Cd)
+                TextBox10.Text = FormatNumber(0, Cd)
+                TextBox11.Text = FormatNumber(0, Cd)
+                TextBox12.Text = FormatNumber(0, Cd)
+
+                TextBox6.Text = ""
+
+                TextBox7.Text = ""
+                TextBox13.Text = ""
+
+
+            End If
+        End If
+    End Sub
+
+    Private Sub DataGridView1_CellContextMenuStripChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContextMenuStripChanged
+    End Sub
+
+    Private Sub DataGridView1_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.RowEnter
+    End Sub
+
+    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
+        ' F9 applies a discount, F10 finishes the purchase and F8 toggles return mode. These keys
+        ' are only caught while TextBox1 has focus.
+        Select Case e.KeyCode
+            Case Keys.F9
+                dcto()
+
+            Case Keys.F10
+                cobrofinal()
+
+            Case Keys.F8
+                devolverprod()
+
+        End Select
+    End Sub
+End Class

@@ -1,0 +1,247 @@
+Option Compare Text
+
+Imports MySql.Data.MySqlClient
+Imports System.IO
+Imports Newtonsoft.Json
+Imports System.Web
+Imports Newtonsoft.Json.Linq
+Imports MelmeTec.Module1
+
+Partial Public Class Devolucion
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox18 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox19 As System.Windows.Forms.TextBox
+
+    Sub cobrofinal()
+
+
+        If TextBox24.Text > 0 Then
+            Dim cierre As FormaPago
+            cierre = CierreVta(TextBox24.Text * TextBox27.Text, "0.00", "0.00", "0.00", "0.00", "", TextBox27.Text)
+            If cierre.Ok Then
+                Dim mipedido As New txC
+                mipedido.IdCompany = Comercio.Id
+                mipedido.IdEstacion = Comercio.estacion
+                mipedido.Idtipotx = "3"
+                mipedido.Idtx = VtaActual.Text
+                mipedido.IdUser = UserActual.Login
+                mipedido.IdUserAutDcto = TextBox9.Text
+                mipedido.Costo = formatbd(TextBox23.Text)
+                mipedido.Margen = formatbd(TextBox22.Text)
+                mipedido.MargenDcto = formatbd(TextBox21.Text)
+                mipedido.Dcto = formatbd(TextBox25.Text)
+                mipedido.DctoAplicado = formatbd(FormatNumber(TextBox25.Text / TextBox26.Text * 100, 2))
+                mipedido.SubTotal = formatbd(TextBox26.Text)
+                mipedido.Total = formatbd(TextBox24.Text)
+                mipedido.Fectxclient = String.Concat(Now.Year.ToString, "-", Now.Month.ToString, "-", Now.Day.ToString, " ", Now.Hour.ToString, ":", Now.Minute.ToString, ":", Now.Second.ToString)
+                mipedido.Items = DataGridView3.RowCount.ToString
+                mipedido.Contado = cierre.Contado
+                mipedido.Credito = cierre.Credito
+                mipedido.Cobrado = cierre.Contado
+                mipedido.AutDctoIdCompany = TextBox13.Text
+                mipedido.AutDctoLogin = TextBox6.Text
+                mipedido.IdCompanyUser = UserActual.IdCompany
+                mipedido.IdtipotxPadre = ComboBox1.SelectedItem.ID.ToString
+                mipedido.IdtxPadre = TextBox17.Text
+                mipedido.IdEstacionPadre = ComboBox2.SelectedItem.ID.ToString
+                mipedido.IdAlmO = ComboBox10.SelectedValue
+                mipedido.IdAlmD = ComboBox10.SelectedValue
+                mipedido.motivo = ""
+                mipedido.DAmpliado = ""
+                mipedido.IdBen = ""
+                mipedido.Referencia = ""
+
+                Dim jsonx As String = JsonConvert.SerializeObject(mipedido)
+                Dim jsond As String = JsonConvert.SerializeObject(DataGridView3.DataSource)
+                Dim jsoncierre As String = JsonConvert.SerializeObject(cierre)
+                TextBox2.Text = ApiRest(String.Concat("submit=tx&correo=", Comercio.correorep, "&idcompanyuser=", UserActual.IdCompany.ToString, "&login=", UserActual.Login, "&cabecera=", jsonx, "&detalle=", jsond, "&fpago=", jsoncierre))
+                Dim data As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
+                If data.status = 100 Then
+                    If File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec") Then
+                        File.Delete(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
+                    End If
+                    Media.SystemSounds.Hand.Play()
+                    llenarGridDocu()
+                    LlenarGrid()
+                Else
+                    MsgBox("Error Al Guardar" & vbCr & TextBox2.Text, vbInformation)
+                    TextBox20.Focus()
+                End If
+
+            End If
+            TextBox1.Focus()
+        End If
+
+    End Sub
+
+    Private Sub Button15_Click(sender As System.Object, e As System.EventArgs) Handles Button15.Click
+        cobrofinal()
+    End Sub
+
+
+    Private Sub Button18_Click(sender As System.Object, e As System.EventArgs)
+        devolverprod()
+    End Sub
+
+    Private Sub Devolucion_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+        Select Case e.KeyCode
+
+            Case Keys.F8
+                If Button7.Enabled Then
+                    llenarnuevo()
+                End If
+
+            Case Keys.F9
+                If Button17.Enabled Then
+                    llenarGridDocu()
+                End If
+            Case Keys.F10
+
+
+                cobrofinal()
+
+            Case Keys.Escape
+                Me.Close()
+
+        End Select
+    End Sub
+
+    Private Sub Devolucion_Load(sender As System.Object, e As System.EventArgs)
+        Dim vtax() As String = Split(Comercio.txVenta, "-")
+        Dim tx As String = vtax(0)
+        LlenarCombos(ComboBox1, TextBox2, "todos=&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecTx a&campos=Idtipotx as Id,Titulo as Nombre&where=where IdTipotx in (" & tx & ")", "")
+        CboValorDB(ComboBox1, vtax(1))
+
+        LlenarCombos(ComboBox2, TextBox2, "todos=<SELECCIONE>&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecCompanyEstacion a&campos=Token as Id, Etiqueta as Nombre&where=where Idcompany=" & Comercio.Id.ToString, "")
+        LlenarCombos(ComboBox10, TextBox2, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,Nombre&where=where idcompany=" & Comercio.Id.ToString, "")
+        CboValorDB(ComboBox10, Comercio.AlmacenVentaEstacion)
+        If File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec") Then
+            File.Delete(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
+        End If
+        noCargar = True
+
+        TextBox3.Text = FormatNumber(0, Cd)
+        TextBox4.Text = FormatNumber(0, Cd)
+        TextBox5.Text = FormatNumber(0, Cd)
+        TextBox26.Text = FormatNumber(0, Cd)
+        TextBox25.Text = FormatNumber(0, Cd)
+        TextBox24.Text = FormatNumber(0, Cd)
+        TextBox17.Focus()
+    End Sub
+
+    Private Sub Button2_Click_1(sender As System.Object, e As System.EventArgs) Handles Button2.Click
+        Dim login As String = UserActual.Login
+        Dim idcompany As String = UserActual.IdCompany
+        TextBox14.Text = 1
+
+        For Each Fila As DataGridViewRow In DataGridView1.Rows
+
+            TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=*&where=and codidbasico='" & Fila.Cells(0).Value.ToString.PadLeft(10, "0") & "'")
+            Dim PRODUCTOS As ApiResponseProductosTSer = JsonConvert.DeserializeObject(Of ApiResponseProductosTSer)(TextBox2.Text)
+            'COMPARANDO VENTAS
+            If PRODUCTOS.status = 100 Then
+                Dim prodvalidado As Boolean = True
+                Dim result = PRODUCTOS.data
+                'Cantidades en grilla.
+                Dim cantidadglinea As Integer = 0
+                Dim cantidadgdv As Integer = 0
+                Dim cantidadgtx As Integer = 0
+
+
+                For Each row As DataGridViewRow In DataGridView1.Rows
+
+                    If Val(row.Cells(0).Value) = result(0).CodIdBasico Then
+                        cantidadglinea += row.Cells(4).Value
+                    End If
+                Next
+
+                If DataGridView4.RowCount > 0 Then
+                    For Each row As DataGridViewRow In DataGridView4.Rows
+
+                        If Val(row.Cells(1).Value) = result(0).CodIdBasico Then
+                            cantidadgdv += row.Cells(3).Value
+                        End If
+                    Next
+                End If
+
+                If cantidadglinea - cantidadgdv > 0 Then
+
+                    For Each row As DataGridViewRow In DataGridView3.Rows
+
+                        If Val(row.Cells(0).Value) = result(0).CodIdBasico Then
+                            cantidadgtx += row.Cells(4).Value
+                        End If
+                    Next
+
+                    If cantidadglinea - cantidadgdv - cantidadgtx > 0 Then
+                        prodvalidado = True
+
+                    Else
+                        prodvalidado = False
+                    End If
+                Else
+                    prodvalidado = False
+                End If
+
+
+                If prodvalidado Then
+                    Dim oCajaVenta As New CajaVenta
+
+                    oCajaVenta.CodIdBasico = Fila.Cells(0).Value
+                    oCajaVenta.Producto = Fila.Cells(1).Value
+                    oCajaVenta.Precio = Fila.Cells(2).Value
+                    oCajaVenta.Dcto = Fila.Cells(3).Value
+                    oCajaVenta.Cant = Fila.Cells(4).Value
+                    oCajaVenta.Total = Fila.Cells(5).Value
+                    oCajaVenta.Stock = Fila.Cells(6).Value
+                    oCajaVenta.Costo = Fila.Cells(7).Value
+                    oCajaVenta.IdFamilia = Fila.Cells(8).Value
+                    oCajaVenta.Login = login
+                    oCajaVenta.IdcompanyAut = idcompany
+                    oCajaVenta.Margen = Fila.Cells(11).Value
+                    oCajaVenta.Seriales = Fila.Cells(12).Value
+                    For index = 1 To cantidadglinea - cantidadgdv - cantidadgtx
+
+
+                        Dim stringjson As String = JsonConvert.SerializeObject(oCajaVenta)
+                        Dim existe As Boolean
+                        Dim prevalor = New Object
+                        existe = File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
+
+                        If existe Then
+                            Dim oread As New System.IO.StreamReader(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
+
+                            prevalor = oread.ReadToEnd
+                            oread.Close()
+                        End If
+
+                        Dim win As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
+                        win.WriteLine(stringjson)
+                        win.Close()
+                        If existe Then
+                            Dim skyfile As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
+                            skyfile.WriteLine(Trim(prevalor))
+                            skyfile.Close()
+                        End If
+
+                    Next
+                    TextBox19.Text = result(0).PrecioVenta
+                    TextBox18.Text = result(0).Descripcion
+                    LlenarGrid()
+                    Application.DoEvents()
+                End If
+            End If
+        Next
+
+
+    End Sub
+
+    Private Sub TextBox20_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox20.KeyDown
+
+
+    End Sub
+
+
+
+End Class

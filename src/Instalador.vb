@@ -1,0 +1,157 @@
+Option Compare Text
+Imports System.IO
+Imports System.Net
+
+Public Class Instalador
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+
+        listarFTP("ftp://ftp.example/", "ftpuser", "FTP_PASSWORD_PLACEHOLDER")
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+
+        DescargarFichero("ftp://ftp.example/", "version@ftp.example", "FTP_PASSWORD_PLACEHOLDER", Path.GetDirectoryName(Application.ExecutablePath))
+
+    End Sub
+
+    Public Sub DescargarFichero(ByVal ficFTP As String, ByVal user As String, ByVal pass As String, ByVal dirLocal As String)
+        Try
+            Dim requestDir As FtpWebRequest
+            Dim credentials As NetworkCredential = New NetworkCredential(user, pass)
+            Dim total As Long
+            Dim archivo As String
+            Dim myLabel As Label
+            For i = 0 To listboxFiles.Items.Count - 1
+
+                archivo = ficFTP + listboxFiles.Items.Item(i).ToString
+                requestDir = FtpWebRequest.Create(archivo)   '//DIR NAME
+                requestDir.Credentials = credentials
+                requestDir.KeepAlive = False
+                requestDir.UseBinary = True
+                requestDir.Method = System.Net.WebRequestMethods.Ftp.DownloadFile
+
+                myLabel = CType(Label2, Label)
+
+                myLabel.Text = "Preparando para descargar archivo"
+
+                myLabel = CType(Label1, Label)
+
+                myLabel.Text = listboxFiles.Items.Item(i).ToString
+
+                listboxFiles.SelectedIndex = i
+                Application.DoEvents()
+
+                Using response As System.Net.FtpWebResponse = CType(requestDir.GetResponse(), System.Net.FtpWebResponse)
+
+                    total = 0
+                    Using rspStreams As System.IO.Stream = response.GetResponseStream()
+
+                        Using fs = New System.IO.FileStream(Path.Combine(dirLocal, Path.GetFileName(archivo) & ""), IO.FileMode.Create)
+
+                            Dim bBuffer As Byte() = New Byte(20000) {}
+                            Dim iRead As Integer = 0
+                            total = iRead
+                            Do
+                                iRead = rspStreams.Read(bBuffer, 0, bBuffer.Length)
+
+                                total += iRead
+                                myLabel = CType(Label2, Label)
+                                myLabel.Text =
+                "Leyendo: " & FormatNumber(total / 1024, 2) & " Kb del Archivo"
+
+                                myLabel = CType(Label1, Label)
+
+                                myLabel.Text = listboxFiles.Items.Item(i).ToString
+                                Application.DoEvents()
+
+                                fs.Write(bBuffer, 0, iRead)
+
+                            Loop Until iRead = 0
+                            rspStreams.Close()
+
+                            fs.Flush()
+                            fs.Close()
+
+                        End Using
+                        rspStreams.Close()
+
+                    End Using
+                    response.Close()
+                End Using
+
+            Next
+            myLabel = CType(Label2, Label)
+
+            myLabel.Text = ""
+
+            myLabel = CType(Label1, Label)
+
+            myLabel.Text = ""
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+
+
+    End Sub
+
+    Public Sub listarFTP(ByVal dir As String, ByVal user As String, ByVal pass As String)
+
+
+        Dim request As FtpWebRequest = WebRequest.Create(dir)
+        Dim credentials As NetworkCredential = New NetworkCredential("api@api.example", "API_PASSWORD_PLACEHOLDER")
+        request.Credentials = credentials
+        request.Method = WebRequestMethods.Ftp.ListDirectoryDetails
+        request.Method = WebRequestMethods.Ftp.ListDirectory
+        Dim streamReader As StreamReader
+        streamReader = New StreamReader(request.GetResponse().GetResponseStream())
+        Dim lista As List(Of String) = New List(Of String)()
+        While Not streamReader.EndOfStream
+            Application.DoEvents()
+            lista.Add(Replace(streamReader.ReadLine, "version/", "", Compare:=CompareMethod.Text))
+        End While
+
+        For Each archivo As String In lista
+            If archivo = "." Or archivo = ".." Or archivo = "Instalador.exe" Or archivo = "instalador.exe" Then
+            Else
+                listboxFiles.Items.Add(archivo)
+            End If
+
+        Next
+        streamReader.Close()
+    End Sub
+
+    Private Sub Instalador_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    End Sub
+
+    Private Sub Instalador_BackgroundImageChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.BackgroundImageChanged
+
+    End Sub
+
+    Private Sub Instalador_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+
+    End Sub
+
+    Private Sub Instalador_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
+    End Sub
+
+    Private Sub Instalador_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    End Sub
+
+    Private Sub Label5_Click(sender As Object, e As EventArgs) Handles Label5.Click
+    End Sub
+
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs)
+    End Sub
+
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        Timer1.Enabled = False
+        Application.DoEvents()
+        listarFTP("ftp://api.example/version", "api@api.example", "API_PASSWORD_PLACEHOLDER")
+        Application.DoEvents()
+        If listboxFiles.Items.Count > 0 Then
+            DescargarFichero("ftp://api.example/version/", "api@api.example", "API_PASSWORD_PLACEHOLDER", Path.GetDirectoryName(Application.ExecutablePath))
+        End If
+
+        Me.Dispose()
+    End Sub
+End Class
