@@ -243,4 +243,10 @@ Partial Public Class Compras
 
         End Select
     End Sub
+    Public Sub Limpiar()
+    End Sub
+    Public Sub dcto()
+    End Sub
+    Public Sub cobrofinal()
+    End Sub
 End Class

@@ -159,7 +159,7 @@ Public Class ImpComanda
     Public Function aaa()
         Return True
     End Function
-    Public sess_ESC As String = Chr(27) + "!"
+    Public Shared sess_ESC As String = Chr(27) + "!"
 
     Public sess_EPSON_BOLD_ON As String = sess_ESC & Chr(16) & sess_ESC & " "
     Public sess_EPSON_BOLD_OFF As String = sess_ESC & Chr(0) & sess_ESC & Chr(0)
@@ -167,8 +167,8 @@ Public Class ImpComanda
     Public sess_STAR_BOLD_ON As String = sess_ESC & Chr(14) & sess_ESC & Chr(15)
     Public sess_STAR_BOLD_OFF As String = sess_ESC & Chr(4) & sess_ESC & Chr(5)
 
-    Public sess_PRINT_BOLD_ON As String = sess_ESC & Chr(17)
-    Public sess_PRINT_BOLD_OFF As String = sess_ESC & Chr(0)
+    Public Shared sess_PRINT_BOLD_ON As String = sess_ESC & Chr(17)
+    Public Shared sess_PRINT_BOLD_OFF As String = sess_ESC & Chr(0)
     Private Sub HojaImpresion_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles HojaImpresion.PrintPage
         Dim LineLenght As Integer = 80
         LineLenght = 36 ' 29 for MFP802 - 40 for MFP803 - 52 for MFP805

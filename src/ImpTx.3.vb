@@ -376,8 +376,8 @@ Partial Public Class ImpTx
                     'Parto raw para imprimir
                     Dim RawHelper As New RawPrinterHelper
                     Dim cPrintCmd As String = ""
-                    Dim PRINT_BOLD_ON As String = sess_PRINT_BOLD_ON
-                    Dim PRINT_BOLD_OFF As String = sess_PRINT_BOLD_OFF
+                    Dim PRINT_BOLD_ON As String = ImpComanda.sess_PRINT_BOLD_ON
+                    Dim PRINT_BOLD_OFF As String = ImpComanda.sess_PRINT_BOLD_OFF
                     ' Raw text receipts are 40 columns wide, so the padding here yields wider
                     ' lines than on the SDK path.
                     Dim lMaxCol As Integer = 40

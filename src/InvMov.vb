@@ -23,8 +23,8 @@ Public Class InvMov
         Dim wh41 As String
         Dim wh420, wh43 As String
 
-        fv = Year(DesdeFec.Value).ToString & "-" & Month(DesdeFec.Value).ToString & "-" & Day(DesdeFec.Value).ToString & " " & CDbl(Hour(DesdeFec.Value).ToString) & ":" & Minute(DesdeFec.Value).ToString & ":" & Second(DesdeFec.Value).ToString
-        fv1 = Year(HastaFec.Value).ToString & "-" & Month(HastaFec.Value).ToString & "-" & Day(HastaFec.Value).ToString & " " & Hour(HastaFec.Value).ToString & ":" & Minute(HastaFec.Value).ToString & ":" & Second(HastaFec.Value).ToString
+        fv = Year(DesdeFec.Value).ToString & "-" & Month(DesdeFec.Value).ToString & "-" & DateAndTime.Day(DesdeFec.Value).ToString & " " & CDbl(Hour(DesdeFec.Value).ToString) & ":" & Minute(DesdeFec.Value).ToString & ":" & Second(DesdeFec.Value).ToString
+        fv1 = Year(HastaFec.Value).ToString & "-" & Month(HastaFec.Value).ToString & "-" & DateAndTime.Day(HastaFec.Value).ToString & " " & Hour(HastaFec.Value).ToString & ":" & Minute(HastaFec.Value).ToString & ":" & Second(HastaFec.Value).ToString
 
         wh1largue = ""
         wh17 = ""

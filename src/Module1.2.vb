@@ -9,10 +9,6 @@ Imports System.Management
 
 
 Partial Module Module1
-    Public TipoTx As String
-    Public EstacionTx As String
-    Public IdTx As String
-    Public PrinterTx As String
     ''' <summary>
     ''' Every field is reset before Cobro opens, so values from the last sale never carry over. The
     ''' caller gets CierreVtafinal as the dialog leaves it, and Ok stays False unless the dialog
@@ -257,7 +253,7 @@ Partial Module Module1
         prbu.Id = ""
         prbu.Producto = ""
         bpro = True
-        Dim pro As New ProductosC
+        Dim pro As New bprod
         pro.ShowDialog()
         pro.Dispose()
         bpro = False

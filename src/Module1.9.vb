@@ -6,15 +6,6 @@ Imports Newtonsoft.Json
 
 Partial Module Module1
 
-    Partial Public Class FamiliasT
-        Public Property IdCompany As String
-        Public Property IdVarios As String
-        Public Property TipoItem As String
-        Public Property Item As String
-        Public Property Valor As String
-        Public Property pathimg As String
-    End Class
-
     ''' <summary>
     ''' Exchange factors are held as text, so each must be parsed before it is used as a rate. An
     ''' unset property is Nothing, not an empty string, and parsing has to handle both.

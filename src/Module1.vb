@@ -425,11 +425,9 @@ Partial Module Module1
                 Dim devInfo As New ManagementObject("Win32_PhysicalMedia='\\.\PHYSICALDRIVE0'")
                 IdEstacion = Replace(devInfo.Properties("SerialNumber").Value.ToString(), "/", "").GetHashCode
             End If
-            IdEstacion = AppDomain.CurrentDomain.BaseDirectory.GetHashCode
         Catch ex As Exception
-            MsgBox(ex.Message, vbCritical + vbOKOnly, Nothing)
-            End
         End Try
+        IdEstacion = AppDomain.CurrentDomain.BaseDirectory.GetHashCode
     End Function
 
     Sub Informacion()

@@ -229,4 +229,8 @@ Partial Public Class Movimientos
         End Select
 
     End Sub
+    Public Sub dcto()
+    End Sub
+    Public Sub cobrofinal()
+    End Sub
 End Class

@@ -1,0 +1,3 @@
+Public Class AplicaDescuento
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Arqueo
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Auditoria
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Autorizar
+    Inherits System.Windows.Forms.Form
+End Class

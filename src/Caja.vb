@@ -1,0 +1,3 @@
+Public Class Caja
+    Inherits System.Windows.Forms.Form
+End Class

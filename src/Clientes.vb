@@ -1,0 +1,3 @@
+Public Class Clientes
+    Inherits System.Windows.Forms.Form
+End Class

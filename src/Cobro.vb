@@ -1,0 +1,3 @@
+Public Class Cobro
+    Inherits System.Windows.Forms.Form
+End Class

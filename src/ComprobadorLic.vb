@@ -1,0 +1,3 @@
+Public Class ComprobadorLic
+    Inherits System.Windows.Forms.Form
+End Class

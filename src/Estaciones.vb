@@ -1,0 +1,3 @@
+Public Class Estaciones
+    Inherits System.Windows.Forms.Form
+End Class

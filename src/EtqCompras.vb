@@ -1,0 +1,3 @@
+Public Class EtqCompras
+    Inherits System.Windows.Forms.Form
+End Class

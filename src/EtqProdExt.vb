@@ -1,0 +1,3 @@
+Public Class EtqProdExt
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Mesontraer
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,2 @@
+Public Class menuDios
+End Class
