@@ -9,7 +9,7 @@ export MONO_IOMAP=all
 salida=$(mktemp)
 xvfb-run -a -s "-screen 0 1280x1024x24" \
     mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
-    tests/bin/Debug/MelmeTec.Tests.dll -parallel none -noshadow 2>&1 | tee "$salida"
+    tests/bin/Debug/MelmeTec.Tests.dll -parallel none -noshadow "$@" 2>&1 | tee "$salida"
 estado=${PIPESTATUS[0]}
 resumen=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" "$salida" | tail -n 1)
 total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$resumen")

@@ -445,7 +445,7 @@ Partial Module Module1
 
         ' Create a new webrequest to the API Method using HTTP POST
         Try
-            address = New Uri("http://api.service.example")
+            address = New Uri(System.Configuration.ConfigurationManager.AppSettings("ApiUrl"))
             ' Create the web request  
             System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls
 
