@@ -14,6 +14,8 @@
 #                                          its install folder); a station of a new TYPE is added.
 #                                          TOKEN may be the install folder itself (any argument with
 #                                          a "/", e.g. src/bin/Debug/): its token is computed
+#   scripts/backend.sh version X           publish version X (what versionactual answers until the next
+#                                          start or reset; else the stand-in's appSetting Version)
 #   scripts/backend.sh status              say what runs
 #
 # State (pid files, log) lives in $MELMETEC_BACKEND_RUN (default /tmp/melmetec-backend).
@@ -160,12 +162,16 @@ case "${1:-}" in
         shift
         station "$@"
         ;;
+    version)
+        [[ "${2:-}" =~ ^[0-9A-Za-z.]+$ ]] || { echo "usage: backend.sh version X" >&2; exit 2; }
+        sql -e "DELETE FROM MelmeTecVersion; INSERT INTO MelmeTecVersion (Version) VALUES ('$2')"
+        ;;
     status)
         if db_up; then echo "MariaDB: running"; else echo "MariaDB: stopped"; fi
         if pid="$(server_pid)"; then echo "ApiServer: pid $pid on $(prefix)"; else echo "ApiServer: stopped"; fi
         ;;
     *)
-        sed -n '2,19p' "$0" | sed 's/^# \{0,1\}//'
+        sed -n '2,21p' "$0" | sed 's/^# \{0,1\}//'
         exit 2
         ;;
 esac

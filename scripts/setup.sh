@@ -3,7 +3,7 @@
 # then builds both programs, the stand-ins and the tests.
 set -euo pipefail
 cd "$(dirname "$0")/.."
-paquetes="mono-complete xvfb xauth mariadb-server cups cups-client socat vsftpd"
+paquetes="mono-complete xvfb xauth mariadb-server cups cups-client socat vsftpd db-util"
 faltan=""
 for p in $paquetes; do
     dpkg -s "$p" >/dev/null 2>&1 || faltan="$faltan $p"

@@ -5,6 +5,7 @@ cd "$(dirname "$0")/.."
 bash scripts/setup.sh || exit 1
 bash scripts/backend.sh start || exit 1
 trap 'bash scripts/backend.sh stop' EXIT
+bash scripts/ftp.sh start || exit 1; trap 'bash scripts/ftp.sh stop; bash scripts/backend.sh stop' EXIT
 export MONO_IOMAP=all
 salida=$(mktemp)
 xvfb-run -a -s "-screen 0 1280x1024x24" \

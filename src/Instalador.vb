@@ -5,12 +5,12 @@ Imports System.Net
 Public Class Instalador
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        listarFTP("ftp://ftp.example/", "ftpuser", "FTP_PASSWORD_PLACEHOLDER")
+        listarFTP(System.Configuration.ConfigurationManager.AppSettings("FtpServidor"), "ftpuser", "FTP_PASSWORD_PLACEHOLDER")
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        DescargarFichero("ftp://ftp.example/", "version@ftp.example", "FTP_PASSWORD_PLACEHOLDER", Path.GetDirectoryName(Application.ExecutablePath))
+        DescargarFichero(System.Configuration.ConfigurationManager.AppSettings("FtpServidor"), "version@ftp.example", "FTP_PASSWORD_PLACEHOLDER", Path.GetDirectoryName(Application.ExecutablePath))
 
     End Sub
 
@@ -146,10 +146,10 @@ Public Class Instalador
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
         Application.DoEvents()
-        listarFTP("ftp://api.example/version", "api@api.example", "API_PASSWORD_PLACEHOLDER")
+        listarFTP(System.Configuration.ConfigurationManager.AppSettings("FtpVersion"), "api@api.example", "API_PASSWORD_PLACEHOLDER")
         Application.DoEvents()
         If listboxFiles.Items.Count > 0 Then
-            DescargarFichero("ftp://api.example/version/", "api@api.example", "API_PASSWORD_PLACEHOLDER", Path.GetDirectoryName(Application.ExecutablePath))
+            DescargarFichero(System.Configuration.ConfigurationManager.AppSettings("FtpVersion") & "/", "api@api.example", "API_PASSWORD_PLACEHOLDER", Path.GetDirectoryName(Application.ExecutablePath))
         End If
 
         Me.Dispose()

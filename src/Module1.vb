@@ -102,11 +102,11 @@ Partial Module Module1
         Dim jsonResponse As String = ApiRest("submit=versionactual")
         Dim miapi As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(jsonResponse)
         If miapi.data <> My.Application.Info.Version.ToString Then
-            If System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\Instalador.exe") = False Then
+            If System.IO.File.Exists(Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Instalador.exe")) = False Then
                 DescargarInstalador()
             End If
             Dim proceso As New Process()
-            proceso.StartInfo.FileName = Path.GetDirectoryName(Application.ExecutablePath) & "\Instalador.exe"
+            proceso.StartInfo.FileName = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Instalador.exe")
             proceso.Start()
             Application.Exit()
 
@@ -117,7 +117,7 @@ Partial Module Module1
         Try
             Dim miCredencial As System.Net.NetworkCredential _
                      = New System.Net.NetworkCredential("FTP_USER", "FTP_PASSWORD") 'Credencial
-            Dim RutaFTP As String = "ftp://downloads.example/public_html/version/Instalador.exe" 'Ruta de guardado en server
+            Dim RutaFTP As String = System.Configuration.ConfigurationManager.AppSettings("FtpInstalador") 'Ruta de guardado en server
             Dim peticionFtp As System.Net.FtpWebRequest
             peticionFtp = CType(System.Net.FtpWebRequest.Create(RutaFTP), _
             System.Net.FtpWebRequest)

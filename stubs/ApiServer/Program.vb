@@ -106,13 +106,21 @@ Module Program
                           If(reply.Status = Reply.Ok, "", " " & reply.Message))
     End Sub
 
+    ''' <summary>The row of MelmeTecVersion (scripts/backend.sh version X), else the setting Version.</summary>
+    Private Function PublishedVersion() As String
+        Using cn = Db.Open()
+            Dim rows = Db.Rows(cn, "SELECT Version FROM MelmeTecVersion LIMIT 1")
+            Return If(rows.Count = 0, Setting("Version", "1.0.0.0"), rows(0)("Version").ToString())
+        End Using
+    End Function
+
     Private Function Dispatch(verb As String, form As FormBody) As Reply
         Select Case verb
             Case "registrox" : Return Queries.Select(form, scoped:=True)
             Case "registroxSC" : Return Queries.Select(form, scoped:=False)
             Case "sqltransaccion" : Return Queries.Execute(form)
             Case "CAJADIVISA" : Return Queries.CajaDivisa(form)
-            Case "versionactual" : Return New Reply(Reply.Ok, "version publicada", New JValue(Setting("Version", "1.0.0.0")))
+            Case "versionactual" : Return New Reply(Reply.Ok, "version publicada", New JValue(PublishedVersion()))
             Case "licencia" : Return Licence.Answer(form)
             Case "tx" : Return Transactions.Save(form)
             Case "migrarcomerciopro" : Return Import.Upsert(form)

@@ -473,3 +473,8 @@ INSERT INTO MelmeTecProducto (IdCompany, CodIdBasico, CodIdAmpliado, CodBarra, D
     (1, '0000000002', '0002', '7800000000028', 'ARROZ GRADO 1 1KG', 'UNIDAD', 1, 800, 920, 30.43, 1200, 1043.48, 0, 1, 'UNIDAD', 1, 0, 2, 0, 0),
     (1, '0000000003', '0003', '7800000000035', 'QUESO GAUDA', 'KILO', 0, 6000, 6000, 50, 9000, 9000, 0, 1, 'KILO', 1, 0, 0, 0, 1),
     (1, '0000000004', '0004', '', 'SERVICIO DE ENTREGA', 'UNIDAD', 0, 0, 0, 0, 2000, 2000, 0, 1, 'UNIDAD', 1, 9, 0, 0, 0);
+
+-- The published version that versionactual answers: this row when there is one (scripts/backend.sh
+-- version X), else the stand-in's appSetting Version.
+DROP TABLE IF EXISTS MelmeTecVersion;
+CREATE TABLE MelmeTecVersion (Version VARCHAR(50) NOT NULL);
