@@ -120,7 +120,6 @@ Public Class CajaCierre
 
                 DataGridView1.Columns(17).Visible = False
 
-                DataGridView1.Columns(17).Width = 0
 
                 DataGridView1.Columns(18).Width = 30
                 DataGridView1.Columns(18).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft

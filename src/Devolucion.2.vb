@@ -84,7 +84,7 @@ Partial Public Class Devolucion
         devolverprod()
     End Sub
 
-    Private Sub Devolucion_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Devolucion_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
 
             Case Keys.F8
@@ -107,7 +107,7 @@ Partial Public Class Devolucion
         End Select
     End Sub
 
-    Private Sub Devolucion_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Devolucion_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim vtax() As String = Split(Comercio.txVenta, "-")
         Dim tx As String = vtax(0)
         LlenarCombos(ComboBox1, TextBox2, "todos=&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecTx a&campos=Idtipotx as Id,Titulo as Nombre&where=where IdTipotx in (" & tx & ")", "")

@@ -69,7 +69,6 @@ Public Class EstadoResultado
                 DataGridView1.Columns(16).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                 DataGridView1.Columns(16).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
                 DataGridView1.Columns(17).Visible = False
-                DataGridView1.Columns(17).Width = 0
 
                 DataGridView1.Columns(18).Width = 30
                 DataGridView1.Columns(18).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft

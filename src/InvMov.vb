@@ -38,11 +38,11 @@ Public Class InvMov
         wh20 = ""
 
         If ComboBox1.SelectedValue <> "0" Then
-            wh1largue = " and a.Idtipotx='" + ComboBox1.SelectedValue.ToString + "' "
+            wh1largue = " and ba.Idtipotx='" + ComboBox1.SelectedValue.ToString + "' "
         End If
 
         If ComboBox2.SelectedValue <> "0" Then
-            wh17 = " and a.Idalm='" + ComboBox2.SelectedValue.ToString + "' "
+            wh17 = " and ba.Idalm='" + ComboBox2.SelectedValue.ToString + "' "
         End If
 
         If ComboBox4.SelectedValue <> "0" Then
@@ -74,7 +74,7 @@ Public Class InvMov
 
 
 
-        cmd = "MelmeTecProducto a left join (select ba.IdCompany, ba.CodIdBasico,sum(ba.Cant*bb.Inventario) as cantidad from MelmeTecTxD ba inner join MelmeTecTx bb on ba.Idtipotx = bb.Idtipotx where ba.Fectxclient < '" + fv + "' GROUP by ba.IdCompany,ba.CodIdBasico ) b on a.IdCompany = b.IdCompany and a.CodIdBasico = b.CodIdBasico left join (select ba.IdCompany, ba.CodIdBasico,sum(if(ba.Idtipotx=1,ba.Cant*bb.Inventario,0)) as cboletas,sum(if(ba.Idtipotx=2,ba.Cant*bb.Inventario,0)) as cfacturas,sum(if(ba.Idtipotx=3,ba.Cant*bb.Inventario,0)) as cdevolucion,sum(if(ba.Idtipotx=7,ba.Cant*bb.Inventario,0)) as Ccompras,sum(if(ba.Idtipotx=8,ba.Cant*bb.Inventario,0)) as Cajustes,sum(if(ba.Idtipotx=9,ba.Cant*bb.Inventario,0)) as Ctraslados,sum(if(ba.Idtipotx=10,ba.Cant*bb.Inventario,0)) as CTomas,sum(ba.Cant*bb.Inventario) as cantidad from MelmeTecTxD ba inner join MelmeTecTx bb on ba.Idtipotx = bb.Idtipotx where ba.Fectxclient BETWEEN '" + fv + "' and '" + fv1 + "' GROUP by ba.IdCompany,ba.CodIdBasico ) c on a.IdCompany = c.IdCompany and a.CodIdBasico = c.CodIdBasico"
+        cmd = "MelmeTecProducto a left join (select ba.IdCompany, ba.CodIdBasico,sum(ba.Cant*bb.Inventario) as cantidad from MelmeTecTxD ba inner join MelmeTecTx bb on ba.Idtipotx = bb.Idtipotx where ba.Fectxclient < '" + fv + "'" + wh17 + " GROUP by ba.IdCompany,ba.CodIdBasico ) b on a.IdCompany = b.IdCompany and a.CodIdBasico = b.CodIdBasico left join (select ba.IdCompany, ba.CodIdBasico,sum(if(ba.Idtipotx=1,ba.Cant*bb.Inventario,0)) as cboletas,sum(if(ba.Idtipotx=2,ba.Cant*bb.Inventario,0)) as cfacturas,sum(if(ba.Idtipotx=3,ba.Cant*bb.Inventario,0)) as cdevolucion,sum(if(ba.Idtipotx=7,ba.Cant*bb.Inventario,0)) as Ccompras,sum(if(ba.Idtipotx=8,ba.Cant*bb.Inventario,0)) as Cajustes,sum(if(ba.Idtipotx=9,ba.Cant*bb.Inventario,0)) as Ctraslados,sum(if(ba.Idtipotx=10,ba.Cant*bb.Inventario,0)) as CTomas,sum(ba.Cant*bb.Inventario) as cantidad from MelmeTecTxD ba inner join MelmeTecTx bb on ba.Idtipotx = bb.Idtipotx where ba.Fectxclient BETWEEN '" + fv + "' and '" + fv1 + "'" + wh1largue + wh17 + " GROUP by ba.IdCompany,ba.CodIdBasico ) c on a.IdCompany = c.IdCompany and a.CodIdBasico = c.CodIdBasico"
         cmd1 = "a.CodIdBasico, a.Descripcion,format(a.Costo,2) as Costo ,Format(a.PrecioVenta,2) as PrecioVenta,format(coalesce(b.cantidad,0),3) as IIni,format(coalesce(c.cboletas,0),3) as Cboletas,format(coalesce(c.cfacturas,0),3) as Cfacturas,format(coalesce(c.cdevolucion,0),3) as Cdevolucion,format(coalesce(c.Ccompras,0),3) as Ccompras,format(coalesce(c.Cajustes,0),3) as Cajustes,format(coalesce(c.Ctraslados,0),3) as Ctraslados,format(coalesce(c.CTomas,0),3) as CTomas,format(coalesce(c.cantidad,0),3) as Movimientos ,round(coalesce(b.cantidad,0),3)|round(coalesce(c.cantidad,0),3) as IFin,format((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.Costo,2) as MontoFinal,format((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.PrecioVenta,2) as PrecioVentaFinal,format(((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.PrecioVenta)-((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.Costo),2) as UtiFutura"
         cmd2 = " " + wh18 + wh19 + wh20 + wh21
         cmd3 = "select " + cmd1 + " from " + cmd + cmd2
