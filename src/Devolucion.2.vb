@@ -192,14 +192,14 @@ Partial Public Class Devolucion
                     oCajaVenta.Producto = Fila.Cells(1).Value
                     oCajaVenta.Precio = Fila.Cells(2).Value
                     oCajaVenta.Dcto = Fila.Cells(3).Value
-                    oCajaVenta.Cant = Fila.Cells(4).Value
-                    oCajaVenta.Total = Fila.Cells(5).Value
+                    oCajaVenta.Cant = 1
+                    oCajaVenta.Total = Fila.Cells(5).Value / Fila.Cells(4).Value
                     oCajaVenta.Stock = Fila.Cells(6).Value
-                    oCajaVenta.Costo = Fila.Cells(7).Value
-                    oCajaVenta.IdFamilia = Fila.Cells(8).Value
+                    oCajaVenta.Costo = Fila.Cells(7).Value / Fila.Cells(4).Value
+                    oCajaVenta.IdFamilia = Fila.Cells(9).Value
                     oCajaVenta.Login = login
                     oCajaVenta.IdcompanyAut = idcompany
-                    oCajaVenta.Margen = Fila.Cells(11).Value
+                    oCajaVenta.Margen = Fila.Cells(8).Value
                     oCajaVenta.Seriales = Fila.Cells(12).Value
                     For index = 1 To cantidadglinea - cantidadgdv - cantidadgtx
 

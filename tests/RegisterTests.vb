@@ -227,6 +227,21 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
+    Public Sub Devolucion_DevolverTodoDevuelveLoVendido()
+        Dim venta = Documento("1", "4500", "[{""CodIdBasico"":""0000000001"",""Producto"":""GASEOSA COLA 1.5L"",""Precio"":""1500"",""Cant"":""3"",""Total"":""4500"",""Costo"":""3000""}]")
+        menu.Button37.PerformClick()
+        Dim dev = Abierta(Of Devolucion)()
+        dev.ComboBox2.SelectedValue = Comercio.estacion
+        dev.TextBox17.Text = venta
+        dev.Button17.PerformClick()
+        dev.Button2.PerformClick()
+        Dim lineas = CType(dev.DataGridView3.DataSource, List(Of CajaVenta))
+        Assert.Equal(3, lineas.Sum(Function(l) CDbl(l.Cant)))
+        Assert.Equal(FormatNumber(4500, Cd), dev.TextBox26.Text)
+        Assert.Equal(FormatNumber(3000, Cd), dev.TextBox23.Text)
+    End Sub
+
+    <Fact>
     Public Sub Arqueo_DevuelveLaSumaDeLoContado()
         Using d As New Dialogos()
             Dim dialogo As Arqueo = Nothing
