@@ -4,7 +4,8 @@ set -uo pipefail
 cd "$(dirname "$0")/.."
 bash scripts/setup.sh || exit 1
 bash scripts/backend.sh start || exit 1
-trap 'bash scripts/backend.sh stop' EXIT
+trap 'bash scripts/backend.sh stop; bash scripts/printers.sh stop' EXIT
+bash scripts/printers.sh start || exit 1
 export MONO_IOMAP=all
 if [ -n "${DISPLAY:-}" ]; then
     mono src/bin/Debug/MelmeTec.exe

@@ -74,7 +74,6 @@ Public Class ImpComanda
                 DataGridView4.Columns(16).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                 DataGridView4.Columns(16).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
                 DataGridView4.Columns(17).Visible = False
-                DataGridView4.Columns(17).Width = 0
                 DataGridView4.Columns(18).Width = 30
                 DataGridView4.Columns(18).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                 DataGridView4.Columns(18).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft

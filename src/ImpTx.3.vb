@@ -305,27 +305,7 @@ Partial Public Class ImpTx
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", "") <> "0" Then
-                        CTitle = Comercio.LitO02
-                        CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
-                        If Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "") <> "" Then
-                            CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "")
-                            CVal = ""
-                            BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
-                        End If
-                    End If
-                    If Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", "") <> "0" Then
-                        CTitle = Comercio.LitO02
-                        CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
-                        If Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "") <> "" Then
-                            CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "")
-                            CVal = ""
-                            BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
-                        End If
-                    End If
-                    If Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", "") <> "0" Then
-                        CTitle = Comercio.LitO02
+                        CTitle = Comercio.LitO03
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", ""), Cd)
                         BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         If Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "") <> "" Then
@@ -335,7 +315,7 @@ Partial Public Class ImpTx
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(22).Value.ToString, """", "") <> "0" Then
-                        CTitle = Comercio.LitO02
+                        CTitle = Comercio.LitO04
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(22).Value.ToString, """", ""), Cd)
                         BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         If Replace(DataGridView3.Rows(0).Cells(23).Value.ToString, """", "") <> "" Then
@@ -568,27 +548,7 @@ Partial Public Class ImpTx
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", "") <> "0" Then
-                        CTitle = Comercio.LitO02
-                        CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
-                        If Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "") <> "" Then
-                            CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "")
-                            CVal = ""
-                            cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
-                        End If
-                    End If
-                    If Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", "") <> "0" Then
-                        CTitle = Comercio.LitO02
-                        CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
-                        If Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "") <> "" Then
-                            CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "")
-                            CVal = ""
-                            cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
-                        End If
-                    End If
-                    If Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", "") <> "0" Then
-                        CTitle = Comercio.LitO02
+                        CTitle = Comercio.LitO03
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", ""), Cd)
                         cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
                         If Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "") <> "" Then
@@ -598,7 +558,7 @@ Partial Public Class ImpTx
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(22).Value.ToString, """", "") <> "0" Then
-                        CTitle = Comercio.LitO02
+                        CTitle = Comercio.LitO04
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(22).Value.ToString, """", ""), Cd)
                         cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
                         If Replace(DataGridView3.Rows(0).Cells(23).Value.ToString, """", "") <> "" Then

@@ -1,0 +1,154 @@
+' Printing: reprints through PrintTx/ImpTx on both receipt paths, the drawn preview, the print
+' station ImpComanda and the station settings Estaciones. Printers are scripts/printers.sh's queues.
+Imports System.Configuration
+Imports System.Drawing
+Imports System.Drawing.Printing
+Imports System.IO
+
+Public Class PrintTests
+
+    Public Const Impresoras As String = "/tmp/melmetec-printers/"
+
+    ''' <summary>A sale of 2 GASEOSA at 1500 stored by the backend's tx verb; its number.</summary>
+    Friend Shared Function Venta(ByVal tipo As String, ByVal estacion As String, ByVal pago As FormaPago) As String
+        Dim cabecera As New txC With {.IdCompany = Comercio.Id, .IdEstacion = estacion, .Idtipotx = tipo, .IdUser = UserActual.Login,
+            .SubTotal = "3000", .Dcto = "0", .Total = "3000", .Items = "1", .Contado = "3000", .Credito = "0", .Cobrado = "3000",
+            .IdCompanyUser = UserActual.IdCompany, .IdAlmO = "1", .IdAlmD = "1", .excento = "3000", .imponible = "0", .impuesto = "0", .totalimp = "0"}
+        Dim linea As New ItemCompra With {.CodIdBasico = "0000000001", .Producto = "GASEOSA COLA 1.5L", .Precio = "1500", .Cant = "2", .Total = "3000"}
+        pago.MontoPagar = "3000" : pago.Contado = "3000" : pago.Credito = "0"
+        Dim r As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(ApiRest("submit=tx&correo=" & Correo & "&idcompanyuser=" & UserActual.IdCompany &
+            "&login=" & UserActual.Login & "&cabecera=" & JsonConvert.SerializeObject(cabecera) & "&detalle=" & JsonConvert.SerializeObject({linea}) & "&fpago=" & JsonConvert.SerializeObject(pago)))
+        Assert.Equal(100, r.status)
+        Return r.data.ToString
+    End Function
+
+    ''' <summary>What the queue's printer received once it holds texto (waits for CUPS).</summary>
+    Public Shared Function Cola(ByVal impresora As String, ByVal texto As String) As String
+        Dim contenido As String = ""
+        For i = 1 To 100
+            contenido = File.ReadAllText(Impresoras & impresora & ".prn", System.Text.Encoding.GetEncoding(28591))
+            If contenido.Contains(texto) Then Exit For
+            Esperar(200)
+        Next
+        Return contenido
+    End Function
+
+    Private Shared Sub Vaciar()
+        For Each impresora In {"MELMETEC_RAW", "MELMETEC_INV"}
+            File.WriteAllText(Impresoras & impresora & ".prn", "")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Reimprimir_GenericText_LlevaLineasTotalYPagosALaCola()
+        Entrar()
+        Vaciar()
+        Dim idtx = Venta("2", Comercio.estacion, New FormaPago With {.Efectivo = "1000", .Vuelto = "0", .Tipo03 = "2000", .Tipo03D = "PP-77"})
+
+        PrintTx(Comercio.Id, "2", Comercio.estacion, idtx, False, Comercio.impboletafactura)
+
+        Dim recibo = Cola("MELMETEC_RAW", "GRACIAS POR SU COMPRA")
+        Assert.StartsWith(Chr(27) & "p0", recibo)
+        Assert.Contains("AV. PRINCIPAL 123" & vbCrLf, recibo)
+        Assert.Contains("001-001-01-" & idtx.PadLeft(8, "0"), recibo)
+        Assert.Contains("GASEOSA COLA 1.5L" & vbCrLf & "2 x 1,500.00", recibo)
+        Assert.Contains("TOTAL PAGAR" & StrDup(40 - 11 - 8, " ") & "3,000.00", recibo)
+        Assert.Contains(Chr(27) & Chr(29) & "a" & Chr(0), recibo)
+        ' The third other payment kind: once, under its own caption.
+        Assert.Single(Split(recibo, "PAYPAL").Skip(1))
+        Assert.Contains("Ref.PP-77", recibo)
+        Assert.DoesNotContain("ZELLE", recibo)
+    End Sub
+
+    <Fact>
+    Public Sub Reimprimir_Bixolon_LlevaLineasYTotalAlSdk()
+        Entrar()
+        Dim archivo = Path.GetFullPath(ConfigurationManager.AppSettings("BXLAPIArchivo"))
+        File.Delete(archivo)
+        EstacionActual.PrinterType = "Bixolon"
+        Dim idtx = Venta("1", Comercio.estacion, New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
+
+        PrintTx(Comercio.Id, "1", Comercio.estacion, idtx, False, Comercio.impboletafactura)
+
+        Dim recibo = File.ReadAllText(archivo)
+        Assert.StartsWith("[PrinterOpen 2 ]", recibo)
+        Assert.Contains("GASEOSA COLA 1.5L" & Environment.NewLine & "2 x 1,500.00", recibo)
+        Assert.Contains("TOTAL" & StrDup(33 - 5 - 8, " ") & "3,000.00", recibo)
+        Assert.EndsWith(String.Join(Environment.NewLine, {"[CutPaper]", "[PaperEject 1]", "[TransactionEnd]", "[PrinterClose]", ""}), recibo)
+    End Sub
+
+    <Fact>
+    Public Sub VistaPrevia_DibujaElDocumento()
+        Entrar()
+        Dim idtx = Venta("1", Comercio.estacion, New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
+        Dim oscuros As Integer = -1
+        Using d As New Dialogos()
+            d.Al(Of ImpTx)(Sub(f) f.Button17.PerformClick())
+            d.Al(Of PrintPreviewDialog)(Sub(p)
+                                            Dim controlador As New PreviewPrintController()
+                                            p.Document.PrintController = controlador
+                                            p.Document.Print()
+                                            Using pagina As New Bitmap(controlador.GetPreviewPageInfo()(0).Image)
+                                                oscuros = 0
+                                                For x = 0 To pagina.Width - 1 Step 2
+                                                    For y = 0 To pagina.Height - 1 Step 2
+                                                        If pagina.GetPixel(x, y).GetBrightness < 0.5 Then oscuros += 1
+                                                    Next
+                                                Next
+                                            End Using
+                                            p.Close()
+                                        End Sub)
+            PrintTx(Comercio.Id, "1", Comercio.estacion, idtx, True, "")
+        End Using
+        Assert.True(oscuros > 200, "página en blanco: " & oscuros)
+    End Sub
+
+    <Fact>
+    Public Sub EstacionDeImpresion_ImprimeComandaYFacturaEnviadas()
+        Entrar(tipoestacion:="500")
+        Vaciar()
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=insert into MelmeTecRESComandas (IdCompany, IdUbi, IdComanda, FectxClient, Estatus, Comanda, IdMesa, NombreCliente) values (1, 1, 7, now(), 100, @comanda, 1, 'ANA')&@comanda=" &
+                Uri.EscapeDataString("[{""Cantidad"":""2"",""Descripcion"":""PIZZA"",""Nota"":""""}]"))
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecCompanyEstacion set impboletafactura=@token where token='ESTACION-100'&@token=" & Comercio.estacion)
+        Dim idtx = Venta("1", "ESTACION-100", New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
+        Dim estacion = Global.MelmeTec.My.MyProject.Forms.ImpComanda
+        estacion.Show()
+        estacion.CheckBox1.Checked = False
+        Cola("MELMETEC_RAW", "GASEOSA COLA 1.5L")
+        Dim recibo = Cola("MELMETEC_RAW", "%!PS")
+        estacion.Close()
+        estacion.Dispose()
+
+        Assert.Contains("%!PS", recibo)
+        Assert.Contains("GASEOSA COLA 1.5L", recibo)
+        Assert.Equal("200", Filas("MelmeTecRESComandas", "Estatus", "where IdComanda=7")(0)("Estatus").ToString)
+        Assert.Equal("200", Filas("MelmeTecTxC", "impfactura", "where Idtipotx=1 and Idtx=" & idtx & " and IdEstacion='ESTACION-100'")(0)("impfactura").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Estaciones_GuardaLaImpresoraQueUsaLaSiguienteImpresion()
+        Entrar(tipoestacion:="500")
+        Vaciar()
+        Dim estacion = Global.MelmeTec.My.MyProject.Forms.ImpComanda
+        estacion.Show()
+        Using d As New Dialogos()
+            d.Al(Of Estaciones)(Sub(f)
+                                    f.ComboBox2.Text = "MELMETEC_INV"
+                                    f.TextBox4.Text = "VUELVA PRONTO" & vbCrLf & "CHAO"
+                                    f.Button1.PerformClick()
+                                    f.Close()
+                                End Sub)
+            estacion.Button9.PerformClick()
+            Assert.Equal({"ESTACION SERVIDOR IMPRESION GUARDADA"}, d.Mensajes)
+        End Using
+        estacion.Close()
+        estacion.Dispose()
+        Dim fila = Filas("MelmeTecCompanyEstacion", "impboletafactura,piefactura", "where token='" & Comercio.estacion & "'")(0)
+        Assert.Equal("{""pfactura"": [""VUELVA PRONTO"", ""CHAO""]}", fila("piefactura").ToString)
+        Assert.Equal("MELMETEC_INV", EstacionActual.impboletafactura)
+
+        Dim idtx = Venta("2", Comercio.estacion, New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
+        PrintTx(Comercio.Id, "2", Comercio.estacion, idtx, False, Comercio.impboletafactura)
+        Assert.Contains("VUELVA PRONTO" & vbCrLf & "CHAO" & vbCrLf, Cola("MELMETEC_INV", "CHAO"))
+    End Sub
+End Class
