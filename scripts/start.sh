@@ -4,8 +4,9 @@ set -uo pipefail
 cd "$(dirname "$0")/.."
 bash scripts/setup.sh || exit 1
 bash scripts/backend.sh start || exit 1
-trap 'bash scripts/backend.sh stop' EXIT
-bash scripts/ftp.sh start || exit 1; trap 'bash scripts/ftp.sh stop; bash scripts/backend.sh stop' EXIT
+trap 'bash scripts/printers.sh stop; bash scripts/ftp.sh stop; bash scripts/backend.sh stop' EXIT
+bash scripts/ftp.sh start || exit 1
+bash scripts/printers.sh start || exit 1
 export MONO_IOMAP=all
 if [ -n "${DISPLAY:-}" ]; then
     mono src/bin/Debug/MelmeTec.exe
