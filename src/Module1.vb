@@ -78,7 +78,7 @@ Partial Module Module1
             Dim nodeReader As XmlNodeReader = New XmlNodeReader(nodeJson)
             Dim ds As DataSet = New DataSet()
             ds.ReadXml(nodeReader)
-            Dim dt As DataTable = ds.Tables(1)
+            Dim dt As DataTable = ds.Tables("record")
             Dim lines As List(Of String) = New List(Of String)()
             Dim columnNames = dt.Columns.Cast(Of DataColumn)().[Select](Function(column) column.ColumnName).ToArray()
             Dim header As String = String.Join(";", columnNames)
