@@ -3,6 +3,11 @@
 ' marcas and producto, sent as a JSON array of rows, upserted for the company of correo into
 ' PosUpvarios, PosUpclientes, PosUpc_marcas and MelmeTecProducto. Keys are matched to columns by
 ' name (case-insensitively), through the renames below; unknown keys are left out.
+' The company's data is replaced ("SE SUSTITUIRAN"): varios, which the form sends first, begins
+' the import and takes away the company's families and taxes, brands, customers, products and
+' stock movements (the lines of the documents that move stock), so that what follows (the other
+' tables, the products in pages, the type-10 stock loads) leaves the source's. The rows of id 0
+' (no family, no tax, no brand) stay: the form sends id_marca 0 and id_familia 0 for none.
 Imports Newtonsoft.Json.Linq
 
 Friend Module Import
@@ -31,6 +36,18 @@ Friend Module Import
             Dim cols = Db.Columns(cn, target.Table)
             Dim count = 0
             Using tr = cn.BeginTransaction()
+                If target.Table = "PosUpvarios" Then
+                    For Each statement In {"DELETE FROM PosUpvarios WHERE IdCompany = @p0 AND IdVarios <> 0",
+                                           "DELETE FROM PosUpc_marcas WHERE IdCompany = @p0 AND idmarca <> 0",
+                                           "DELETE FROM PosUpclientes WHERE IdCompany = @p0",
+                                           "DELETE FROM MelmeTecProducto WHERE IdCompany = @p0",
+                                           "DELETE a FROM MelmeTecTxD a INNER JOIN MelmeTecTx d ON a.Idtipotx = d.Idtipotx WHERE a.IdCompany = @p0 AND d.Inventario <> 0"}
+                        Using cmd = Db.Command(cn, statement, company)
+                            cmd.Transaction = tr
+                            cmd.ExecuteNonQuery()
+                        End Using
+                    Next
+                End If
                 For Each token In data
                     Dim source = TryCast(token, JObject)
                     If source Is Nothing Then Throw New BadRequestException("cada fila de data debe ser un objeto JSON")
