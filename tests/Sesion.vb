@@ -47,7 +47,8 @@ End Module
 ''' <summary>
 ''' Answers the modal dialogs a job opens, as a user would: a UI timer keeps ticking inside the
 ''' dialog's own message loop, finds the dialog and acts on it. A message box is answered with the
-''' next queued result (its first button when none is queued) and its text is kept in Mensajes.
+''' next queued result (its first button when none is queued; a button is found by its result or,
+''' as Mono's Yes/No buttons carry none, by its caption) and its text is kept in Mensajes.
 ''' </summary>
 Friend Class Dialogos
     Implements IDisposable
@@ -76,7 +77,7 @@ Friend Class Dialogos
                 Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 Dim botones = CType(f.GetType().GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Button())
                 Dim respuesta As DialogResult = If(Respuestas.Count > 0, Respuestas.Dequeue(), botones.First(Function(b) b IsNot Nothing).DialogResult)
-                botones.First(Function(b) b IsNot Nothing AndAlso b.DialogResult = respuesta).PerformClick()
+                botones.First(Function(b) b IsNot Nothing AndAlso (b.DialogResult = respuesta OrElse b.Text.Replace("&", "") = respuesta.ToString())).PerformClick()
                 Continue For
             End If
             For Each accion In acciones
