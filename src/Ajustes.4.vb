@@ -335,9 +335,9 @@ Partial Public Class Ajustes
             TextBox41.Text = 0
         End If
 
-        TextBox17.Text = FormatNumber(TextBox31.Text + TextBox32.Text + TextBox33.Text + TextBox37.Text + TextBox40.Text + TextBox46.Text, 3)
+        TextBox17.Text = FormatNumber(CDbl(TextBox31.Text) + CDbl(TextBox32.Text) + CDbl(TextBox33.Text) + CDbl(TextBox37.Text) + CDbl(TextBox40.Text) + CDbl(TextBox46.Text), 3)
 
-        TextBox18.Text = FormatNumber(TextBox26.Text + TextBox25.Text + TextBox24.Text + TextBox20.Text + TextBox38.Text + TextBox41.Text, 3)
+        TextBox18.Text = FormatNumber(CDbl(TextBox26.Text) + CDbl(TextBox25.Text) + CDbl(TextBox24.Text) + CDbl(TextBox20.Text) + CDbl(TextBox38.Text) + CDbl(TextBox41.Text), 3)
 
 
         Button3.Enabled = TextBox26.Text <> 0 Or TextBox25.Text <> 0 Or TextBox24.Text <> 0 Or TextBox20.Text <> 0 Or TextBox38.Text <> 0 Or TextBox41.Text <> 0

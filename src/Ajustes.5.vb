@@ -28,7 +28,7 @@ Partial Public Class Ajustes
                     ' Adding to an Integer rounds the running sum at each row, so fractional
                     ' quantities can round away. A product whose rows total 0.4 ends at zero and
                     ' is rejected.
-                    cantd = cantd + Fila.Cells(4).Value
+                    cantd = cantd + Fila.Cells(5).Value
                 End If
             Next
             ' Zero or a negative total means the product is not on the invoice, or its quantity

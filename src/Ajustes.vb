@@ -200,7 +200,7 @@ Partial Public Class Ajustes
                     If TextBox14.Text = "-1" Then
                         For Each row As DataGridViewRow In DataGridView1.Rows
                             If Val(row.Cells(0).Value) = blocks(0).CodIdBasico Then
-                                q += row.Cells(4).Value
+                                q += row.Cells(5).Value
                             End If
                         Next
                         If q > 0 Then
@@ -268,7 +268,7 @@ Partial Public Class Ajustes
 
     End Sub
 
-    Private Sub Productos_Load(sender As Object, e As EventArgs)
+    Private Sub Productos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         noCargar = False
         noCargar = True
         LlenarGrid()

@@ -57,7 +57,7 @@ Partial Public Class Compras
                 ' The codes compare as numbers, so leading zeros are ignored. Quantities from
                 ' every matching row are added together.
                 If Val(Producto.Cells(0).Value) = TextBox1.Text Then
-                    Disponible += Producto.Cells(4).Value
+                    Disponible += Producto.Cells(5).Value
                 End If
             Next
             If Disponible > 0 Then

@@ -243,10 +243,162 @@ Partial Public Class Compras
 
         End Select
     End Sub
+    Private Sub Compras_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        noCargar = True
+        LlenarGrid()
+        Limpiar()
+    End Sub
+
+    Private Sub TextBox4_TextChanged(sender As Object, e As EventArgs) Handles TextBox4.TextChanged
+        TextBox5.Text = FormatNumber(IIf(TextBox3.Text = "", "0", TextBox3.Text) - IIf(TextBox4.Text = "", "0", TextBox4.Text), Cd)
+    End Sub
+
     Public Sub Limpiar()
+        TextBox1.Text = ""
+        TextBox9.Text = ""
+        TextBox8.Text = ""
+        TextBox43.Text = FormatNumber(0, 2)
+        TextBox42.Text = FormatNumber(0, 2)
+        TextBox23.Text = FormatNumber(0, 2)
+        TextBox24.Text = FormatNumber(0, 2)
+
+        TextBox28.Text = FormatNumber(0, Cd)
+        TextBox29.Text = FormatNumber(0, Cd)
+        TextBox30.Text = FormatNumber(0, Cd)
+        TextBox34.Text = FormatNumber(0, Cd)
+        TextBox35.Text = FormatNumber(0, Cd)
+        TextBox27.Text = FormatNumber(0, Cd)
+
+        TextBox21.Text = FormatNumber(0, Cd)
+        TextBox22.Text = FormatNumber(0, Cd)
+        TextBox25.Text = FormatNumber(0, Cd)
+        TextBox26.Text = FormatNumber(0, Cd)
+        TextBox36.Text = FormatNumber(0, Cd)
+        TextBox37.Text = FormatNumber(0, Cd)
+        TextBox38.Text = FormatNumber(0, Cd)
+        TextBox39.Text = FormatNumber(0, Cd)
+        TextBox40.Text = FormatNumber(0, Cd)
+        TextBox41.Text = FormatNumber(0, Cd)
+
+        TextBox31.Text = FormatNumber(0, Cd)
+        TextBox32.Text = FormatNumber(0, Cd)
+        TextBox33.Text = FormatNumber(0, Cd)
+        TextBox32.Enabled = True
+        TextBox33.Enabled = True
+        ComboBox4.Enabled = True
+
+        TextBox44.Text = ""
+        Label26.Text = "Impto."
+
+        GroupBox5.Enabled = False
+
+        TextBox15.Text = UserActual.Login
+        TextBox16.Text = UserActual.IdCompany
+
+        Button2.Focus()
+        LlenarCombos(ComboBox2, TextBox2, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,Nombre&where=where idcompany=" & Comercio.Id.ToString, "")
+        CboValorDB(ComboBox2, Comercio.AlmacenVentaEstacion)
+
+        LlenarCombos(ComboBox3, TextBox2, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,Nombre&where=where idcompany=" & Comercio.Id.ToString & " and IdAlm<>" & If(ComboBox2.SelectedValue = Nothing, "0", ComboBox2.SelectedValue.ToString), "")
+        CboValorDB(ComboBox3, Comercio.AlmacenVentaEstacion)
+
+        LlenarCombos(ComboBox4, TextBox2, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,Nombre&where=where idcompany=" & Comercio.Id.ToString & " and IdAlm<>" & If(ComboBox2.SelectedValue = Nothing, "0", ComboBox2.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox3.SelectedValue = Nothing, "0", ComboBox3.SelectedValue.ToString), "")
+        CboValorDB(ComboBox4, Comercio.AlmacenVentaEstacion)
     End Sub
+
     Public Sub dcto()
+        If TextBox3.Text > 0 Then
+            Dim au As New Autorizadcto
+            If UserActual.AutorizaDcto = "1" Then
+                au = ApDcto(TextBox3.Text, TextBox10.Text, TextBox12.Text, TextBox11.Text, UserActual.IdCompany, UserActual.Login, UserActual.Nombre)
+                If au.Monto > 0 Then
+                    TextBox4.Text = au.Monto
+                    TextBox6.Text = au.Login
+                    TextBox7.Text = au.Nombre
+                    TextBox13.Text = au.IdCompany
+                Else
+                    TextBox4.Text = au.Monto
+                    TextBox6.Text = ""
+                    TextBox7.Text = ""
+                    TextBox13.Text = ""
+                End If
+                TextBox1.Focus()
+            Else
+                Dim us As New UserAutorizado
+                us = AuUser("AutorizaDcto")
+                If us.OK Then
+                    au = ApDcto(TextBox3.Text, TextBox10.Text, TextBox12.Text, TextBox11.Text, us.IdCompany, us.Login, us.Nombre)
+                    If au.Monto > 0 Then
+                        TextBox4.Text = au.Monto
+                        TextBox6.Text = au.Login
+                        TextBox7.Text = au.Nombre
+                        TextBox13.Text = au.IdCompany
+                    Else
+                        TextBox4.Text = au.Monto
+                        TextBox6.Text = ""
+                        TextBox7.Text = ""
+                        TextBox13.Text = ""
+                    End If
+                End If
+                TextBox1.Focus()
+            End If
+        End If
     End Sub
+
     Public Sub cobrofinal()
+        If Not TextBox3.Text = 0 Then
+            Dim cb As New txC
+            cb.IdCompany = Comercio.Id
+            cb.IdEstacion = Comercio.estacion
+            cb.Idtipotx = "7"
+            cb.Idtx = VtaActual.Text
+            cb.IdUser = UserActual.Login
+            cb.IdUserAutDcto = TextBox6.Text
+            cb.Costo = formatbd(TextBox10.Text)
+            cb.Margen = formatbd(TextBox11.Text)
+            cb.MargenDcto = formatbd(TextBox12.Text)
+            cb.Dcto = formatbd(TextBox4.Text)
+            cb.DctoAplicado = formatbd(FormatNumber(TextBox4.Text / TextBox3.Text * 100, 2))
+            cb.SubTotal = formatbd(TextBox3.Text)
+            cb.Total = formatbd(TextBox5.Text)
+            cb.Fectxclient = Now.Year.ToString + "-" + Now.Month.ToString + "-" + Now.Day.ToString + " " + Now.Hour.ToString + ":" + Now.Minute.ToString + ":" + Now.Second.ToString
+            cb.Items = DataGridView1.RowCount.ToString
+            cb.Contado = formatbd(TextBox5.Text)
+            cb.Credito = formatbd(0)
+            cb.Cobrado = formatbd(TextBox5.Text)
+            cb.AutDctoIdCompany = TextBox13.Text
+            cb.AutDctoLogin = TextBox6.Text
+            cb.IdCompanyUser = UserActual.IdCompany
+            cb.IdtipotxPadre = 0
+            cb.IdtxPadre = 0
+            cb.IdEstacionPadre = 0
+            cb.IdAlmO = Comercio.AlmacenVentaEstacion
+            cb.IdAlmD = Comercio.AlmacenVentaEstacion
+            cb.motivo = ""
+            cb.DAmpliado = ""
+            cb.IdBen = ""
+            cb.Referencia = ""
+
+            Dim jsoncb As String = JsonConvert.SerializeObject(cb)
+            Dim jdet As String = JsonConvert.SerializeObject(DataGridView1.DataSource)
+            Dim jfp As String = ""
+
+            TextBox2.Text = ApiRest("submit=tx&correo=" + Comercio.correorep + "&idcompanyuser=" + UserActual.IdCompany.ToString + "&login=" + UserActual.Login + "&cabecera=" + jsoncb + "&detalle=" + jdet + "&fpago=" + jfp)
+
+            Dim resp As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
+            If resp.status = 100 Then
+                If IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) + "\" + VtaActual.Text.Trim + ".melmetec") Then
+                    IO.File.Delete(IO.Path.GetDirectoryName(Application.ExecutablePath) + "\" + VtaActual.Text.Trim + ".melmetec")
+                End If
+
+                Media.SystemSounds.Hand.Play()
+                LlenarGrid()
+                Limpiar()
+            Else
+                MsgBox("Error Al Guardar" + vbCr + TextBox2.Text, MsgBoxStyle.Information)
+                Button2.Focus()
+            End If
+        End If
+        Button2.Focus()
     End Sub
 End Class

@@ -285,8 +285,14 @@ Partial Public Class Movimientos
         TextBox18.Text = FormatNumber(CDbl(TextBox26.Text) + CDbl(TextBox25.Text) + CDbl(TextBox24.Text) + CDbl(TextBox20.Text) + CDbl(TextBox38.Text) + CDbl(TextBox41.Text), Cd)
         Button3.Enabled = CDbl(TextBox26.Text) <> 0 Or CDbl(TextBox25.Text) <> 0 Or CDbl(TextBox24.Text) <> 0 Or CDbl(TextBox20.Text) <> 0 Or CDbl(TextBox38.Text) <> 0 Or CDbl(TextBox41.Text) <> 0
     End Sub
-    Private Sub Button3_Click_2(sender As Object, e As EventArgs)
-
+    Private Sub Button3_Click_2(sender As Object, e As EventArgs) Handles Button3.Click
+        If MsgBox("DESEA VACIAR ESTA TRANSACCION", MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            If IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec") Then
+                IO.File.Delete(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
+            End If
+            System.Media.SystemSounds.Hand.Play()
+            LlenarGrid()
+        End If
     End Sub
 
     Private Sub ComboBox12_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox12.SelectedIndexChanged

@@ -17,14 +17,14 @@ Partial Public Class Movimientos
         ' Only a factor of -1 in TextBox14 runs the invoice check. Any other value skips it, and
         ' FacturaNoExiste stays True.
         If TextBox14.Text = "-1" Then ' solo validara cuando sea la factura se dejara pasar las misma cantidad que elegio inicialmente
-            ' This sums column 4 of every grid row whose column 0 matches the product code, so
+            ' This sums column 5 of every grid row whose column 0 matches the product code, so
             ' several rows for the same code add up. TextBox1 must hold a number, since it is
             ' compared with Val's Double result.
             For Each fila As DataGridViewRow In DataGridView1.Rows
                 If Val(fila.Cells(0).Value) = TextBox1.Text Then
                     ' A is Integer, so the sum is rounded after each row. A row holding 0.4 leaves
                     ' A at 0, and two such rows still leave it at 0, so the product is rejected.
-                    A += fila.Cells(4).Value
+                    A += fila.Cells(5).Value
                 End If
             Next
 

@@ -229,8 +229,114 @@ Partial Public Class Movimientos
         End Select
 
     End Sub
-    Public Sub dcto()
+    Private Sub Movimientos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        noCargar = True
+        LlenarGrid()
+        Limpiar()
     End Sub
+
+    Private Sub TextBox4_TextChanged(sender As Object, e As EventArgs) Handles TextBox4.TextChanged
+        TextBox5.Text = FormatNumber(IIf(TextBox3.Text = "", "0", TextBox3.Text) - IIf(TextBox4.Text = "", "0", TextBox4.Text), Cd)
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        Close()
+    End Sub
+
+    Public Sub dcto()
+        If TextBox3.Text > 0 Then
+            Dim au As New Autorizadcto
+            If UserActual.AutorizaDcto = "1" Then
+                au = ApDcto(TextBox3.Text, TextBox10.Text, TextBox12.Text, TextBox11.Text, UserActual.IdCompany, UserActual.Login, UserActual.Nombre)
+                If au.Monto > 0 Then
+                    TextBox4.Text = au.Monto
+                    TextBox6.Text = au.Login
+                    TextBox7.Text = au.Nombre
+                    TextBox13.Text = au.IdCompany
+                Else
+                    TextBox4.Text = au.Monto
+                    TextBox6.Text = ""
+                    TextBox7.Text = ""
+                    TextBox13.Text = ""
+                End If
+                TextBox1.Focus()
+            Else
+                Dim us As New UserAutorizado
+                us = AuUser("AutorizaDcto")
+                If us.OK Then
+                    au = ApDcto(TextBox3.Text, TextBox10.Text, TextBox12.Text, TextBox11.Text, us.IdCompany, us.Login, us.Nombre)
+                    If au.Monto > 0 Then
+                        TextBox4.Text = au.Monto
+                        TextBox6.Text = au.Login
+                        TextBox7.Text = au.Nombre
+                        TextBox13.Text = au.IdCompany
+                    Else
+                        TextBox4.Text = au.Monto
+                        TextBox6.Text = ""
+                        TextBox7.Text = ""
+                        TextBox13.Text = ""
+                    End If
+                End If
+                TextBox1.Focus()
+            End If
+        End If
+    End Sub
+
     Public Sub cobrofinal()
+        ' A transfer writes -x and +x at the same cost, so a valid document can total 0.
+        If DataGridView1.RowCount > 0 Then
+            Dim cb As New txC
+            cb.IdCompany = Comercio.Id
+            cb.IdEstacion = Comercio.estacion
+            cb.Idtipotx = "9"
+            cb.Idtx = VtaActual.Text
+            cb.IdUser = UserActual.Login
+            cb.IdUserAutDcto = TextBox6.Text
+            cb.Costo = formatbd(TextBox10.Text)
+            cb.Margen = formatbd(TextBox11.Text)
+            cb.MargenDcto = formatbd(TextBox12.Text)
+            cb.Dcto = formatbd(TextBox4.Text)
+            cb.DctoAplicado = formatbd(FormatNumber(If(CDbl(TextBox3.Text) = 0, 0, TextBox4.Text / TextBox3.Text * 100), 2))
+            cb.SubTotal = formatbd(TextBox3.Text)
+            cb.Total = formatbd(TextBox5.Text)
+            cb.Fectxclient = Now.Year.ToString + "-" + Now.Month.ToString + "-" + Now.Day.ToString + " " + Now.Hour.ToString + ":" + Now.Minute.ToString + ":" + Now.Second.ToString
+            cb.Items = DataGridView1.RowCount.ToString
+            cb.Contado = formatbd(TextBox5.Text)
+            cb.Credito = formatbd(0)
+            cb.Cobrado = formatbd(TextBox5.Text)
+            cb.AutDctoIdCompany = TextBox13.Text
+            cb.AutDctoLogin = TextBox6.Text
+            cb.IdCompanyUser = UserActual.IdCompany
+            cb.IdtipotxPadre = 0
+            cb.IdtxPadre = 0
+            cb.IdEstacionPadre = 0
+            cb.IdAlmO = Comercio.AlmacenVentaEstacion
+            cb.IdAlmD = Comercio.AlmacenVentaEstacion
+            cb.motivo = ""
+            cb.DAmpliado = ""
+            cb.IdBen = ""
+            cb.Referencia = ""
+
+            Dim jsoncb As String = JsonConvert.SerializeObject(cb)
+            Dim jdet As String = JsonConvert.SerializeObject(DataGridView1.DataSource)
+            Dim jfp As String = ""
+
+            TextBox2.Text = ApiRest("submit=tx&correo=" + Comercio.correorep + "&idcompanyuser=" + UserActual.IdCompany.ToString + "&login=" + UserActual.Login + "&cabecera=" + jsoncb + "&detalle=" + jdet + "&fpago=" + jfp)
+
+            Dim resp As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
+            If resp.status = 100 Then
+                If IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) + "\" + VtaActual.Text.Trim + ".melmetec") Then
+                    IO.File.Delete(IO.Path.GetDirectoryName(Application.ExecutablePath) + "\" + VtaActual.Text.Trim + ".melmetec")
+                End If
+
+                System.Media.SystemSounds.Hand.Play()
+                LlenarGrid()
+                Limpiar()
+            Else
+                MsgBox("Error Al Guardar" + vbCr + TextBox2.Text, MsgBoxStyle.Information)
+                Button2.Focus()
+            End If
+        End If
+        Button2.Focus()
     End Sub
 End Class

@@ -50,8 +50,7 @@ Public Class bprod
                 Dim Apiresp = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
                 If Apiresp.status = 100 Then
                     Dim rPa1 = CInt(rPa.Text)
-                    DataGridView1.DataSource = (Apiresp.data)
-                    CanRegs.Text = Replace(DataGridView1.CurrentRow.Cells(0).Value.ToString, """", "")
+                    CanRegs.Text = Replace(Apiresp.data(0)("cant").ToString, """", "")
                     CanPags.Text = Int(CanRegs.Text / rPa1) + IIf(CanRegs.Text / rPa1 - Int(CanRegs.Text / rPa1) > 0, 1, 0)
                 Else
                     TextBox1.Focus()

@@ -335,7 +335,7 @@ CREATE TABLE MelmeTecTxD (
     Costo DOUBLE NOT NULL DEFAULT 0,
     Margen DOUBLE NOT NULL DEFAULT 0,
     LoginAut VARCHAR(60) NOT NULL DEFAULT '',
-    IdCompanyUserAut INT NOT NULL DEFAULT 0,
+    IdCompanyUserAut VARCHAR(100) NOT NULL DEFAULT '',  -- a purchase line carries the supplier's name here
     Seriales VARCHAR(200) NOT NULL DEFAULT '',
     Impuesto INT NOT NULL DEFAULT 0,
     MontoImpuesto DOUBLE NOT NULL DEFAULT 0,
