@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-Imports Newtonsoft.Json.Linq
 
 Public Class Estaciones
 
@@ -12,7 +10,7 @@ Public Class Estaciones
             Next
         Next
         LlenarCombos(ComboBox1, TextBox7, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecCompanyEstacion a" _
-& "&campos=Token as Id, Etiqueta as Nombre&where=where Idcompany=" & Comercio.Id.ToString, "")
+& "&campos=Token as Id, Etiqueta as Nombre&where=where Idcompany=@empresa&@empresa=" & Comercio.Id, "")
         CboValorDB(ComboBox1, EstacionActual.token)
     End Sub
 

@@ -1,4 +1,3 @@
-Imports System.Drawing.Printing
 
 ''' <summary>
 ''' The labels of the label stations (EtqCompras, EtqProdExt): one per piece of each article, with its

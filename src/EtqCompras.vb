@@ -1,10 +1,9 @@
-Imports System.ComponentModel
 
 Public Class EtqCompras
 
     Private Sub EtqCompras_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LlenarCombos(ComboBox2, TextBox2, "todos=<SELECCIONE>&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecCompanyEstacion a" _
-& "&campos=Token as Id, Etiqueta as Nombre&where=where Idcompany=" & Comercio.Id.ToString, "")
+& "&campos=Token as Id, Etiqueta as Nombre&where=where Idcompany=@empresa&@empresa=" & Comercio.Id, "")
     End Sub
 
     ' The lines of the purchase (Idtipotx 7) of that station and number, one label row each.

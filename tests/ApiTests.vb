@@ -30,21 +30,21 @@ Public Class ApiTests
         Assert.Equal(100, primera.status)
         Assert.Equal("1", primera.data.ToString)
         Assert.Equal("2", segunda.data.ToString)
-        Dim donde As String = "where Idtipotx=7 and Idtx=1 and IdEstacion='" & Comercio.estacion & "'"
-        Assert.Equal("20.00", CDec(Filas("MelmeTecTxC", "Total", donde)(0)("Total")).ToString("0.00", CultureInfo.InvariantCulture))
-        Dim lineas = Filas("MelmeTecTxD", "CodIdBasico,Cant,IdAlm", donde)
+        Dim donde As String = "where Idtipotx=@p0 and Idtx=@p1 and IdEstacion=@p2"
+        Assert.Equal("20.00", CDec(Filas("MelmeTecTxC", "Total", donde, 7, 1, Comercio.estacion)(0)("Total")).ToString("0.00", CultureInfo.InvariantCulture))
+        Dim lineas = Filas("MelmeTecTxD", "CodIdBasico,Cant,IdAlm", donde, 7, 1, Comercio.estacion)
         Assert.Equal(1, lineas.Count)
         Assert.Equal("2", CDec(lineas(0)("Cant")).ToString(CultureInfo.InvariantCulture))
         Assert.Equal("2", lineas(0)("IdAlm").ToString)
-        Assert.Equal("20", CDec(Filas("MelmeTecTxP", "Efectivo", donde)(0)("Efectivo")).ToString("0", CultureInfo.InvariantCulture))
+        Assert.Equal("20", CDec(Filas("MelmeTecTxP", "Efectivo", donde, 7, 1, Comercio.estacion)(0)("Efectivo")).ToString("0", CultureInfo.InvariantCulture))
     End Sub
 
     <Fact>
     Public Sub Sqltransaccion_ChangesARowAndABadQueryComesBackWithTheMessage()
         Entrar()
-        Dim cambio As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecAlmacen set Nombre='DEPOSITO' where IdCompany=1 and IdAlm=2"))
+        Dim cambio As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecAlmacen set Nombre=@nombre where IdCompany=@empresa and IdAlm=@almacen&@nombre=DEPOSITO&@empresa=1&@almacen=2"))
         Assert.Equal(100, cambio.status)
-        Assert.Equal("DEPOSITO", Filas("MelmeTecAlmacen", "Nombre", "where IdCompany=1 and IdAlm=2")(0)("Nombre").ToString)
+        Assert.Equal("DEPOSITO", Filas("MelmeTecAlmacen", "Nombre", "where IdCompany=@p0 and IdAlm=@p1", 1, 2)(0)("Nombre").ToString)
 
         Dim mala As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(ApiRest("submit=registrox&correo=" & Correo & "&tabla=MelmeTecNoExiste a&campos=a.*&where="))
         Assert.NotEqual(100, mala.status)

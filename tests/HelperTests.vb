@@ -1,6 +1,5 @@
 ' Helpers of Module1 that no screen calls yet: fetching a pending order, the price list file and
 ' the CSV export.
-Imports System.IO
 
 Public Class HelperTests
 
@@ -91,4 +90,18 @@ Public Class HelperTests
         Next
         Return todos
     End Function
+    <Fact>
+    Public Sub ProductoBuscarOferta_ReturnsTheProductPickedInTheSearch()
+        Entrar()
+        Guardar("10", New ItemCompra With {.CodIdBasico = "0000000002", .Producto = "ARROZ GRADO 1 1KG", .Cant = "3"})
+        Dim elegido As ProductosBS
+        Using d As New Dialogos()
+            d.Al(Of bprod)(Sub(f)
+                               f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(1)
+                               f.Button1.PerformClick()
+                           End Sub)
+            elegido = ProductoBuscarOferta()
+        End Using
+        Assert.Equal("0000000002 0002 ARROZ GRADO 1 1KG 7800000000028", elegido.Id & " " & elegido.CodigoInterno & " " & elegido.Producto & " " & elegido.CodigoBarra)
+    End Sub
 End Class

@@ -1,5 +1,4 @@
 ' ImportComercioPro: migrating a ComercioPro database (tests/comerciopro.sh makes it) into the company.
-Imports System.Diagnostics
 
 Public Class ImportTests
 
@@ -61,15 +60,15 @@ Public Class ImportTests
             Assert.Equal(2, d.Mensajes.Where(Function(m) m = "Proceso culminado").Count)
         End Using
         Assert.Equal("0000000101 BEBIDA COLA 2L 3 0;0000000102 LECHE ENTERA 1L 4 0;0000000103 QUESO MANTECOSO 4 1",
-                     Texto(Filas("MelmeTecProducto a", "a.CodIdBasico,a.Descripcion,a.Idfamilia,a.PorKilo", "where a.IdCompany=1 order by a.CodIdBasico")))
+                     Texto(Filas("MelmeTecProducto a", "a.CodIdBasico,a.Descripcion,a.Idfamilia,a.PorKilo", "where a.IdCompany=@p0 order by a.CodIdBasico", 1)))
         Assert.Equal("0 0 Exento 0;1 0 IVA 0.19;2 0 Exento 0;0 2 General 0;3 2 Bebidas 0;4 2 Lácteos 0",
-                     Texto(Filas("PosUpvarios a", "a.IdVarios,a.TipoItem,a.Item,a.Valor", "where a.IdCompany=1 order by a.TipoItem,a.IdVarios")))
-        Assert.Equal(marcas, Texto(Filas("PosUpc_marcas a", "a.idmarca,a.nombre", "where a.IdCompany=1 order by a.idmarca")))
+                     Texto(Filas("PosUpvarios a", "a.IdVarios,a.TipoItem,a.Item,a.Valor", "where a.IdCompany=@p0 order by a.TipoItem,a.IdVarios", 1)))
+        Assert.Equal(marcas, Texto(Filas("PosUpc_marcas a", "a.idmarca,a.nombre", "where a.IdCompany=@p0 order by a.idmarca", 1)))
         Assert.Equal("12345678-9 JUAN PÉREZ;76543210-K COMERCIAL SUR LTDA",
-                     Texto(Filas("PosUpclientes a", "a.RUT,a.Nombre", "where a.IdCompany=1 order by a.RUT")))
+                     Texto(Filas("PosUpclientes a", "a.RUT,a.Nombre", "where a.IdCompany=@p0 order by a.RUT", 1)))
         Assert.Equal("1 0000000101 12;1 0000000102 6;1 0000000103 2.5;2 0000000101 48;2 0000000103 10",
                      Texto(Filas("MelmeTecTxD a inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx", "a.IdAlm,a.CodIdBasico,sum(a.Cant*d.Inventario)",
-                                 "where a.IdCompany=1 group by a.IdAlm,a.CodIdBasico order by a.IdAlm,a.CodIdBasico")))
+                                 "where a.IdCompany=@p0 group by a.IdAlm,a.CodIdBasico order by a.IdAlm,a.CodIdBasico", 1)))
         Cerrar(f)
     End Sub
 

@@ -1,6 +1,4 @@
 ' Label stations: EtqCompras (type 400) and EtqProdExt (type 420), their labels and the bar code encoders.
-Imports System.Drawing.Printing
-Imports System.IO
 
 Public Class LabelTests
 
@@ -43,7 +41,7 @@ Public Class LabelTests
     <Fact>
     Public Sub EtqCompras_TresUnidadesDanUnaFilaYTresEtiquetasEAN13EnLaCola()
         Entrar(tipoestacion:="400")
-        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecProducto set CodBarra='750123456789' where CodIdBasico='0000000002'")
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecProducto set CodBarra=@barra where CodIdBasico=@codigo&@barra=750123456789&@codigo=0000000002")
         Dim idtx = Compra("0000000002", "ARROZ GRADO 1 1KG", "3")
         File.WriteAllText(PrintTests.Impresoras & "MELMETEC_INV.prn", "")
         Dim filas As New List(Of EArticulo)
@@ -64,6 +62,42 @@ Public Class LabelTests
 
         Assert.Equal("0000000004", Assert.Single(filas).Upc)
         Assert.Equal(BarCodes.CodifyCode128("0000000004"), Assert.Single(hoja.Lineas)(2))
+    End Sub
+
+    <Fact>
+    Public Sub EtqProdExt_ProductoBuscadoDaUnaEtiquetaPorPieza()
+        Entrar(tipoestacion:="420")
+        Dim carga As New txC With {.IdCompany = Comercio.Id, .IdEstacion = Comercio.estacion, .Idtipotx = "10", .IdUser = UserActual.Login,
+            .Items = "1", .IdCompanyUser = UserActual.IdCompany, .IdAlmO = "1", .IdAlmD = "1"}
+        ApiRest("submit=tx&correo=" & Correo & "&idcompanyuser=" & UserActual.IdCompany & "&login=" & UserActual.Login & "&cabecera=" & JsonConvert.SerializeObject(carga) &
+            "&detalle=" & JsonConvert.SerializeObject({New ItemCompra With {.CodIdBasico = "0000000002", .Producto = "ARROZ GRADO 1 1KG", .Cant = "5"}}) & "&fpago=")
+        EstacionActual.impinventario = "VISTA PREVIA"
+        Dim filas As New List(Of EArticulo)
+        Dim hoja As Etiquetas = Nothing
+        Using d As New Dialogos()
+            d.Al(Of EtqProdExt)(Sub(f)
+                                    f.NumericUpDown1.Value = 2
+                                    f.Button3.PerformClick()
+                                    filas.AddRange(f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, EArticulo)))
+                                    f.Button1.PerformClick()
+                                    f.Close()
+                                End Sub)
+            d.Al(Of bprod)(Sub(f)
+                               f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(1)
+                               f.Button1.PerformClick()
+                           End Sub)
+            d.Al(Of PrintPreviewDialog)(Sub(p)
+                                            hoja = CType(p.Document, Etiquetas)
+                                            p.Close()
+                                        End Sub)
+            Using pantalla As New EtqProdExt()
+                pantalla.ShowDialog()
+            End Using
+        End Using
+
+        Dim fila = Assert.Single(filas)
+        Assert.Equal({"7800000000028", "ARROZ GRADO 1 1KG", "2"}, {fila.Upc, fila.Descripcion, CStr(fila.Piezas)})
+        Assert.Equal(2, hoja.Lineas.Count)
     End Sub
 
     <Fact>

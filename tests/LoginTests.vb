@@ -56,7 +56,7 @@ Public Class LoginTests
 
         Assert.Equal("CAJA ABIERTA Nro. 2", principal.CjaStatus.Text)
         Assert.False(menu.Button36.Enabled)
-        Assert.Equal("2", Filas("MelmeTecCompanyEstacion", "CajaActual", "where token='" & Comercio.estacion & "'")(0)("CajaActual").ToString)
+        Assert.Equal("2", Filas("MelmeTecCompanyEstacion", "CajaActual", "where token=@p0", Comercio.estacion)(0)("CajaActual").ToString)
         menu.Button39.PerformClick()
         Dim compras = Application.OpenForms.OfType(Of Compras)().Single()
         compras.Close()

@@ -1,9 +1,5 @@
 ' Printing: reprints through PrintTx/ImpTx on both receipt paths, the drawn preview, the print
 ' station ImpComanda and the station settings Estaciones. Printers are scripts/printers.sh's queues.
-Imports System.Configuration
-Imports System.Drawing
-Imports System.Drawing.Printing
-Imports System.IO
 
 Public Class PrintTests
 
@@ -107,9 +103,9 @@ Public Class PrintTests
     Public Sub EstacionDeImpresion_ImprimeComandaYFacturaEnviadas()
         Entrar(tipoestacion:="500")
         Vaciar()
-        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=insert into MelmeTecRESComandas (IdCompany, IdUbi, IdComanda, FectxClient, Estatus, Comanda, IdMesa, NombreCliente) values (1, 1, 7, now(), 100, @comanda, 1, 'ANA')&@comanda=" &
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=insert into MelmeTecRESComandas (IdCompany, IdUbi, IdComanda, FectxClient, Estatus, Comanda, IdMesa, NombreCliente) values (@empresa, 1, 7, now(), 100, @comanda, 1, @cliente)&@empresa=1&@cliente=ANA&@comanda=" &
                 Uri.EscapeDataString("[{""Cantidad"":""2"",""Descripcion"":""PIZZA"",""Nota"":""""}]"))
-        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecCompanyEstacion set impboletafactura=@token where token='ESTACION-100'&@token=" & Comercio.estacion)
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecCompanyEstacion set impboletafactura=@token where token=@caja&@caja=ESTACION-100&@token=" & Comercio.estacion)
         Dim idtx = Venta("1", "ESTACION-100", New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
         Dim estacion = Global.MelmeTec.My.MyProject.Forms.ImpComanda
         estacion.Show()
@@ -121,8 +117,8 @@ Public Class PrintTests
 
         Assert.Contains("%!PS", recibo)
         Assert.Contains("GASEOSA COLA 1.5L", recibo)
-        Assert.Equal("200", Filas("MelmeTecRESComandas", "Estatus", "where IdComanda=7")(0)("Estatus").ToString)
-        Assert.Equal("200", Filas("MelmeTecTxC", "impfactura", "where Idtipotx=1 and Idtx=" & idtx & " and IdEstacion='ESTACION-100'")(0)("impfactura").ToString)
+        Assert.Equal("200", Filas("MelmeTecRESComandas", "Estatus", "where IdComanda=@p0", 7)(0)("Estatus").ToString)
+        Assert.Equal("200", Filas("MelmeTecTxC", "impfactura", "where Idtipotx=@p0 and Idtx=@p1 and IdEstacion=@p2", 1, idtx, "ESTACION-100")(0)("impfactura").ToString)
     End Sub
 
     <Fact>
@@ -143,7 +139,7 @@ Public Class PrintTests
         End Using
         estacion.Close()
         estacion.Dispose()
-        Dim fila = Filas("MelmeTecCompanyEstacion", "impboletafactura,piefactura", "where token='" & Comercio.estacion & "'")(0)
+        Dim fila = Filas("MelmeTecCompanyEstacion", "impboletafactura,piefactura", "where token=@p0", Comercio.estacion)(0)
         Assert.Equal("{""pfactura"": [""VUELVA PRONTO"", ""CHAO""]}", fila("piefactura").ToString)
         Assert.Equal("MELMETEC_INV", EstacionActual.impboletafactura)
 

@@ -1,8 +1,6 @@
 ' Register screens: cash in and out with Cobro, the register's close, the money flow, the stock
 ' ledger, the price change, returns and the cash count (Arqueo), behind the licence with the
 ' register opened from menuDios.
-Imports System.Reflection
-Imports Newtonsoft.Json.Linq
 
 Public Class RegisterTests
     Implements IDisposable
@@ -14,6 +12,8 @@ Public Class RegisterTests
         menu = Global.MelmeTec.My.MyProject.Forms.menuDios
         menu.Show()
         menu.Button36.PerformClick()
+        ' Principal's timer switches the register's buttons once a second.
+        Esperar(1100)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -72,7 +72,7 @@ Public Class RegisterTests
                                                  f.Button1.PerformClick()
                                              End Sub)
         Assert.Equal({"TRANSACCION GUARDADA"}, mensajes)
-        Dim pago = Filas("MelmeTecTxP", "Caja,MontoPagar,Efectivo,Vuelto,Tarjeta,TarjetaD", "where Idtipotx=4")(0)
+        Dim pago = Filas("MelmeTecTxP", "Caja,MontoPagar,Efectivo,Vuelto,Tarjeta,TarjetaD", "where Idtipotx=@p0", 4)(0)
         Assert.Equal({"2", "1000", "600", "0", "400", "VOUCHER 7"}, pago.Values.Select(Function(v) v.ToString).ToArray)
 
         menu.Button12.PerformClick()
@@ -96,7 +96,7 @@ Public Class RegisterTests
             Assert.Equal({"ESTA SEGURO DE CERRAR LA CAJA", "CAJA CERRADA CON EXITO"}, d.Mensajes.Skip(d.Mensajes.Count - 2))
             Assert.True(cierre.IsDisposed)
         End Using
-        Assert.Equal("0", Filas("MelmeTecCompanyEstacion", "CajaActual", "where token='" & Comercio.estacion & "'")(0)("CajaActual").ToString)
+        Assert.Equal("0", Filas("MelmeTecCompanyEstacion", "CajaActual", "where token=@p0", Comercio.estacion)(0)("CajaActual").ToString)
         Assert.Equal("0", Comercio.CajaActual.ToString)
     End Sub
 
@@ -113,7 +113,7 @@ Public Class RegisterTests
             Tecla(ent, Keys.F10)
             Assert.Equal({"ESCRIBA O SELECCIONE UN MOTIVO", "LA FECHA NO PUEDE SER MAYOR A HOY"}, d.Mensajes)
         End Using
-        Assert.Empty(Filas("MelmeTecTxC", "Idtx", "where Idtipotx=5"))
+        Assert.Empty(Filas("MelmeTecTxC", "Idtx", "where Idtipotx=@p0", 5))
     End Sub
 
     <Fact>
@@ -125,7 +125,7 @@ Public Class RegisterTests
                                                  f.Button2.PerformClick()
                                              End Sub)
         Assert.Equal({"EL PAGO NO CUBRE EL MONTO A PAGAR"}, mensajes)
-        Assert.Empty(Filas("MelmeTecTxC", "Idtx", "where Idtipotx=4"))
+        Assert.Empty(Filas("MelmeTecTxC", "Idtx", "where Idtipotx=@p0", 4))
         Assert.False(CierreVtafinal.Ok)
     End Sub
 
@@ -207,10 +207,10 @@ Public Class RegisterTests
             Tecla(dev, Keys.F10)
             cobro.Dispose()
 
-            Dim cab = Filas("MelmeTecTxC", "IdtipotxPadre,IdtxPadre,IdEstacionPadre,Total,IdAlmO", "where Idtipotx=3")(0)
+            Dim cab = Filas("MelmeTecTxC", "IdtipotxPadre,IdtxPadre,IdEstacionPadre,Total,IdAlmO", "where Idtipotx=@p0", 3)(0)
             Assert.Equal({"1", venta, Comercio.estacion, "3000", "1"}, cab.Values.Select(Function(v) v.ToString).ToArray)
-            Assert.Equal("2", Filas("MelmeTecTxD", "sum(Cant) as n", "where Idtipotx=3")(0)("n").ToString)
-            Assert.Equal("3000", Filas("MelmeTecTxP", "MontoPagar", "where Idtipotx=3")(0)("MontoPagar").ToString)
+            Assert.Equal("2", Filas("MelmeTecTxD", "sum(Cant) as n", "where Idtipotx=@p0", 3)(0)("n").ToString)
+            Assert.Equal("3000", Filas("MelmeTecTxP", "MontoPagar", "where Idtipotx=@p0", 3)(0)("MontoPagar").ToString)
             Assert.Equal(2, dev.DataGridView4.RowCount)
 
             ' The sold line again: only the unit not yet returned, at the line's price; then nothing more.

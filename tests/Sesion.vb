@@ -1,7 +1,5 @@
 ' What every test that reaches the backend shares: the stand-in's reference rows, a session loaded
 ' through the login member (behind the licence check), and the answers to the modal dialogs a job opens.
-Imports System.Diagnostics
-Imports System.IO
 
 Friend Module Sesion
     Public Const Correo As String = "demo@melmetec.test"
@@ -36,9 +34,11 @@ Friend Module Sesion
         End Using
     End Sub
 
-    ''' <summary>Rows of the backend for a query of the program's own shape (registroxSC).</summary>
-    Public Function Filas(ByVal tabla As String, ByVal campos As String, ByVal where As String) As Newtonsoft.Json.Linq.JArray
-        Dim respuesta = Newtonsoft.Json.Linq.JObject.Parse(ApiRest("submit=registroxSC&correo=" & Correo & "&tabla=" & tabla & "&campos=" & campos & "&where=" & where))
+    ''' <summary>Rows of the backend for a query of the program's own shape (registroxSC); the values
+    ''' go as the parameters @p0, @p1...</summary>
+    Public Function Filas(ByVal tabla As String, ByVal campos As String, ByVal where As String, ByVal ParamArray valores As Object()) As Newtonsoft.Json.Linq.JArray
+        Dim parametros As String = String.Concat(valores.Select(Function(v, i) "&@p" & i & "=" & Uri.EscapeDataString(CStr(v))))
+        Dim respuesta = Newtonsoft.Json.Linq.JObject.Parse(ApiRest("submit=registroxSC&correo=" & Correo & "&tabla=" & tabla & "&campos=" & campos & "&where=" & where & parametros))
         If respuesta("status").ToString <> "100" Then Return New Newtonsoft.Json.Linq.JArray()
         Return CType(respuesta("data"), Newtonsoft.Json.Linq.JArray)
     End Function

@@ -1,7 +1,5 @@
 ' Stock screens: Ajustes, Compras and Movimientos, opened from menuDios, with the product search
 ' and the dialogs they open (Autorizar, AplicaDescuento, Clientes).
-Imports System.IO
-Imports System.Reflection
 
 Public Class StockTests
     Implements IDisposable
@@ -72,7 +70,7 @@ Public Class StockTests
 
     Private Shared Function Stock(ByVal alm As String) As Double
         Return CDbl(Filas("MelmeTecTxD a inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx", "coalesce(sum(a.Cant*d.Inventario),0) as s",
-                          "where a.CodIdBasico='0000000001' and a.IdAlm=" & alm)(0)("s"))
+                          "where a.CodIdBasico=@p0 and a.IdAlm=@p1", "0000000001", alm)(0)("s"))
     End Function
 
     Private Shared Function Texto(ByVal fila As Newtonsoft.Json.Linq.JToken) As String
@@ -96,7 +94,7 @@ Public Class StockTests
 
         Assert.Equal(0, ajustes.DataGridView1.RowCount)
         Assert.Equal({7.0, 4.0}, {Stock("1"), Stock("2")})
-        Assert.Equal("2", Filas("MelmeTecTxC", "Items", "where Idtipotx=8 and Idtx=1")(0)("Items").ToString)
+        Assert.Equal("2", Filas("MelmeTecTxC", "Items", "where Idtipotx=@p0 and Idtx=@p1", 8, 1)(0)("Items").ToString)
     End Sub
 
     <Fact>
@@ -119,7 +117,7 @@ Public Class StockTests
         Next
 
         Assert.Equal(0, compras.DataGridView1.RowCount)
-        Dim lineas = Filas("MelmeTecTxD", "Idtx,IdAlm,Cant,Costo,Total,LoginAut,IdCompanyUserAut", "where Idtipotx=7 order by Idtx")
+        Dim lineas = Filas("MelmeTecTxD", "Idtx,IdAlm,Cant,Costo,Total,LoginAut,IdCompanyUserAut", "where Idtipotx=@p0 order by Idtx", 7)
         Assert.Equal({"1 1 5 1150 5750 11111111-1 CLIENTE DE PRUEBA", "2 1 2 1150 2300 11111111-1 CLIENTE DE PRUEBA"},
                      lineas.Select(AddressOf Texto).ToArray())
         Assert.Equal(17.0, Stock("1"))
@@ -153,7 +151,7 @@ Public Class StockTests
 
         Assert.Equal(0, movimientos.DataGridView1.RowCount)
         Assert.Equal({6.0, 4.0}, {Stock("1"), Stock("2")})
-        Assert.Equal("2", Filas("MelmeTecTxC", "Items", "where Idtipotx=9 and Idtx=1")(0)("Items").ToString)
+        Assert.Equal("2", Filas("MelmeTecTxC", "Items", "where Idtipotx=@p0 and Idtx=@p1", 9, 1)(0)("Items").ToString)
     End Sub
 
     <Fact>
@@ -231,7 +229,7 @@ Public Class StockTests
         Assert.Equal({150.0, 1000.0}, {CDbl(compras.TextBox4.Text), CDbl(compras.TextBox5.Text)})
         Tecla(compras.TextBox1, Keys.F10)
 
-        Dim cabecera = Filas("MelmeTecTxC", "SubTotal,Dcto,Total,IdUserAutDcto", "where Idtipotx=7")(0)
+        Dim cabecera = Filas("MelmeTecTxC", "SubTotal,Dcto,Total,IdUserAutDcto", "where Idtipotx=@p0", 7)(0)
         Assert.Equal("1150 150 1000 admin", Texto(cabecera))
     End Sub
 End Class

@@ -3,11 +3,6 @@
 ' client's SQL needs (server.md §4.4), rows as JSON strings in the SELECT's column order (§1.5),
 ' the company of a correo, and typed inserts/upserts from the client's JSON with the numbers
 ' normalised from its culture text (§4.5).
-Imports System.Globalization
-Imports System.IO
-Imports MySql.Data.MySqlClient
-Imports Newtonsoft.Json
-Imports Newtonsoft.Json.Linq
 
 Friend Module Db
 

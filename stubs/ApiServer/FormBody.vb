@@ -3,8 +3,6 @@
 ' URL-encode, so decoding is lenient: pairs split on "&", each on its first "=", "+" is a space,
 ' "%XX" is a byte, any other "%" stays; then tabla, campos, where and sql turn "|" into "+" and
 ' "~" into "%".
-Imports System.IO
-Imports System.Text
 
 Friend Class FormBody
 

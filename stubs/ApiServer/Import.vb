@@ -8,7 +8,6 @@
 ' stock movements (the lines of the documents that move stock), so that what follows (the other
 ' tables, the products in pages, the type-10 stock loads) leaves the source's. The rows of id 0
 ' (no family, no tax, no brand) stay: the form sends id_marca 0 and id_familia 0 for none.
-Imports Newtonsoft.Json.Linq
 
 Friend Module Import
 

@@ -2,7 +2,6 @@
 ' This file: the licence answer that the login dialog (ComprobadorLic) asks for with
 ' submit=licencia&correo=...&estacion=... . The stand-in is no licence server: it always refuses,
 ' in the ApiResponseCompany shape, with ok "false" and a mensaje saying why.
-Imports Newtonsoft.Json.Linq
 
 Friend Module Licence
 

@@ -1,13 +1,6 @@
 ' ApiServer: the stand-in for the MelmeTec program's backend, the HTTP API that ApiRest
 ' (src/Module1.vb) posts to. Specification: shared/notes/server.md and issue 3.
 ' This file: start-up, the HttpListener loop, the verb dispatch and the reply envelope.
-Imports System.Configuration
-Imports System.IO
-Imports System.Net
-Imports System.Text
-Imports System.Threading
-Imports Newtonsoft.Json
-Imports Newtonsoft.Json.Linq
 
 ''' <summary>One reply: always HTTP 200 with {status, status_message, data}.</summary>
 Friend Class Reply

@@ -2,8 +2,6 @@
 ' This file: the reading and plain-SQL verbs: registrox, registroxSC (with the combo items of
 ' todos/todos2), sqltransaccion and CAJADIVISA (server.md §2.1-2.4, §2.7). Pairs "@name=value"
 ' of the request are bound as the statement's parameters @name.
-Imports MySql.Data.MySqlClient
-Imports Newtonsoft.Json.Linq
 
 Friend Module Queries
 

@@ -2,8 +2,6 @@
 ' This file: the tx verb (server.md §2.5): one MelmeTecTxC row from cabecera, one MelmeTecTxD
 ' row per element of detalle and one MelmeTecTxP row from fpago when it is not empty, in one
 ' database transaction, under a new Idtx = 1 + the largest for (IdCompany, Idtipotx, IdEstacion).
-Imports MySql.Data.MySqlClient
-Imports Newtonsoft.Json.Linq
 
 Friend Module Transactions
 

@@ -1,7 +1,5 @@
 ' Stand-in for the receipt printer's SDK (BXLAPI): the device is not here, so each call writes
 ' what it is given to the file named by the host program's appSettings key "BXLAPIArchivo".
-Imports System.Configuration
-Imports System.IO
 
 Public Class BXLAPI
     Private Shared salida As StreamWriter
