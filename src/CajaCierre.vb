@@ -238,6 +238,7 @@ Public Class CajaCierre
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim entsal As New EntSalcaja
         entsal.ShowDialog()
+        entsal.Dispose()
         filtrarmov()
     End Sub
 

@@ -83,8 +83,7 @@ Partial Public Class Compras
                 productoAdd.Producto = TextBox9.Text
                 productoAdd.Precio = formatbd(FormatNumber(CDbl(TextBox40.Text), Cd))
                 productoAdd.IdAlm = ComboBox2.SelectedValue
-                ' Only this first-warehouse quantity is multiplied by the TextBox14 sign. A return
-                ' of 2 is stored as -2.
+                ' The quantity is multiplied by the TextBox14 sign. A return of 2 is stored as -2.
                 productoAdd.Cant = formatbd(FormatNumber(TextBox31.Text * TextBox14.Text, 3))
                 ' The total is based on the cost in TextBox37, not the price. For example, 2 × -1
                 ' × 1500 gives -3000.
@@ -134,9 +133,8 @@ Partial Public Class Compras
                 productoAdd.Producto = TextBox9.Text
                 productoAdd.Precio = formatbd(FormatNumber(CDbl(TextBox40.Text), Cd))
                 productoAdd.IdAlm = ComboBox3.SelectedValue
-                ' The quantity is written exactly as it was entered here.
-                productoAdd.Cant = formatbd(FormatNumber(CDbl(TextBox32.Text), 3))
-                productoAdd.Total = formatbd(FormatNumber((TextBox32.Text * TextBox37.Text), Cd))
+                productoAdd.Cant = formatbd(FormatNumber(TextBox32.Text * TextBox14.Text, 3))
+                productoAdd.Total = formatbd(FormatNumber((TextBox32.Text * TextBox14.Text * TextBox37.Text), Cd))
                 productoAdd.Alm = ComboBox3.Text
                 productoAdd.Costo = formatbd(FormatNumber(CDbl(TextBox37.Text), Cd))
                 productoAdd.Login = Login
@@ -146,7 +144,7 @@ Partial Public Class Compras
                 productoAdd.CostoBruto = formatbd(FormatNumber(CDbl(TextBox26.Text), Cd))
                 productoAdd.PrecioBruto = formatbd(FormatNumber(CDbl(TextBox25.Text), Cd))
                 productoAdd.TasImpto = formatbd(FormatNumber(CDbl(TextBox43.Text), 2))
-                productoAdd.MontoImpto = formatbd(FormatNumber((TextBox32.Text * TextBox39.Text), Cd))
+                productoAdd.MontoImpto = formatbd(FormatNumber((TextBox32.Text * TextBox14.Text * TextBox39.Text), Cd))
                 productoAdd.IdImpto = TextBox44.Text
 
 
@@ -179,8 +177,8 @@ Partial Public Class Compras
                 productoAdd.Producto = TextBox9.Text
                 productoAdd.Precio = formatbd(FormatNumber(CDbl(TextBox40.Text), Cd))
                 productoAdd.IdAlm = ComboBox4.SelectedValue
-                productoAdd.Cant = formatbd(FormatNumber(CDbl(TextBox33.Text), 3))
-                productoAdd.Total = formatbd(FormatNumber((TextBox33.Text * TextBox37.Text), Cd))
+                productoAdd.Cant = formatbd(FormatNumber(TextBox33.Text * TextBox14.Text, 3))
+                productoAdd.Total = formatbd(FormatNumber((TextBox33.Text * TextBox14.Text * TextBox37.Text), Cd))
                 productoAdd.Alm = ComboBox4.Text
                 productoAdd.Costo = formatbd(FormatNumber(CDbl(TextBox37.Text), Cd))
                 productoAdd.Login = Login
@@ -190,7 +188,7 @@ Partial Public Class Compras
                 productoAdd.CostoBruto = formatbd(FormatNumber(CDbl(TextBox26.Text), Cd))
                 productoAdd.PrecioBruto = formatbd(FormatNumber(CDbl(TextBox25.Text), Cd))
                 productoAdd.TasImpto = formatbd(FormatNumber(CDbl(TextBox43.Text), 2))
-                productoAdd.MontoImpto = formatbd(FormatNumber((TextBox33.Text * TextBox39.Text), Cd))
+                productoAdd.MontoImpto = formatbd(FormatNumber((TextBox33.Text * TextBox14.Text * TextBox39.Text), Cd))
                 productoAdd.IdImpto = TextBox44.Text
 
 

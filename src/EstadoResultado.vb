@@ -154,6 +154,7 @@ Public Class EstadoResultado
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Dim Iesalcaja As New EntSalcaja
         Iesalcaja.ShowDialog()
+        Iesalcaja.Dispose()
         filtrarmov()
     End Sub
 

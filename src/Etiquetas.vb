@@ -40,6 +40,7 @@ Public Class Etiquetas
             vista.WindowState = FormWindowState.Maximized
             vista.Document = Me
             vista.ShowDialog()
+            vista.Dispose()
         Else
             PrinterSettings.PrinterName = EstacionActual.impinventario
             Print()

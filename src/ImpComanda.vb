@@ -116,9 +116,11 @@ Public Class ImpComanda
                 frm.WindowState = FormWindowState.Maximized
                 frm.Document = HojaImpresion
                 frm.ShowDialog()
+                frm.Dispose()
             Else
                 Label1.Text = "IMPRIMIENDO COMANDA # " & DataGridView2.Rows(0).Cells("IdComanda").Value.ToString
                 Application.DoEvents()
+                HojaImpresion.PrintController = New StandardPrintController
                 For i = 1 To Copies1.Value
                     HojaImpresion.Print()
                 Next
@@ -268,6 +270,7 @@ Public Class ImpComanda
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Dim configf As New Estaciones
         configf.ShowDialog()
+        configf.Dispose()
     End Sub
 
     Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click

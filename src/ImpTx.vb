@@ -98,6 +98,7 @@ Partial Public Class ImpTx
                 previewPrintDialog.WindowState = FormWindowState.Maximized
                 previewPrintDialog.Document = HojaImpresion
                 previewPrintDialog.ShowDialog()
+                previewPrintDialog.Dispose()
             Else
                 HojaImpresion.Print()
             End If
@@ -119,7 +120,7 @@ Partial Public Class ImpTx
     Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
         llenarGridDocu()
         If Companytx <> "" Then
-            Dispose()
+            Close()
         End If
     End Sub
 
@@ -128,7 +129,7 @@ Partial Public Class ImpTx
             Case Keys.F9 ' Buscar
                 llenarGridDocu()
                 If Companytx <> "" Then
-                    Dispose()
+                    Close()
                 End If
             Case Keys.Escape
                 Me.Close()

@@ -44,6 +44,7 @@ Partial Module Module1
         CierreVtafinal.tasax = tasax
         Dim cob As New Cobro
         cob.ShowDialog()
+        cob.Dispose()
         Return CierreVtafinal
     End Function
 
@@ -60,6 +61,7 @@ Partial Module Module1
         PrinterTx = Printer
         Dim frm As New ImpTx
         frm.ShowDialog()
+        frm.Dispose()
         Companytx = ""
         TipoTx = ""
         EstacionTx = ""
@@ -72,6 +74,7 @@ Partial Module Module1
         mpeSADA = "0"
         Dim pe As New Pesada
         pe.ShowDialog()
+        pe.Dispose()
         ' The entered value is divided by 1000 with 3 decimals, so "1250" gives 1.250 and an
         ' untouched "0" gives 0.000.
         Return FormatNumber(mpeSADA / 1000, 3)
@@ -83,6 +86,7 @@ Partial Module Module1
         mDESCRIPCION = Desc
         Dim pe As New Pesada
         pe.ShowDialog()
+        pe.Dispose()
         ' The result is read before the globals are cleared.
         Dim r As String = mMonto
         mMonto = ""
@@ -96,6 +100,7 @@ Partial Module Module1
         mtpedido = New List(Of txD2)
         Dim pe As New Mesontraer
         pe.ShowDialog()
+        pe.Dispose()
         Return mtpedido
     End Function
 
@@ -124,6 +129,7 @@ Partial Module Module1
 
         Dim cob As New Arqueo
         cob.ShowDialog()
+        cob.Dispose()
         Return CierreVtafinal
     End Function
 
@@ -148,17 +154,15 @@ Partial Module Module1
 
     Public Sub SepDecVacios(ByVal e As KeyEventArgs, ByVal numero As TextBox, ByVal Decimales As Integer)
         Dim dsx As String = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
-        ' An empty box becomes a formatted zero, fully selected by Home then Shift+End so the next
-        ' key replaces it. SendKeys goes to the focused window.
+        ' An empty box becomes a formatted zero, fully selected so the next key replaces it.
         If Len(numero.Text.Trim) = 0 Then
             numero.Text = FormatNumber("0", Decimales)
-            SendKeys.Send("{HOME}")
-            SendKeys.Send("+{END}")
+            numero.SelectAll()
         End If
         ' A leading separator gets a "0" in front, and the caret moves to the end.
         If numero.Text.Trim.StartsWith(dsx) Then
             numero.Text = "0" + numero.Text
-            SendKeys.Send("{END}")
+            numero.SelectionStart = numero.Text.Length
         End If
     End Sub
 
@@ -228,6 +232,7 @@ Partial Module Module1
         bcli = True
         Dim fr As New Clientes
         fr.ShowDialog()
+        fr.Dispose()
         bcli = False
         Return clbu
     End Function
@@ -268,6 +273,7 @@ Partial Module Module1
         ua.Aut = CualAutorizacion
         Dim pro As New Autorizar
         pro.ShowDialog()
+        pro.Dispose()
         Return ua
     End Function
     Public Sub CboValorDB(ByRef Cbo As ComboBox, ByVal ValorDB As String)

@@ -163,12 +163,14 @@ Partial Module Module1
         Aerror = ess
         Dim bitacora = New errorapi
         bitacora.ShowDialog()
+        bitacora.Dispose()
     End Sub
     Public Sub AuditoriaLog(Tabla As String, Registro As String)
         Mtabla = Tabla
         Mregistro = Registro
         Dim bitacora = New Auditoria
         bitacora.ShowDialog()
+        bitacora.Dispose()
     End Sub
     Sub Ambiente()
         Try
@@ -502,7 +504,7 @@ Partial Module Module1
         actualSep = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
 
         If actualSep = "." Then
-            numero.Text = Replace(Replace(numero.Text, ".", ""), ",", ".")
+            numero.Text = Replace(numero.Text, ",", "")
         End If
 
         If actualSep = "," Then
@@ -525,6 +527,7 @@ Partial Module Module1
         mDctApp = FormatNumber(0, Cd)
         Dim dcto = New AplicaDescuento
         dcto.ShowDialog()
+        dcto.Dispose()
 
         Return dctotx
     End Function

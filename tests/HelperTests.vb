@@ -28,7 +28,7 @@ Public Class HelperTests
                                 End Sub)
             lineas = Tpedido()
         End Using
-        Assert.Equal({"0000000001 2 7800000000011", "0000000003 0.5 7800000000035"},
+        Assert.Equal({"0000000001 2 7800000000016", "0000000003 0.5 7800000000030"},
                      lineas.Select(Function(l) l.CodIdBasico & " " & l.Cant & " " & l.CodBarra))
         Assert.Equal("QUESO GAUDA", lineas(1).Producto)
     End Sub
@@ -52,13 +52,12 @@ Public Class HelperTests
     <Fact>
     Public Sub DescargarLP_WritesEachProductWithItsStock()
         Entrar()
-        Guardar("10", New ItemCompra With {.CodIdBasico = "0000000001", .Cant = "12"}, New ItemCompra With {.CodIdBasico = "0000000003", .Cant = "2.5"})
         Guardar("1", New ItemCompra With {.CodIdBasico = "0000000001", .Cant = "2"})
         Dim archivo As String = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "lp.melmetec")
         descargarLP()
         Dim lista = File.ReadAllLines(archivo).Select(Function(l) JsonConvert.DeserializeObject(Of ListaPrecio)(l)).ToList()
         File.Delete(archivo)
-        Assert.Equal({"0000000001 10.000 POR UNIDAD", "0000000002 0.000 POR UNIDAD", "0000000003 2.500 POR PESO", "0000000004 0.000 POR UNIDAD"},
+        Assert.Equal({"0000000001 28.000 POR UNIDAD", "0000000002 90.000 POR UNIDAD", "0000000003 15.000 POR PESO", "0000000004 0.000 POR UNIDAD"},
                      lista.Select(Function(p) p.CodIdBasico & " " & p.Exis & " " & p.PorKilo))
         Assert.Equal("ARROZ GRADO 1 1KG", lista(1).Descripcion)
     End Sub
@@ -90,10 +89,35 @@ Public Class HelperTests
         Next
         Return todos
     End Function
+
+    ''' <summary>The second row's product name is drawn: Mono draws no cell text taller than its row.</summary>
+    <Fact>
+    Public Sub ProductoBuscar_DrawsTheTextOfItsRows()
+        Entrar()
+        Dim oscuros As Integer = -1
+        Using d As New Dialogos()
+            d.Al(Of bprod)(Sub(f)
+                               Dim rejilla = f.DataGridView1
+                               Dim celda = rejilla.GetCellDisplayRectangle(2, 1, True)
+                               Using imagen As New Bitmap(rejilla.Width, rejilla.Height)
+                                   rejilla.DrawToBitmap(imagen, New Rectangle(0, 0, rejilla.Width, rejilla.Height))
+                                   oscuros = 0
+                                   For x = celda.Left + 2 To celda.Right - 3
+                                       For y = celda.Top + 2 To celda.Bottom - 3
+                                           If imagen.GetPixel(x, y).GetBrightness < 0.5 Then oscuros += 1
+                                       Next
+                                   Next
+                               End Using
+                               f.Close()
+                           End Sub)
+            ProductoBuscar()
+        End Using
+        Assert.True(oscuros > 20, "celda sin texto: " & oscuros)
+    End Sub
+
     <Fact>
     Public Sub ProductoBuscarOferta_ReturnsTheProductPickedInTheSearch()
         Entrar()
-        Guardar("10", New ItemCompra With {.CodIdBasico = "0000000002", .Producto = "ARROZ GRADO 1 1KG", .Cant = "3"})
         Dim elegido As ProductosBS
         Using d As New Dialogos()
             d.Al(Of bprod)(Sub(f)
@@ -102,6 +126,6 @@ Public Class HelperTests
                            End Sub)
             elegido = ProductoBuscarOferta()
         End Using
-        Assert.Equal("0000000002 0002 ARROZ GRADO 1 1KG 7800000000028", elegido.Id & " " & elegido.CodigoInterno & " " & elegido.Producto & " " & elegido.CodigoBarra)
+        Assert.Equal("0000000002 0002 ARROZ GRADO 1 1KG 7800000000023", elegido.Id & " " & elegido.CodigoInterno & " " & elegido.Producto & " " & elegido.CodigoBarra)
     End Sub
 End Class

@@ -41,16 +41,15 @@ Public Class LabelTests
     <Fact>
     Public Sub EtqCompras_TresUnidadesDanUnaFilaYTresEtiquetasEAN13EnLaCola()
         Entrar(tipoestacion:="400")
-        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecProducto set CodBarra=@barra where CodIdBasico=@codigo&@barra=750123456789&@codigo=0000000002")
         Dim idtx = Compra("0000000002", "ARROZ GRADO 1 1KG", "3")
         File.WriteAllText(PrintTests.Impresoras & "MELMETEC_INV.prn", "")
         Dim filas As New List(Of EArticulo)
         Dim hoja = Etiquetar(idtx, filas, True)
 
         Dim fila = Assert.Single(filas)
-        Assert.Equal({"1", "750123456789", "ARROZ GRADO 1 1KG", "3", "1200", "3600"}, {fila.Numero, fila.Upc, fila.Descripcion, fila.Piezas, fila.Precio, fila.Importe}.Select(Function(v) CStr(v)))
+        Assert.Equal({"1", "7800000000023", "ARROZ GRADO 1 1KG", "3", "1200", "3600"}, {fila.Numero, fila.Upc, fila.Descripcion, fila.Piezas, fila.Precio, fila.Importe}.Select(Function(v) CStr(v)))
         Assert.Equal(3, hoja.Lineas.Count)
-        Assert.All(hoja.Lineas, Sub(l) Assert.Equal({"ARROZ GRADO 1 1KG", "1,200.00", BarCodes.CodifyEAN13("750123456789")}, l.Take(3)))
+        Assert.All(hoja.Lineas, Sub(l) Assert.Equal({"ARROZ GRADO 1 1KG", "1,200.00", BarCodes.CodifyEAN13("780000000002")}, l.Take(3)))
         Assert.Contains("%%Pages: 3", PrintTests.Cola("MELMETEC_INV", "%%Pages:"))
     End Sub
 
@@ -67,10 +66,6 @@ Public Class LabelTests
     <Fact>
     Public Sub EtqProdExt_ProductoBuscadoDaUnaEtiquetaPorPieza()
         Entrar(tipoestacion:="420")
-        Dim carga As New txC With {.IdCompany = Comercio.Id, .IdEstacion = Comercio.estacion, .Idtipotx = "10", .IdUser = UserActual.Login,
-            .Items = "1", .IdCompanyUser = UserActual.IdCompany, .IdAlmO = "1", .IdAlmD = "1"}
-        ApiRest("submit=tx&correo=" & Correo & "&idcompanyuser=" & UserActual.IdCompany & "&login=" & UserActual.Login & "&cabecera=" & JsonConvert.SerializeObject(carga) &
-            "&detalle=" & JsonConvert.SerializeObject({New ItemCompra With {.CodIdBasico = "0000000002", .Producto = "ARROZ GRADO 1 1KG", .Cant = "5"}}) & "&fpago=")
         EstacionActual.impinventario = "VISTA PREVIA"
         Dim filas As New List(Of EArticulo)
         Dim hoja As Etiquetas = Nothing
@@ -96,7 +91,7 @@ Public Class LabelTests
         End Using
 
         Dim fila = Assert.Single(filas)
-        Assert.Equal({"7800000000028", "ARROZ GRADO 1 1KG", "2"}, {fila.Upc, fila.Descripcion, CStr(fila.Piezas)})
+        Assert.Equal({"7800000000023", "ARROZ GRADO 1 1KG", "2"}, {fila.Upc, fila.Descripcion, CStr(fila.Piezas)})
         Assert.Equal(2, hoja.Lineas.Count)
     End Sub
 

@@ -38,6 +38,15 @@ Public Class Module1Tests
     End Sub
 
     <Fact>
+    Public Sub SepDecVacios_SelectsTheZeroOfAnEmptiedBoxSoTheNextKeyReplacesIt()
+        Cultura("en-US")
+        Using caja As New TextBox()
+            SepDecVacios(Nothing, caja, 2)
+            Assert.Equal({"0.00", "0.00"}, {caja.Text, caja.SelectedText})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SepDec_TypesTheLocalSeparatorOnceAndRefusesLetters()
         Cultura("es-ES")
         Using caja As New TextBox()

@@ -29,6 +29,12 @@ Public Class PrintTests
         Return contenido
     End Function
 
+    ''' <summary>A pending kitchen order (Estatus 100) of 2 PIZZA for the print station.</summary>
+    Private Shared Sub Comanda()
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=insert into MelmeTecRESComandas (IdCompany, IdUbi, IdComanda, FectxClient, Estatus, Comanda, IdMesa, NombreCliente) values (@empresa, 1, 7, now(), 100, @comanda, 1, @cliente)&@empresa=1&@cliente=ANA&@comanda=" &
+                Uri.EscapeDataString("[{""Cantidad"":""2"",""Descripcion"":""PIZZA"",""Nota"":""""}]"))
+    End Sub
+
     Private Shared Sub Vaciar()
         For Each impresora In {"MELMETEC_RAW", "MELMETEC_INV"}
             File.WriteAllText(Impresoras & impresora & ".prn", "")
@@ -100,11 +106,28 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub BuscarEImprimir_DevuelveUnProgramaUsable()
+        Entrar()
+        Dim idtx = Venta("1", Comercio.estacion, New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
+        Dim menu = Global.MelmeTec.My.MyProject.Forms.menuDios
+        menu.Show()
+        Using d As New Dialogos()
+            d.Al(Of ImpTx)(Sub(f)
+                               f.CheckBox1.Checked = False
+                               f.Button17.PerformClick()
+                           End Sub)
+            PrintTx(Comercio.Id, "1", Comercio.estacion, idtx, True, "")
+        End Using
+        Dim usable = menu.Enabled
+        menu.Dispose()
+        Assert.True(usable)
+    End Sub
+
+    <Fact>
     Public Sub EstacionDeImpresion_ImprimeComandaYFacturaEnviadas()
         Entrar(tipoestacion:="500")
         Vaciar()
-        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=insert into MelmeTecRESComandas (IdCompany, IdUbi, IdComanda, FectxClient, Estatus, Comanda, IdMesa, NombreCliente) values (@empresa, 1, 7, now(), 100, @comanda, 1, @cliente)&@empresa=1&@cliente=ANA&@comanda=" &
-                Uri.EscapeDataString("[{""Cantidad"":""2"",""Descripcion"":""PIZZA"",""Nota"":""""}]"))
+        Comanda()
         ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecCompanyEstacion set impboletafactura=@token where token=@caja&@caja=ESTACION-100&@token=" & Comercio.estacion)
         Dim idtx = Venta("1", "ESTACION-100", New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
         Dim estacion = Global.MelmeTec.My.MyProject.Forms.ImpComanda
@@ -119,6 +142,30 @@ Public Class PrintTests
         Assert.Contains("GASEOSA COLA 1.5L", recibo)
         Assert.Equal("200", Filas("MelmeTecRESComandas", "Estatus", "where IdComanda=@p0", 7)(0)("Estatus").ToString)
         Assert.Equal("200", Filas("MelmeTecTxC", "impfactura", "where Idtipotx=@p0 and Idtx=@p1 and IdEstacion=@p2", 1, idtx, "ESTACION-100")(0)("impfactura").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub EstacionDeImpresion_ImprimeLaComandaTrasUnaVistaPrevia()
+        Entrar(tipoestacion:="500")
+        Vaciar()
+        Comanda()
+        Dim estacion = Global.MelmeTec.My.MyProject.Forms.ImpComanda
+        estacion.Show()
+        Using d As New Dialogos()
+            Dim vista = False
+            d.Al(Of PrintPreviewDialog)(Sub(p)
+                                            vista = True
+                                            p.Close()
+                                        End Sub)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(estacion, {New KeyEventArgs(Keys.F9)})
+            Assert.True(vista)
+        End Using
+        estacion.CheckBox1.Checked = False
+        Dim impreso = Cola("MELMETEC_RAW", "%!PS")
+        estacion.Close()
+
+        Assert.Contains("%!PS", impreso)
+        Assert.Equal("200", Filas("MelmeTecRESComandas", "Estatus", "where IdComanda=@p0", 7)(0)("Estatus").ToString)
     End Sub
 
     <Fact>

@@ -43,14 +43,9 @@ Public Class RegisterTests
         ent.ComboBox2.SelectedValue = tipo
         ent.ComboBox1.Text = motivo
         ent.TextBox3.Text = FormatNumber(monto, Cd)
-        Dim cobro As Cobro = Nothing
         Using d As New Dialogos()
-            d.Al(Of Cobro)(Sub(f)
-                               cobro = f
-                               pagar(f)
-                           End Sub)
+            d.Al(Of Cobro)(pagar)
             ent.Button15.PerformClick()
-            cobro.Dispose()
             Return d.Mensajes
         End Using
     End Function
@@ -85,6 +80,20 @@ Public Class RegisterTests
         Dim divisas = CType(cierre.DataGridView3.DataSource, List(Of CJADIV))
         Assert.Equal("600", divisas.Single(Function(x) x.Tipo = "EFECTIVO").Monto)
         Assert.Equal("400", divisas.Single(Function(x) x.Tipo = "TARJETA").Monto)
+    End Sub
+
+    <Fact>
+    Public Sub Cobro_PagadoSeDesechaYElProgramaSigue()
+        Dim cobro As Cobro = Nothing
+        Movimiento("4", 1000, Sub(f)
+                                  cobro = f
+                                  f.Button1.PerformClick()
+                              End Sub)
+        Assert.True(cobro.IsDisposed)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        menu.Button12.PerformClick()
+        Assert.Equal(1, Abierta(Of CajaCierre)().DataGridView1.RowCount)
     End Sub
 
     <Fact>
@@ -153,7 +162,7 @@ Public Class RegisterTests
         Dim kardex = Abierta(Of InvMov)()
         Dim filas = CType(kardex.DataGridView1.DataSource, List(Of txMovInvB))
         Assert.Equal("0000000001", filas.Single().CodIdBasico)
-        Assert.Equal({"5.000", "5.000", "5"}, {filas(0).CTomas, filas(0).Movimientos, filas(0).IFin})
+        Assert.Equal({"5.000", "5.000", "35"}, {filas(0).CTomas, filas(0).Movimientos, filas(0).IFin})
 
         Using d As New Dialogos()
             kardex.ComboBox1.SelectedValue = "1"
@@ -199,13 +208,8 @@ Public Class RegisterTests
                 Caracter(dev.TextBox20, ChrW(13))
             Next
             Assert.Equal(FormatNumber(3000, Cd), dev.TextBox24.Text)
-            Dim cobro As Cobro = Nothing
-            d.Al(Of Cobro)(Sub(f)
-                               cobro = f
-                               f.Button1.PerformClick()
-                           End Sub)
+            d.Al(Of Cobro)(Sub(f) f.Button1.PerformClick())
             Tecla(dev, Keys.F10)
-            cobro.Dispose()
 
             Dim cab = Filas("MelmeTecTxC", "IdtipotxPadre,IdtxPadre,IdEstacionPadre,Total,IdAlmO", "where Idtipotx=@p0", 3)(0)
             Assert.Equal({"1", venta, Comercio.estacion, "3000", "1"}, cab.Values.Select(Function(v) v.ToString).ToArray)
@@ -244,15 +248,12 @@ Public Class RegisterTests
     <Fact>
     Public Sub Arqueo_DevuelveLaSumaDeLoContado()
         Using d As New Dialogos()
-            Dim dialogo As Arqueo = Nothing
             d.Al(Of Arqueo)(Sub(f)
-                                dialogo = f
                                 f.TextBox1.Text = FormatNumber(250, Cd)
                                 f.TextBox4.Text = FormatNumber(50.5, Cd)
                                 f.Button1.PerformClick()
                             End Sub)
             Dim arqueo = ArqueoYA()
-            dialogo.Dispose()
             Assert.True(arqueo.Ok)
             Assert.Equal({FormatNumber(300.5, Cd), FormatNumber(300.5, Cd), FormatNumber(250, Cd), FormatNumber(50.5, Cd)}, {arqueo.MontoPagar, arqueo.Contado, arqueo.Efectivo, arqueo.Tipo01})
         End Using

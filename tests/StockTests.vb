@@ -6,13 +6,11 @@ Public Class StockTests
 
     Private menu As menuDios
 
-    ''' <summary>A session of the user with the register open (the menu enables the screens then) and
-    ''' 10 units of product 1 in SALA, the sale warehouse the product search lists.</summary>
+    ''' <summary>A session of the user with the register open (the menu enables the screens then); the
+    ''' reference rows' opening stock has 10 units of product 1 in SALA and 20 in BODEGA.</summary>
     Private Sub Abrir(Optional ByVal login As String = "admin")
         Entrar(login, login)
         BorrarPendientes()
-        ApiRest("submit=tx&correo=" & Correo & "&idcompanyuser=1&login=admin&cabecera={""IdEstacion"":""CARGA"",""Idtipotx"":""10""}" &
-                "&detalle=[{""CodIdBasico"":""0000000001"",""IdAlm"":""1"",""Cant"":""10""}]&fpago=")
         menu = Global.MelmeTec.My.MyProject.Forms.menuDios
         ' Principal's timer enables the menu's screen buttons once the register is open.
         Global.MelmeTec.My.MyProject.Forms.Principal.Visible = False
@@ -87,7 +85,7 @@ Public Class StockTests
         Assert.Equal(10.0, CDbl(ajustes.TextBox23.Text))
         Escribir(ajustes.TextBox31, "7", ajustes.TextBox32)
         Escribir(ajustes.TextBox32, "4", ajustes.TextBox31)
-        Assert.Equal({-3.0, 4.0, 11.0, 1.0}, {CDbl(ajustes.TextBox26.Text), CDbl(ajustes.TextBox25.Text), CDbl(ajustes.TextBox17.Text), CDbl(ajustes.TextBox18.Text)})
+        Assert.Equal({-3.0, -16.0, 11.0, -19.0}, {CDbl(ajustes.TextBox26.Text), CDbl(ajustes.TextBox25.Text), CDbl(ajustes.TextBox17.Text), CDbl(ajustes.TextBox18.Text)})
         ajustes.Button4.PerformClick()
         Esperar(300)
         ajustes.Button15.PerformClick()
@@ -124,6 +122,33 @@ Public Class StockTests
     End Sub
 
     <Fact>
+    Public Sub Ajustes_ShowsTheNetPriceAndMarginAsTheCatalogueHoldsThem()
+        Abrir()
+        Dim ajustes = Pantalla(Of Ajustes)(menu.Button44)
+        Elegir(ajustes.Button2, "GASEOSA")
+        Assert.Equal({1304.35, 30.43}, {CDbl(ajustes.TextBox34.Text), CDbl(ajustes.TextBox42.Text)})
+    End Sub
+
+    <Fact>
+    Public Sub Compras_AReturnSplitOverTwoWarehousesLowersBoth()
+        Abrir()
+        Dim compras = Pantalla(Of Compras)(menu.Button39)
+        Elegir(compras.Button2, "GASEOSA")
+        Escribir(compras.TextBox21, "5", compras.TextBox22)
+        compras.Button3.PerformClick()
+        Elegir(compras.Button2, "GASEOSA")
+        Tecla(compras.TextBox1, Keys.F8)
+        Escribir(compras.TextBox21, "3", compras.TextBox31)
+        Escribir(compras.TextBox31, "2", compras.TextBox22)
+        compras.Button3.PerformClick()
+        Tecla(compras.TextBox1, Keys.F10)
+
+        Dim lineas = Filas("MelmeTecTxD", "IdAlm,Cant,Total", "where Idtipotx=@p0 order by Cant desc", 7)
+        Assert.Equal({"1 5 5750", "2 -1 -1150", "1 -2 -2300"}, lineas.Select(AddressOf Texto).ToArray())
+        Assert.Equal({13.0, 19.0}, {Stock("1"), Stock("2")})
+    End Sub
+
+    <Fact>
     Public Sub Compras_CostsAndPricesFollowTaxDiscountAndMargin()
         Abrir()
         Dim compras = Pantalla(Of Compras)(menu.Button39)
@@ -150,7 +175,7 @@ Public Class StockTests
         Tecla(movimientos.TextBox1, Keys.F10)
 
         Assert.Equal(0, movimientos.DataGridView1.RowCount)
-        Assert.Equal({6.0, 4.0}, {Stock("1"), Stock("2")})
+        Assert.Equal({6.0, 24.0}, {Stock("1"), Stock("2")})
         Assert.Equal("2", Filas("MelmeTecTxC", "Items", "where Idtipotx=@p0 and Idtx=@p1", 9, 1)(0)("Items").ToString)
     End Sub
 

@@ -469,10 +469,23 @@ INSERT INTO PosUpclientes (IdCompany, RUT, Nombre, Fono, Direccion, Comuna, Giro
 INSERT INTO MelmeTecProducto (IdCompany, CodIdBasico, CodIdAmpliado, CodBarra, Descripcion, Medida, Impuesto,
     Costo, CostoNeto, Margen, PrecioVenta, PrecioNeto, PrecioVenta2, CantP1, UnidadP1, Estado, EsCompuesto,
     Idfamilia, Marca, PorKilo) VALUES
-    (1, '0000000001', '0001', '7800000000011', 'GASEOSA COLA 1.5L', 'UNIDAD', 1, 1000, 1150, 30.43, 1500, 1304.35, 8400, 6, 'PACK', 1, 0, 1, 1, 0),
-    (1, '0000000002', '0002', '7800000000028', 'ARROZ GRADO 1 1KG', 'UNIDAD', 1, 800, 920, 30.43, 1200, 1043.48, 0, 1, 'UNIDAD', 1, 0, 2, 0, 0),
-    (1, '0000000003', '0003', '7800000000035', 'QUESO GAUDA', 'KILO', 0, 6000, 6000, 50, 9000, 9000, 0, 1, 'KILO', 1, 0, 0, 0, 1),
+    (1, '0000000001', '0001', '7800000000016', 'GASEOSA COLA 1.5L', 'UNIDAD', 1, 1000, 1150, 30.43, 1500, 1304.35, 8400, 6, 'PACK', 1, 0, 1, 1, 0),
+    (1, '0000000002', '0002', '7800000000023', 'ARROZ GRADO 1 1KG', 'UNIDAD', 1, 800, 920, 30.43, 1200, 1043.48, 0, 1, 'UNIDAD', 1, 0, 2, 0, 0),
+    (1, '0000000003', '0003', '7800000000030', 'QUESO GAUDA', 'KILO', 0, 6000, 6000, 50, 9000, 9000, 0, 1, 'KILO', 1, 0, 0, 0, 1),
     (1, '0000000004', '0004', '', 'SERVICIO DE ENTREGA', 'UNIDAD', 0, 0, 0, 0, 2000, 2000, 0, 1, 'UNIDAD', 1, 9, 0, 0, 0);
+
+-- The opening stock: one stock load (type 10, as ImportComercioPro writes it) with each product in
+-- SALA and BODEGA, so the product search, which lists what has moved in the sale warehouse, finds them.
+INSERT INTO MelmeTecTxC (IdCompany, Idtipotx, Idtx, Fectxserver, Fectxclient, IdUser, Items, IdEstacion, IdAlmO, IdAlmD) VALUES
+    (1, 10, 1, '2024-01-01 00:00:00', '2024-01-01 00:00:00', 'admin', 6, 'CAJA1', 1, 1);
+
+INSERT INTO MelmeTecTxD (IdCompany, Idtipotx, Idtx, IdEstacion, Fectxclient, IdAlm, CodIdBasico, Descripcion, Precio, Cant, Total, Costo, Margen, LoginAut, IdCompanyUserAut) VALUES
+    (1, 10, 1, 'CAJA1', '2024-01-01 00:00:00', 1, '0000000001', 'GASEOSA COLA 1.5L', 1500, 10, 15000, 1150, 30.43, 'admin', '1'),
+    (1, 10, 1, 'CAJA1', '2024-01-01 00:00:00', 2, '0000000001', 'GASEOSA COLA 1.5L', 1500, 20, 30000, 1150, 30.43, 'admin', '1'),
+    (1, 10, 1, 'CAJA1', '2024-01-01 00:00:00', 1, '0000000002', 'ARROZ GRADO 1 1KG', 1200, 30, 36000, 920, 30.43, 'admin', '1'),
+    (1, 10, 1, 'CAJA1', '2024-01-01 00:00:00', 2, '0000000002', 'ARROZ GRADO 1 1KG', 1200, 60, 72000, 920, 30.43, 'admin', '1'),
+    (1, 10, 1, 'CAJA1', '2024-01-01 00:00:00', 1, '0000000003', 'QUESO GAUDA', 9000, 5, 45000, 6000, 50, 'admin', '1'),
+    (1, 10, 1, 'CAJA1', '2024-01-01 00:00:00', 2, '0000000003', 'QUESO GAUDA', 9000, 10, 90000, 6000, 50, 'admin', '1');
 
 -- The published version that versionactual answers: this row when there is one (scripts/backend.sh
 -- version X), else the stand-in's appSetting Version.
