@@ -22,13 +22,13 @@ Public Class CambioPrecio
                 Else
                     LaFamilia = "/" & formatbd(1 + TextBox9.Text / 100)
                 End If
-                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Codidbasico,descripcion As Producto,CostoNeto as Costo,Margen,PrecioVenta,round(if(CostoNeto=0,0,(Precioventa" & LaFamilia & "-CostoNeto)*100/CostoNeto),2) as MC,round(Precioventa" & LaFamilia & "," & Cd.ToString & ") as PVC&where=" & complementar & "and concat(Codidbasico,codidampliado,descripcion,codbarra) like '~" & TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~") & "~'")
+                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Codidbasico,descripcion As Producto,CostoNeto as Costo,Margen,PrecioVenta,round(if(CostoNeto=0,0,(Precioventa" & LaFamilia & "-CostoNeto)*100/CostoNeto),2) as MC,round(Precioventa" & LaFamilia & "," & Cd.ToString & ") as PVC&where=" & complementar & "and concat(Codidbasico,codidampliado,descripcion,codbarra) like '~" & Uri.EscapeDataString(TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~")) & "~'")
 
             Else
                 ElPrecio = "round(CostoNeto|CostoNeto*" & formatbd(TextBox9.Text / 100) & "," & Cd.ToString & ")"
-                LaFamilia = "round((round(CostoNeto|CostoNeto*" & formatbd(TextBox9.Text / 100) & "," & Cd.ToString & ")-CostoNeto)*100/CostoNeto,2)"
+                LaFamilia = "round(if(CostoNeto=0,0,(round(CostoNeto|CostoNeto*" & formatbd(TextBox9.Text / 100) & "," & Cd.ToString & ")-CostoNeto)*100/CostoNeto),2)"
 
-                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Codidbasico,descripcion As Producto,costo,Margen,PrecioVenta," & LaFamilia & " as MC," & ElPrecio & " as PVC&where=" & complementar & "and concat(Codidbasico,codidampliado,descripcion,codbarra) like '~" & TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~") & "~'")
+                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Codidbasico,descripcion As Producto,costo,Margen,PrecioVenta," & LaFamilia & " as MC," & ElPrecio & " as PVC&where=" & complementar & "and concat(Codidbasico,codidampliado,descripcion,codbarra) like '~" & Uri.EscapeDataString(TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~")) & "~'")
             End If
 
             Dim Respu As ApiResponseProductosPrecios = JsonConvert.DeserializeObject(Of ApiResponseProductosPrecios)(TextBox2.Text)
@@ -139,11 +139,11 @@ Public Class CambioPrecio
                     LaFamilia = "/" & formatbd(1 + TextBox9.Text / 100)
                 End If
 
-                TextBox2.Text = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecProducto a inner join PosUpvarios b on a.Idcompany=b.idcompany and b.tipoitem=0 and a.Impuesto=b.idvarios set  a.Margen=round((a.Precioventa" & LaFamilia & "-a.CostoNeto)*100/a.CostoNeto,2),a.PrecioVenta=round(a.Precioventa" & LaFamilia & "," & Cd.ToString & "),a.precioneto=round((a.Precioventa)/(1|b.valor)," & Cd.ToString & "),a.costo=round((a.costoneto)/(1|b.valor)," & Cd.ToString & ") where a.IdCompany=" & Comercio.Id.ToString & " " & complemento & " and concat(a.Codidbasico,a.codidampliado,a.descripcion,a.codbarra) like '~" & TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~") & "~'")
+                TextBox2.Text = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecProducto a inner join PosUpvarios b on a.Idcompany=b.idcompany and b.tipoitem=0 and a.Impuesto=b.idvarios set  a.Margen=round(if(a.CostoNeto=0,0,(a.Precioventa" & LaFamilia & "-a.CostoNeto)*100/a.CostoNeto),2),a.PrecioVenta=round(a.Precioventa" & LaFamilia & "," & Cd.ToString & "),a.precioneto=round((a.Precioventa)/(1|b.valor)," & Cd.ToString & "),a.costo=round((a.costoneto)/(1|b.valor)," & Cd.ToString & ") where a.IdCompany=" & Comercio.Id.ToString & " " & complemento & " and concat(a.Codidbasico,a.codidampliado,a.descripcion,a.codbarra) like '~" & Uri.EscapeDataString(TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~")) & "~'")
             Else
                 ElPrecio = "round(a.CostoNeto|(a.CostoNeto*" & formatbd(TextBox9.Text / 100) & ")," & Cd.ToString & ")"
 
-                TextBox2.Text = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecProducto a inner join PosUpvarios b on a.Idcompany=b.idcompany and b.tipoitem=0 and a.Impuesto=b.idvarios set a.PrecioVenta=" & ElPrecio & ",a.Margen=round(((a.PrecioVenta)-a.CostoNeto)/a.CostoNeto*100,2),a.precioneto=round((a.PrecioVenta)/(1|b.valor)," & Cd.ToString & "),a.costo=round((a.costoneto)/(1|b.valor)," & Cd.ToString & ") where a.IdCompany=" & Comercio.Id.ToString & " " & complemento & " and concat(a.Codidbasico,a.codidampliado,a.descripcion,a.codbarra) like '~" & TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~") & "~'")
+                TextBox2.Text = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecProducto a inner join PosUpvarios b on a.Idcompany=b.idcompany and b.tipoitem=0 and a.Impuesto=b.idvarios set a.PrecioVenta=" & ElPrecio & ",a.Margen=round(if(a.CostoNeto=0,0,((a.PrecioVenta)-a.CostoNeto)/a.CostoNeto*100),2),a.precioneto=round((a.PrecioVenta)/(1|b.valor)," & Cd.ToString & "),a.costo=round((a.costoneto)/(1|b.valor)," & Cd.ToString & ") where a.IdCompany=" & Comercio.Id.ToString & " " & complemento & " and concat(a.Codidbasico,a.codidampliado,a.descripcion,a.codbarra) like '~" & Uri.EscapeDataString(TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~")) & "~'")
             End If
 
             Dim Respu As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)

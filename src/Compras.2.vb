@@ -117,7 +117,7 @@ Partial Public Class Compras
         Me.TextBox38.Text = FormatNumber(CDbl(Me.TextBox26.Text) * ((CDbl(Me.TextBox43.Text) / 100) + 1), Cd)
         Me.TextBox39.Text = FormatNumber(CDbl(Me.TextBox38.Text) - CDbl(Me.TextBox26.Text), Cd)
 
-        Me.TextBox24.Text = FormatNumber(((CDbl(Me.TextBox40.Text) / CDbl(Me.TextBox37.Text)) - 1) * 100, 2)
+        Me.TextBox24.Text = FormatNumber(((CDbl(Me.TextBox40.Text) / CDbl(Me.TextBox38.Text)) - 1) * 100, 2)
     End Sub
 
     Private Sub TextBox37_KeyUp(sender As Object, e As KeyEventArgs) Handles TextBox37.KeyUp
@@ -137,7 +137,7 @@ Partial Public Class Compras
         Me.TextBox38.Text = FormatNumber(CDbl(Me.TextBox26.Text) * ((CDbl(Me.TextBox43.Text) / 100) + 1), Cd)
         Me.TextBox39.Text = FormatNumber(CDbl(Me.TextBox38.Text) - CDbl(Me.TextBox26.Text), Cd)
 
-        Me.TextBox24.Text = FormatNumber(((CDbl(Me.TextBox40.Text) / CDbl(Me.TextBox37.Text)) - 1) * 100, 2)
+        Me.TextBox24.Text = FormatNumber(((CDbl(Me.TextBox40.Text) / CDbl(Me.TextBox38.Text)) - 1) * 100, 2)
     End Sub
 
     Private Sub TextBox23_KeyUp(sender As Object, e As KeyEventArgs) Handles TextBox23.KeyUp
@@ -196,7 +196,7 @@ Partial Public Class Compras
     End Sub
 
     Private Sub TextBox21_KeyUp(sender As Object, e As KeyEventArgs) Handles TextBox21.KeyUp
-        SepDecVacios(e, TextBox40, Cd)
+        SepDecVacios(e, TextBox21, 3)
     End Sub
 
     Private Sub TextBox21_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox21.KeyPress
@@ -247,7 +247,7 @@ Partial Public Class Compras
     End Sub
 
     Private Sub TextBox32_KeyUp(sender As Object, e As KeyEventArgs) Handles TextBox32.KeyUp
-        SepDecVacios(e, TextBox31, 3)
+        SepDecVacios(e, TextBox32, 3)
     End Sub
 
     Private Sub TextBox32_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox32.KeyPress

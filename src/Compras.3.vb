@@ -44,7 +44,7 @@ Partial Public Class Compras
     ''' clears the inputs and reloads the grid.
     ''' </summary>
     Private Sub Button3_Click_2(sender As Object, e As EventArgs) Handles Button3.Click
-        Dim Disponible As Integer
+        Dim Disponible As Double
 
         Dim Login As String = TextBox18.Text
         Dim companyAut As String = TextBox17.Text

@@ -164,7 +164,7 @@ Partial Public Class Compras
             TextBox16.Text = UserActual.IdCompany
             If DataGridView1.RowCount > 0 Then
 
-                Dim T1, T2 As Single
+                Dim T1, T2 As Double
                 Dim CeldaActual As Integer
                 Dim FilaActual As Integer
                 FilaActual = 0

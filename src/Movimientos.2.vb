@@ -85,37 +85,38 @@ Partial Public Class Movimientos
             Button2.Focus()
             LlenarCombos(ComboBox2, TextBox2, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,Nombre&where=where idcompany=" & Comercio.Id.ToString(), "")
             CboValorDB(ComboBox2, Comercio.AlmacenVentaEstacion)
-            LlenarCombos(ComboBox12, TextBox2, "todos=ENTRADA EN " & ComboBox2.Text & "&todos2=SALIDA DESDE " + ComboBox2.Text & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox2.SelectedValue = Nothing, "0", ComboBox2.SelectedValue.ToString), "")
+            LlenarCombos(ComboBox12, TextBox2, "todos=ENTRADA EN " & Uri.EscapeDataString(ComboBox2.Text) & "&todos2=SALIDA DESDE " + Uri.EscapeDataString(ComboBox2.Text) & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox2.SelectedValue = Nothing, "0", ComboBox2.SelectedValue.ToString), "")
             CboValorDb(ComboBox12, 0)
             '___________________________________________________Traslado A              
 
             LlenarCombos(ComboBox3, TextBox2, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox2.SelectedValue = Nothing, "0", ComboBox2.SelectedValue.ToString), "")
             CboValorDB(ComboBox3, Comercio.AlmacenVentaEstacion)
-            LlenarCombos(ComboBox10, TextBox2, "todos=ENTRADA EN " & ComboBox2.Text & "&todos2=SALIDA DESDE " + ComboBox2.Text & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox3.SelectedValue = Nothing, "0", ComboBox3.SelectedValue.ToString), "")
+            LlenarCombos(ComboBox10, TextBox2, "todos=ENTRADA EN " & Uri.EscapeDataString(ComboBox3.Text) & "&todos2=SALIDA DESDE " + Uri.EscapeDataString(ComboBox3.Text) & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox3.SelectedValue = Nothing, "0", ComboBox3.SelectedValue.ToString), "")
             CboValorDb(ComboBox10, 0)
             '___________________________________________________________________
 
             LlenarCombos(ComboBox4, TextBox2, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox2.SelectedValue = Nothing, "0", ComboBox2.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox3.SelectedValue = Nothing, "0", ComboBox3.SelectedValue.ToString) & "", "")
             CboValorDB(ComboBox4, Comercio.AlmacenVentaEstacion)
-            LlenarCombos(ComboBox11, TextBox2, "todos=ENTRADA EN " & ComboBox2.Text & "&todos2=SALIDA DESDE " + ComboBox2.Text & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox4.SelectedValue = Nothing, "0", ComboBox4.SelectedValue.ToString), "")
+            LlenarCombos(ComboBox11, TextBox2, "todos=ENTRADA EN " & Uri.EscapeDataString(ComboBox4.Text) & "&todos2=SALIDA DESDE " + Uri.EscapeDataString(ComboBox4.Text) & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox4.SelectedValue = Nothing, "0", ComboBox4.SelectedValue.ToString), "")
             CboValorDB(ComboBox11, 0)
             '________________________________________________________
 
             LlenarCombos(ComboBox1, TextBox2, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox2.SelectedValue Is Nothing, "0", ComboBox2.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox3.SelectedValue Is Nothing, "0", ComboBox3.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox4.SelectedValue Is Nothing, "0", ComboBox4.SelectedValue.ToString) & "", "")
             CboValorDB(ComboBox1, Comercio.AlmacenVentaEstacion)
-            LlenarCombos(ComboBox9, TextBox2, "todos=ENTRADA EN " & ComboBox2.Text & "&todos2=SALIDA DESDE " + ComboBox2.Text & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox1.SelectedValue = Nothing, "0", ComboBox1.SelectedValue.ToString), "")
+            LlenarCombos(ComboBox9, TextBox2, "todos=ENTRADA EN " & Uri.EscapeDataString(ComboBox1.Text) & "&todos2=SALIDA DESDE " + Uri.EscapeDataString(ComboBox1.Text) & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox1.SelectedValue = Nothing, "0", ComboBox1.SelectedValue.ToString), "")
             CboValorDb(ComboBox9, 0)
             '______________________________________________________________________________________
 
             LlenarCombos(ComboBox5, TextBox2, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox2.SelectedValue Is Nothing, "0", ComboBox2.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox3.SelectedValue Is Nothing, "0", ComboBox3.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox4.SelectedValue Is Nothing, "0", ComboBox4.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox1.SelectedValue Is Nothing, "0", ComboBox1.SelectedValue.ToString) & "", "")
             CboValorDB(ComboBox5, Comercio.AlmacenVentaEstacion)
-            LlenarCombos(ComboBox8, TextBox2, "todos=ENTRADA EN " & ComboBox2.Text & "&todos2=SALIDA DESDE " + ComboBox2.Text & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox5.SelectedValue = Nothing, "0", ComboBox5.SelectedValue.ToString), "")
+            LlenarCombos(ComboBox8, TextBox2, "todos=ENTRADA EN " & Uri.EscapeDataString(ComboBox5.Text) & "&todos2=SALIDA DESDE " + Uri.EscapeDataString(ComboBox5.Text) & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox5.SelectedValue = Nothing, "0", ComboBox5.SelectedValue.ToString), "")
             CboValorDB(ComboBox8, 0)
             LlenarCombos(ComboBox6, TextBox2, "submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox2.SelectedValue Is Nothing, "0", ComboBox2.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox3.SelectedValue Is Nothing, "0", ComboBox3.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox4.SelectedValue Is Nothing, "0", ComboBox4.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox1.SelectedValue Is Nothing, "0", ComboBox1.SelectedValue.ToString) & " and IdAlm<>" & If(ComboBox5.SelectedValue Is Nothing, "0", ComboBox5.SelectedValue.ToString) & "", "")
             CboValorDB(ComboBox6, Comercio.AlmacenVentaEstacion)
-            LlenarCombos(ComboBox7, TextBox2, "todos=ENTRADA EN " & ComboBox2.Text & "&todos2=SALIDA DESDE " + ComboBox2.Text & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox6.SelectedValue = Nothing, "0", ComboBox6.SelectedValue.ToString), "")
+            LlenarCombos(ComboBox7, TextBox2, "todos=ENTRADA EN " & Uri.EscapeDataString(ComboBox6.Text) & "&todos2=SALIDA DESDE " + Uri.EscapeDataString(ComboBox6.Text) & "&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id,concat('MOVER A -> ',Nombre) as Nombre&where=where idcompany=" & Comercio.Id.ToString() & " and IdAlm<>" & If(ComboBox6.SelectedValue = Nothing, "0", ComboBox6.SelectedValue.ToString), "")
             CboValorDb(ComboBox7, 0)
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

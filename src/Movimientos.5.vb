@@ -10,7 +10,7 @@ Partial Public Class Movimientos
         ' These are read once and stamped on every line written by this click.
         Dim UserNow As String = UserActual.Login
         Dim IdCompany As String = UserActual.IdCompany
-        Dim A As Integer
+        Dim A As Double
         ' This starts True so that the lines are still written when the invoice check below is
         ' skipped.
         Dim FacturaNoExiste As Boolean = True
@@ -22,8 +22,6 @@ Partial Public Class Movimientos
             ' compared with Val's Double result.
             For Each fila As DataGridViewRow In DataGridView1.Rows
                 If Val(fila.Cells(0).Value) = TextBox1.Text Then
-                    ' A is Integer, so the sum is rounded after each row. A row holding 0.4 leaves
-                    ' A at 0, and two such rows still leave it at 0, so the product is rejected.
                     A += fila.Cells(5).Value
                 End If
             Next
@@ -118,7 +116,7 @@ Partial Public Class Movimientos
 
                 '-----------------------------INVENTARIO DE OBSEQUIO-------------------------------------
                 If ComboBox12.SelectedValue = -1 Then ' porque el combo del almacen cuando va en negativo trae un texto vacio
-                    ' Gift line: the quantity, Total, Precio, CostoBruto, PrecioBruto and
+                    ' Gift line: the quantity, Total, Precio, Costo, CostoBruto, PrecioBruto and
                     ' MontoImpto are negated, while Margen and TasImpto keep their sign. With
                     ' TextBox31 = 3 and TextBox14 = 1, Cant is -3.
                     ItemCompra.CodIdBasico = TextBox1.Text
@@ -130,7 +128,7 @@ Partial Public Class Movimientos
                     ItemCompra.Cant = formatbd(FormatRegion((TextBox31.Text * TextBox14.Text * -1), Cd))
                     ItemCompra.Total = formatbd(FormatRegion((TextBox31.Text * TextBox14.Text * TextBox30.Text * -1), Cd))
                     ItemCompra.Alm = ComboBox2.Text
-                    ItemCompra.Costo = formatbd(FormatRegion(TextBox30.Text, Cd) * CDbl(TextBox14.Text) * -1)
+                    ItemCompra.Costo = formatbd(FormatRegion(TextBox30.Text, Cd) * -1)
                     ItemCompra.Login = UserNow
                     ItemCompra.IdcompanyAut = IdCompany
                     ItemCompra.Margen = formatbd(FormatRegion(CDbl(TextBox42.Text), 2))

@@ -162,8 +162,8 @@ Partial Public Class Movimientos
             TextBox15.Text = UserActual.Login
             TextBox16.Text = UserActual.IdCompany
             If DataGridView1.RowCount > 0 Then
-                Dim xtot As Single = 0
-                Dim itot As Single = 0
+                Dim xtot As Double = 0
+                Dim itot As Double = 0
 
                 Dim cont As Integer = 0
                 Dim icolactual As Integer

@@ -160,6 +160,11 @@ Public Class StockTests
         Assert.Equal({1600.0, 1840.0, 240.0}, {CDbl(compras.TextBox26.Text), CDbl(compras.TextBox38.Text), CDbl(compras.TextBox39.Text)})
         Escribir(compras.TextBox24, "50", compras.TextBox25)
         Assert.Equal({2760.0, 2400.0, 360.0}, {CDbl(compras.TextBox40.Text), CDbl(compras.TextBox25.Text), CDbl(compras.TextBox41.Text)})
+        ' A cost typed again, with or without tax, keeps the margin on the discounted cost.
+        Escribir(compras.TextBox22, "2000", compras.TextBox21)
+        Assert.Equal({1840.0, 50.0}, {CDbl(compras.TextBox38.Text), CDbl(compras.TextBox24.Text)})
+        Escribir(compras.TextBox37, "2300", compras.TextBox21)
+        Assert.Equal(50.0, CDbl(compras.TextBox24.Text))
     End Sub
 
     <Fact>
@@ -177,6 +182,31 @@ Public Class StockTests
         Assert.Equal(0, movimientos.DataGridView1.RowCount)
         Assert.Equal({6.0, 24.0}, {Stock("1"), Stock("2")})
         Assert.Equal("2", Filas("MelmeTecTxC", "Items", "where Idtipotx=@p0 and Idtx=@p1", 9, 1)(0)("Items").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Movimientos_FractionsAndLargeTotalsKeepTheirCentsAndAReturnedGiftItsCost()
+        Abrir()
+        Dim movimientos = Pantalla(Of Movimientos)(menu.Button45)
+        For Each linea In {"GASEOSA 200.001", "ARROZ 0.4", "ARROZ 0.4 -1"}
+            Dim partes = linea.Split(" "c)
+            Elegir(movimientos.Button2, partes(0))
+            If partes.Length > 2 Then
+                Tecla(movimientos.TextBox1, Keys.F8)
+                movimientos.ComboBox12.SelectedIndex = movimientos.ComboBox12.FindStringExact("SALIDA DESDE SALA")
+            End If
+            Escribir(movimientos.TextBox31, partes(1), movimientos.TextBox32)
+            Using d As New Dialogos()
+                movimientos.Button1.PerformClick()
+                Assert.Empty(d.Mensajes)
+            End Using
+        Next
+        Assert.Equal(230737.15, CDbl(movimientos.TextBox3.Text))
+        Tecla(movimientos.TextBox1, Keys.F10)
+
+        Dim lineas = Filas("MelmeTecTxD", "CodIdBasico,Cant,Costo,Total", "where Idtipotx=@p0 order by Total desc, Costo", 9)
+        Assert.Equal({"0000000001 200.001 1150 230001.15", "0000000002 0.4 -920 368", "0000000002 0.4 920 368"}, lineas.Select(AddressOf Texto).ToArray())
+        Assert.Equal("230737.15", Filas("MelmeTecTxC", "SubTotal", "where Idtipotx=@p0", 9)(0)("SubTotal").ToString)
     End Sub
 
     <Fact>
@@ -221,14 +251,17 @@ Public Class StockTests
     Public Sub DevolverProd_RefusesToReturnWhatTheDocumentNoLongerHolds()
         Abrir()
         Dim compras = Pantalla(Of Compras)(menu.Button39)
-        For Each devolver In {False, True}
-            Elegir(compras.Button2, "GASEOSA")
-            If devolver Then Tecla(compras.TextBox1, Keys.F8)
-            compras.Button3.PerformClick()
-        Next
-        Elegir(compras.Button2, "GASEOSA")
-        Tecla(compras.TextBox1, Keys.F8)
+        ' A fraction of a unit bought is returned once, and not again.
         Using d As New Dialogos()
+            For Each devolver In {False, True}
+                Elegir(compras.Button2, "GASEOSA")
+                If devolver Then Tecla(compras.TextBox1, Keys.F8)
+                Escribir(compras.TextBox21, "0.4", compras.TextBox22)
+                compras.Button3.PerformClick()
+            Next
+            Assert.Empty(d.Mensajes)
+            Elegir(compras.Button2, "GASEOSA")
+            Tecla(compras.TextBox1, Keys.F8)
             compras.Button3.PerformClick()
             Assert.Equal({"PRODUCTO NO EXISTE EN LA FACTURA O YA LO DEVOLVIERON"}, d.Mensajes)
         End Using
