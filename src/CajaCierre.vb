@@ -126,8 +126,8 @@ Public Class CajaCierre
                 DataGridView1.Columns(18).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
 
                 DataGridView1.Columns(9).HeaderText = Comercio.LitEfectivo
-                DataGridView1.Columns(10).HeaderText = Comercio.LitCheque
-                DataGridView1.Columns(11).HeaderText = Comercio.LitTarjeta
+                DataGridView1.Columns(10).HeaderText = Comercio.LitTarjeta
+                DataGridView1.Columns(11).HeaderText = Comercio.LitCheque
                 DataGridView1.Columns(12).HeaderText = Comercio.LitO01
                 DataGridView1.Columns(13).HeaderText = Comercio.LitO02
                 DataGridView1.Columns(14).HeaderText = Comercio.LitO03
@@ -318,9 +318,13 @@ Public Class CajaCierre
         If MsgBox("ESTA SEGURO DE CERRAR LA CAJA", MsgBoxStyle.YesNo) = vbYes Then
 
             TextBox2.Text = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecCompanyEstacion set CajaActual=0 where IdCompany='" & Comercio.Id.ToString & "' and token='" & Comercio.token & "'")
-            MsgBox("CAJA CERRADA CON EXITO", MsgBoxStyle.Critical)
-            Comercio.CajaActual = 0
-            Me.Dispose()
+            If JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text).status = 100 Then
+                MsgBox("CAJA CERRADA CON EXITO", MsgBoxStyle.Critical)
+                Comercio.CajaActual = 0
+                Me.Dispose()
+            Else
+                MsgBox("Error Al Guardar" & Chr(13) & TextBox2.Text, MsgBoxStyle.Information)
+            End If
         End If
     End Sub
 End Class

@@ -61,7 +61,7 @@ Public Class EntSalcaja
                 Dim Detalle As String = ""
 
                 Dim fp As String = Newtonsoft.Json.JsonConvert.SerializeObject(ad)
-                TextBox2.Text = ApiRest("submit=tx&correo=" & Comercio.correorep & "&idcompanyuser=" & UserActual.IdCompany.ToString & "&login=" & UserActual.Login & "&cabecera=" & cabecera & "&detalle=" & Detalle & "&fpago=" & fp)
+                TextBox2.Text = ApiRest("submit=tx&correo=" & Comercio.correorep & "&idcompanyuser=" & UserActual.IdCompany.ToString & "&login=" & UserActual.Login & "&cabecera=" & Uri.EscapeDataString(cabecera) & "&detalle=" & Detalle & "&fpago=" & Uri.EscapeDataString(fp))
                 Dim Contacto As ApiResponse = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
                 If Contacto.status = 100 Then
                     MsgBox("TRANSACCION GUARDADA", MsgBoxStyle.Information)

@@ -14,8 +14,8 @@ Public Class EstadoResultado
         If ComboBox1.SelectedValue <> "0" Then tipotx = " and a.Idtipotx='" & ComboBox1.SelectedValue.ToString & "' "
         If ComboBox2.SelectedValue <> "0" Then estacion = " and a.IdEstacion='" & ComboBox2.SelectedValue.ToString & "' "
         If ComboBox3.SelectedValue <> "0" Then login = " and a.login='" & ComboBox3.SelectedValue.ToString & "' "
-        If TextBox17.Text <> "" Then dctoid = " and Idtx='" & TextBox17.Text.Trim & "' "
-        If TextBox1.Text <> "" Then cajanom = " and IdResponsable='" & TextBox1.Text.Trim & "' "
+        If TextBox17.Text <> "" Then dctoid = " and Idtx=@idtx "
+        If TextBox1.Text <> "" Then cajanom = " and IdResponsable=@responsable "
         Select Case ComboBox5.Text
             Case "CONTADO"
                 modalidadsel = " and contado<>0 "
@@ -38,7 +38,7 @@ Public Class EstadoResultado
             Case "TIPO ADICIONAL 04"
                 tipopagosel = " and tipo04<>0 "
         End Select
-        TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxP a left Join MelmeTecTx b on a.Idtipotx=b.Idtipotx left join MelmeTecCompanyEstacion c on a.IdEstacion=c.token left join PosUpclientes d on a.IdResponsable = d.rut and a.Idcompany=d.Idcompany left join MelmeTecUsers e on a.login=e.login and a.IdcompanyUser=e.IdCompany&campos=e.nombre as UserName,b.TitCto as Tx,a.Idtipotx,a.IdEstacion,c.etiqueta as Estacion,Idtx, DATE_FORMAT(a.Fectxclient,'%d/%m/%Y %h:%i:%s %p') as Fecha, MontoPagar*b.caja as Total,Contado*b.caja as Contado,Credito*b.caja As Credito,(Efectivo-vuelto)*b.caja as Efectivo,Tarjeta*b.caja as Tarjetas,cheque*b.caja as Cheques,Tipo01*b.caja as Tipo01,Tipo02*b.caja as Tipo02,Tipo03*b.caja as Tipo03,Tipo04*b.caja as Tipo04,a.IdResponsable,d.Nombre as NomBeneficiario&where=and a.Fectxclient between '" & fechad & "' and '" & fechah & "'" & tipotx & estacion & login & dctoid & cajanom & modalidadsel & tipopagosel & " order by a.Fectxclient asc")
+        TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxP a left Join MelmeTecTx b on a.Idtipotx=b.Idtipotx left join MelmeTecCompanyEstacion c on a.IdEstacion=c.token left join PosUpclientes d on a.IdResponsable = d.rut and a.Idcompany=d.Idcompany left join MelmeTecUsers e on a.login=e.login and a.IdcompanyUser=e.IdCompany&campos=e.nombre as UserName,b.TitCto as Tx,a.Idtipotx,a.IdEstacion,c.etiqueta as Estacion,Idtx, DATE_FORMAT(a.Fectxclient,'%d/%m/%Y %h:%i:%s %p') as Fecha, MontoPagar*b.caja as Total,Contado*b.caja as Contado,Credito*b.caja As Credito,(Efectivo-vuelto)*b.caja as Efectivo,Tarjeta*b.caja as Tarjetas,cheque*b.caja as Cheques,Tipo01*b.caja as Tipo01,Tipo02*b.caja as Tipo02,Tipo03*b.caja as Tipo03,Tipo04*b.caja as Tipo04,a.IdResponsable,d.Nombre as NomBeneficiario&where=and a.Fectxclient between '" & fechad & "' and '" & fechah & "'" & tipotx & estacion & login & dctoid & cajanom & modalidadsel & tipopagosel & " order by a.Fectxclient asc&@idtx=" & Uri.EscapeDataString(TextBox17.Text.Trim) & "&@responsable=" & Uri.EscapeDataString(TextBox1.Text.Trim))
         resp = JsonConvert.DeserializeObject(Of ApiResponseTxMovCaja)(TextBox2.Text)
         TotalTx.Text = FormatNumber(0, Cd)
         TotalContado.Text = FormatNumber(0, Cd) : TotalCredito.Text = FormatNumber(0, Cd) : TotalEfectivo.Text = FormatNumber(0, Cd) : TotalTarjeta.Text = FormatNumber(0, Cd) : TotalCheque.Text = FormatNumber(0, Cd) : TotalT01.Text = FormatNumber(0, Cd) : TotalT02.Text = FormatNumber(0, Cd) : TotalT03.Text = FormatNumber(0, Cd) : TotalT04.Text = FormatNumber(0, Cd)

@@ -125,17 +125,17 @@ Public Class ImportComercioPro
             des1 = DGV_Json(Varios)
             'importamos 
             'tabla Varios    
-            TextBox4.Text = ApiRest("submit=migrarcomerciopro&tabla=varios&correo=" & Comercio.correorep & "&data=" & des1)
+            TextBox4.Text = ApiRest("submit=migrarcomerciopro&tabla=varios&correo=" & Comercio.correorep & "&data=" & System.Net.WebUtility.UrlEncode(des1))
             Label22.Text = "Importando Tabla VARIOS"
             Application.DoEvents()
             'tabla clientes  
             des1 = DGV_Json(Clientes)
-            TextBox4.Text += vbCr + ApiRest("submit=migrarcomerciopro&tabla=clientes&correo=" & Comercio.correorep & "&data=" & des1)
+            TextBox4.Text += vbCr + ApiRest("submit=migrarcomerciopro&tabla=clientes&correo=" & Comercio.correorep & "&data=" & System.Net.WebUtility.UrlEncode(des1))
             Label22.Text = "Importando Tabla CLIENTES"
             Application.DoEvents()
             'tabla Cmarcas       
             des1 = DGV_Json(Cmarcas)
-            TextBox4.Text += vbCr + ApiRest("submit=migrarcomerciopro&tabla=marcas&correo=" & Comercio.correorep & "&data=" & des1)
+            TextBox4.Text += vbCr + ApiRest("submit=migrarcomerciopro&tabla=marcas&correo=" & Comercio.correorep & "&data=" & System.Net.WebUtility.UrlEncode(des1))
             Label22.Text = "Importando Tabla MARCAS "
             Application.DoEvents()
             'tabla Prodcuctos   
@@ -145,6 +145,7 @@ Public Class ImportComercioPro
             pb1.Value = 0
             pb1.Minimum = 0
             pb1.Maximum = limit
+            Errinter = False
             For contfila = 0 To limit
                 If RadioButton1.Checked = True Then
                     llenaTabla("producto a left join (select min(IDVARIOS) as IDVARIOS, CAST(TIPOITEM AS CHAR) as TIPOITEM, upper(replace(replace(replace(replace(ITEM,'&', ' y '),'''', '`'),'""', '`'),'+','')) as ITEM, min(CAST(if(tipoitem=0 and valor=1,0,valor) AS CHAR)) as valor from varios group by TIPOITEM,upper(replace(replace(replace(replace(ITEM,'&', ' y '),'''', '`'),'""', '`'),'+',''))) b on upper(replace(a.Familia,'&', ' y '))=b.item and b.tipoitem=2 left join stock c on a.codidbasico=c.codidbasico where not(a.codidbasico is null) and a.codidbasico<>'' limit " & (contfila * 50).ToString & ",50", Producto, Label14, "a.CodBarra, a.CodIdBasico, a.CodIdBasico as CodIdAmpliado, upper(replace(replace(a.Descripcion,'&', ' y '),'''', '`')) as Descripcion,upper(replace(a.Medida,'&', ' y ')) as Medida, a.Impuesto, a.Costo, a.Margen, a.PrecioVenta, a.TipoActivo,a.NroRegistro, a.CostoNeto, a.PrecioNeto, if(a.estado='ACTIVO',1,0) as Estado, a.Familia, a.RutUltimoProveedor, a.Margen2, a.PrecioVenta2,a.PrecioNeto2, Upper(a.Envase) as Envase, coalesce(b.idvarios,0) as id_familia,coalesce(0,0) as id_marca,coalesce(c.minnegocio,0) as minnegocio ,coalesce(c.maxnegocio,0) as maxnegocio ,coalesce(c.actualnegocio,0) as actualnegocio ,coalesce(c.actualsala,0) as actualsala ,coalesce(c.actuabod,0) as actualbod")
@@ -153,9 +154,10 @@ Public Class ImportComercioPro
                 ElseIf RadioButton3.Checked = True Then
                     llenaTabla("producto a left join (select min(IDVARIOS) as IDVARIOS, CAST(TIPOITEM AS CHAR) as TIPOITEM, upper(replace(replace(replace(replace(ITEM,'&', ' y '),'''', '`'),'""', '`'),'+','')) as ITEM, min(CAST(if(tipoitem=0 and valor=1,0,valor) AS CHAR)) as valor from varios group by TIPOITEM,upper(replace(replace(replace(replace(ITEM,'&', ' y '),'''', '`'),'""', '`'),'+',''))) b on upper(replace(a.Familia,'&', ' y '))=b.item and b.tipoitem=2 left join stock c on a.codidbasico=c.codidbasico where not(a.codidbasico is null) and a.codidbasico<>'' limit " & (contfila * 50).ToString & ",50", Producto, Label14, "replace(a.CodBarra,'+','') as CodBarra, a.CodIdBasico, a.CodIdBasico as CodIdAmpliado, upper(replace(replace(replace(replace(a.Descripcion,'&', ' y '),'''', '`'),'""', '`'),'+','')) as Descripcion,upper(replace(replace(replace(replace(a.Medida,'&', ' y '),'''', '`'),'""', '`'),'+','')) as Medida, a.Impuesto, a.Costo, a.Margen, a.PrecioVenta, a.TipoActivo,a.NroRegistro, a.CostoNeto, a.PrecioNeto, if(a.estado='ACTIVO',1,0) as Estado, upper(replace(replace(replace(replace(a.Familia,'&', ' y '),'''', '`'),'""', '`'),'+','')) as Familia, a.RutUltimoProveedor, a.Margen2, a.PrecioVenta2,a.PrecioNeto2, Upper(a.Envase) as Envase,coalesce(b.idvarios,0) as id_familia,coalesce(0,0) as id_marca,coalesce(c.minnegocio,0) as minnegocio ,coalesce(c.maxnegocio,0) as maxnegocio ,coalesce(c.actualnegocio,0) as actualnegocio ,coalesce(c.actualsala,0) as actualsala ,coalesce(c.actuabod,0) as actualbod")
                 End If
+                If Errinter Then MsgBox(Label14.Text, MsgBoxStyle.Critical) : Exit Sub
 
                 des2 = DGV_Json(Producto)
-                TextBox4.Text = TextBox4.Text + vbCr + "(" + (contfila * 50).ToString + "/" + TextBox5.Text.ToString + ")" + vbCr + ApiRest("submit=migrarcomerciopro&tabla=producto&correo=" & Comercio.correorep & "&data=" & des2)
+                TextBox4.Text = TextBox4.Text + vbCr + "(" + (contfila * 50).ToString + "/" + TextBox5.Text.ToString + ")" + vbCr + ApiRest("submit=migrarcomerciopro&tabla=producto&correo=" & Comercio.correorep & "&data=" & System.Net.WebUtility.UrlEncode(des2))
                 Label22.Text = "Importando Tabla PRODUCTO (" + (contfila * 50).ToString + "/" + TextBox5.Text.ToString + ")"
                 pb1.Value = contfila
                 Application.DoEvents()
@@ -205,7 +207,7 @@ Public Class ImportComercioPro
                 json2 = JsonConvert.SerializeObject(DataGridView1.DataSource)
                 Dim formasPago As String
                 formasPago = ""
-                j = ApiRest("submit=tx&correo=" & Comercio.correorep + "&idcompanyuser=" & UserActual.IdCompany.ToString & "&login=" & UserActual.Login & "&cabecera=" & json & "&detalle=" & json2 & "&fpago=" & formasPago)
+                j = ApiRest("submit=tx&correo=" & Comercio.correorep + "&idcompanyuser=" & UserActual.IdCompany.ToString & "&login=" & UserActual.Login & "&cabecera=" & json & "&detalle=" & System.Net.WebUtility.UrlEncode(json2) & "&fpago=" & formasPago)
             End If
             If DataGridView2.RowCount > 0 Then
                 Dim i As New txC
@@ -243,7 +245,7 @@ Public Class ImportComercioPro
                 json2 = JsonConvert.SerializeObject(DataGridView2.DataSource)
                 Dim formasPago As String
                 formasPago = ""
-                j = ApiRest("submit=tx&correo=" & Comercio.correorep + "&idcompanyuser=" & UserActual.IdCompany.ToString & "&login=" & UserActual.Login & "&cabecera=" & json & "&detalle=" & json2 & "&fpago=" & formasPago)
+                j = ApiRest("submit=tx&correo=" & Comercio.correorep + "&idcompanyuser=" & UserActual.IdCompany.ToString & "&login=" & UserActual.Login & "&cabecera=" & json & "&detalle=" & System.Net.WebUtility.UrlEncode(json2) & "&fpago=" & formasPago)
             End If
             MsgBox("Proceso culminado", vbInformation)
         End If

@@ -46,7 +46,7 @@ Public Class bprod
                 If ComboBox5.SelectedItem.Id <> 0 Then
                     filtro &= " and Marca=" & ComboBox5.SelectedItem.Id.ToString() & " "
                 End If
-                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=count(CodIdBasico) as cant &where=and escompuesto=0 " & filtro & "and concat(Codidbasico,codidampliado,descripcion,codbarra) like '~" & TextBox1.Text.Trim().Replace(" ", "~").Replace("\", "\\").Replace("'", "''") & "~'")
+                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto b left join MelmeTecTxD a on a.IdCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico&campos=count(distinct b.CodIdBasico) as cant &where= and false or (b.IdCompany = " & Comercio.Id & " and b.estado=1 and ((b.escompuesto = 0 and a.IdAlm=" & Comercio.AlmacenVentaEstacion & ") or (b.escompuesto = 9)) " & filtro & " and concat(b.Codidbasico,b.codidampliado,b.descripcion,b.codbarra) like @buscar)&@buscar=" & Uri.EscapeDataString("%" & TextBox1.Text.Trim().Replace(" ", "%") & "%"))
                 Dim Apiresp = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
                 If Apiresp.status = 100 Then
                     Dim rPa1 = CInt(rPa.Text)
@@ -79,8 +79,8 @@ Public Class bprod
                     "truncate(round(sum(coalesce(a.Cant)*coalesce(d.Inventario)),3),3) as Cantidad,left(b.Medida,3) as Medida,format(b.PrecioVenta2/b.CantP1," & Cd.ToString() & ") as PrecioMin,format(b.PrecioVenta2/b.CantP1*" & Comercio.FactorDolarCash & "," & Cd.ToString() & ") as PrecioMinMoneda2,round((round(sum(coalesce(a.Cant)*coalesce(d.Inventario)),3)" &
                     "-truncate(round(sum(coalesce(a.Cant)*coalesce(d.Inventario)),3),0))*b.CantP1,0) as CantMin,left(b.UnidadP1,3) as UnidadP1," _
                     & "concat(b.CantP1,' ', left(b.UnidadP1,3),' x ',left(b.Medida,3)) as CantP1,if(b.escompuesto=0,'PRODUCTO','SERVICIO') as escompuesto" _
-                    & "&where= and false or (b.IdCompany = " & Comercio.Id & " and b.estado=1 and ((b.escompuesto = 0 and a.IdAlm=" & Comercio.AlmacenVentaEstacion & ") or (b.escompuesto = 9)) " & filtro & " and concat(b.Codidbasico,b.codidampliado,b.descripcion,b.codbarra) like '~" & TextBox1.Text.Trim().Replace(" ", "~").Replace("+", "|").Replace("\", "\\").Replace("'", "''") & "~')" _
-                    & " group by b.CodIdBasico, c.IdAlm order by Producto limit " & ((PagAct.Text - 1) * rPa.Text).ToString() & "," & rPa.Text)
+                    & "&where= and false or (b.IdCompany = " & Comercio.Id & " and b.estado=1 and ((b.escompuesto = 0 and a.IdAlm=" & Comercio.AlmacenVentaEstacion & ") or (b.escompuesto = 9)) " & filtro & " and concat(b.Codidbasico,b.codidampliado,b.descripcion,b.codbarra) like @buscar)" _
+                    & " group by b.CodIdBasico, c.IdAlm order by Producto limit " & ((PagAct.Text - 1) * rPa.Text).ToString() & "," & rPa.Text & "&@buscar=" & Uri.EscapeDataString("%" & TextBox1.Text.Trim().Replace(" ", "%") & "%"))
                 Dim Apiresp = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponseProductos)(TextBox2.Text)
                 Dim listResp As List(Of ProductosB)
                 If Apiresp.status = 100 Then
@@ -239,7 +239,7 @@ Public Class bprod
 
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
         If PagAct.Text + 1 >= CanPags.Text Then
-            PagAct.Text = CanPags.Text
+            PagAct.Text = Math.Max(1, Val(CanPags.Text))
         Else
             PagAct.Text = PagAct.Text + 1
         End If
@@ -247,7 +247,7 @@ Public Class bprod
     End Sub
 
     Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
-        PagAct.Text = CanPags.Text
+        PagAct.Text = Math.Max(1, Val(CanPags.Text))
         LlenarGrid()
     End Sub
 
@@ -263,8 +263,8 @@ Public Class bprod
         If Tic.Text = -1 Then
             LlenarInventario()
             If Not CheckBox1.Checked Then
-                TextBox3.Text = DataGridView1.Rows(e.RowIndex).Cells(6).Value.ToString
-                TextBox10.Text = DataGridView1.Rows(e.RowIndex).Cells(6).Value.ToString
+                TextBox3.Text = CStr(DataGridView1.Rows(e.RowIndex).Cells(6).Value)
+                TextBox10.Text = CStr(DataGridView1.Rows(e.RowIndex).Cells(6).Value)
             End If
         End If
     End Sub
@@ -283,7 +283,8 @@ Public Class bprod
         SELECCIONAR()
     End Sub
     Sub SELECCIONAR()
-        If Comercio.checkventanega = 0 And TextBox3.Text <= 0 And mValE = 0 And DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells("escompuesto").Value.ToString = "PRODUCTO" Then
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        If Comercio.checkventanega = 0 And (TextBox3.Text = "" OrElse TextBox3.Text <= 0) And mValE = 0 And DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells("escompuesto").Value.ToString = "PRODUCTO" Then
             MsgBox("SIN EXISTENCIA DEL PRODUCTO EN TU ALMACEN", MsgBoxStyle.Critical)
             TextBox1.Focus()
         Else

@@ -115,6 +115,46 @@ Public Class HelperTests
         Assert.True(oscuros > 20, "celda sin texto: " & oscuros)
     End Sub
 
+    ''' <summary>A service (no stock) picked before any search is returned; a name with an ampersand is
+    ''' listed and counted; selecting when the search found nothing leaves the search open.</summary>
+    <Fact>
+    Public Sub ProductoBuscar_PicksAService_FindsANameWithAnAmpersand_AndSelectsNothingWhenNothingIsFound()
+        Entrar()
+        Using d As New Dialogos()
+            d.Al(Of bprod)(Sub(f)
+                               Try
+                                   f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(2).Value = "SERVICIO DE ENTREGA").Cells(1)
+                                   f.Button1.PerformClick()
+                               Finally
+                                   If f.Visible Then f.Close()
+                               End Try
+                           End Sub)
+            Assert.Equal("0000000004", ProductoBuscar().Id)
+        End Using
+        ApiRest("submit=sqltransaccion&sql=update MelmeTecProducto set Descripcion=@d where CodIdBasico='0000000003'&@d=" & Uri.EscapeDataString("QUESO & PAN"))
+        Dim hallados As String = "", fallo As Exception = Nothing, abierta As Boolean = False
+        Using d As New Dialogos()
+            d.Al(Of bprod)(Sub(f)
+                               f.TextBox1.Text = "QUESO & PAN"
+                               Esperar(1000)
+                               hallados = f.DataGridView1.RowCount & " " & f.CanRegs.Text
+                               f.TextBox1.Text = "NADA"
+                               Esperar(1000)
+                               Try
+                                   f.Button1.PerformClick()
+                               Catch ex As Exception
+                                   fallo = ex
+                               End Try
+                               abierta = f.Visible
+                               f.Close()
+                           End Sub)
+            ProductoBuscar()
+        End Using
+        Assert.Equal("1 1", hallados)
+        Assert.Null(fallo)
+        Assert.True(abierta)
+    End Sub
+
     <Fact>
     Public Sub ProductoBuscarOferta_ReturnsTheProductPickedInTheSearch()
         Entrar()

@@ -64,11 +64,26 @@ Public Class ImportTests
         Assert.Equal("0 0 Exento 0;1 0 IVA 0.19;2 0 Exento 0;0 2 General 0;3 2 Bebidas 0;4 2 Lácteos 0",
                      Texto(Filas("PosUpvarios a", "a.IdVarios,a.TipoItem,a.Item,a.Valor", "where a.IdCompany=@p0 order by a.TipoItem,a.IdVarios", 1)))
         Assert.Equal(marcas, Texto(Filas("PosUpc_marcas a", "a.idmarca,a.nombre", "where a.IdCompany=@p0 order by a.idmarca", 1)))
-        Assert.Equal("12345678-9 JUAN PÉREZ;76543210-K COMERCIAL SUR LTDA",
+        Assert.Equal("12345678-9 JUAN PÉREZ;76543210-K COMERCIAL SUR & CIA LTDA",
                      Texto(Filas("PosUpclientes a", "a.RUT,a.Nombre", "where a.IdCompany=@p0 order by a.RUT", 1)))
         Assert.Equal("1 0000000101 12;1 0000000102 6;1 0000000103 2.5;2 0000000101 48;2 0000000103 10",
                      Texto(Filas("MelmeTecTxD a inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx", "a.IdAlm,a.CodIdBasico,sum(a.Cant*d.Inventario)",
                                  "where a.IdCompany=@p0 group by a.IdAlm,a.CodIdBasico order by a.IdAlm,a.CodIdBasico", 1)))
+        Cerrar(f)
+    End Sub
+
+    ''' <summary>A page of products that cannot be read stops the migration with its error.</summary>
+    <Fact>
+    Public Sub Migrar_WhenAPageCannotBeRead_ShowsTheErrorAndNotSuccess()
+        Dim f = Abrir("21B")
+        f.RadioButton1.Checked = True
+        f.Button8.PerformClick()
+        f.TextBox3.Text = "otra"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.DoesNotContain("Proceso culminado", d.Mensajes)
+            Assert.Contains("Access denied", d.Mensajes.Last())
+        End Using
         Cerrar(f)
     End Sub
 

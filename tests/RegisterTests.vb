@@ -65,8 +65,9 @@ Public Class RegisterTests
                                                  f.TextBox3.Text = FormatNumber(400, Cd)
                                                  f.TextBox4.Text = "VOUCHER 7"
                                                  f.Button1.PerformClick()
-                                             End Sub)
+                                             End Sub, "FONDO & CAMBIO 1+1=2")
         Assert.Equal({"TRANSACCION GUARDADA"}, mensajes)
+        Assert.Equal("FONDO & CAMBIO 1+1=2", Filas("MelmeTecTxC", "motivo", "where Idtipotx=@p0", 4)(0)("motivo").ToString)
         Dim pago = Filas("MelmeTecTxP", "Caja,MontoPagar,Efectivo,Vuelto,Tarjeta,TarjetaD", "where Idtipotx=@p0", 4)(0)
         Assert.Equal({"2", "1000", "600", "0", "400", "VOUCHER 7"}, pago.Values.Select(Function(v) v.ToString).ToArray)
 
@@ -77,6 +78,7 @@ Public Class RegisterTests
         Assert.Equal(FormatNumber(1000, Cd), cierre.TextBox6.Text)
         Assert.Equal(FormatNumber(600, Cd), cierre.TextBox8.Text)
         Assert.Equal(FormatNumber(400, Cd), cierre.TextBox7.Text)
+        Assert.Equal({Comercio.LitTarjeta, Comercio.LitCheque}, {cierre.DataGridView1.Columns("Tarjetas").HeaderText, cierre.DataGridView1.Columns("Cheques").HeaderText})
         Dim divisas = CType(cierre.DataGridView3.DataSource, List(Of CJADIV))
         Assert.Equal("600", divisas.Single(Function(x) x.Tipo = "EFECTIVO").Monto)
         Assert.Equal("400", divisas.Single(Function(x) x.Tipo = "TARJETA").Monto)
@@ -107,6 +109,23 @@ Public Class RegisterTests
         End Using
         Assert.Equal("0", Filas("MelmeTecCompanyEstacion", "CajaActual", "where token=@p0", Comercio.estacion)(0)("CajaActual").ToString)
         Assert.Equal("0", Comercio.CajaActual.ToString)
+    End Sub
+
+    ''' <summary>A close that the backend refuses is not reported as done and leaves the register open.</summary>
+    <Fact>
+    Public Sub CerrarCaja_RechazadoPorElServidorNoCierra()
+        Dim caja = Comercio.CajaActual
+        ApiRest("submit=sqltransaccion&sql=create trigger sin_cierre before update on MelmeTecCompanyEstacion for each row signal sqlstate '45000' set message_text='sin cierre'")
+        Using d As New Dialogos()
+            menu.Button12.PerformClick()
+            Dim cierre = Abierta(Of CajaCierre)()
+            cierre.Button37.PerformClick()
+            Assert.DoesNotContain("CAJA CERRADA CON EXITO", d.Mensajes)
+            Assert.Contains("sin cierre", d.Mensajes.Last())
+            Assert.False(cierre.IsDisposed)
+        End Using
+        Assert.Equal(caja, Comercio.CajaActual)
+        Assert.NotEqual("0", caja)
     End Sub
 
     <Fact>

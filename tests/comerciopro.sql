@@ -70,7 +70,7 @@ INSERT INTO C_Marcas VALUES (1, 'Colún'), (2, 'Andina');
 
 INSERT INTO Clientes VALUES
     ('12345678-9', 'JUAN PÉREZ', 'LOS AROMOS 12', 'ÑUÑOA', '555-0101', 'PARTICULAR', 50000, '2019-03-01'),
-    ('76543210-K', 'COMERCIAL SUR LTDA', 'AV. SUR 300', 'TALCA', '555-0202', 'ALMACEN', 200000, NULL);
+    ('76543210-K', 'COMERCIAL SUR & CIA LTDA', 'AV. SUR 300', 'TALCA', '555-0202', 'ALMACEN', 200000, NULL);
 
 INSERT INTO producto (CodIdBasico, CodBarra, Descripcion, Medida, Impuesto, Costo, Margen, PrecioVenta, CostoNeto,
     PrecioNeto, Estado, Familia, RutUltimoProveedor, PrecioVenta2, Envase) VALUES
