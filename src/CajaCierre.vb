@@ -35,10 +35,10 @@ Public Class CajaCierre
             usuariox = " and a.login='" & ComboBox3.SelectedValue.ToString & "' "
         End If
         If TextBox17.Text <> "" Then
-            Idtxx = " and Idtx='" & TextBox17.Text.Trim & "' "
+            Idtxx = " and Idtx=@idtx "
         End If
         If TextBox1.Text <> "" Then
-            responsable = " and IdResponsable='" & TextBox1.Text.Trim & "' "
+            responsable = " and IdResponsable=@responsable "
         End If
         Select Case ComboBox5.Text
             Case "CONTADO"
@@ -65,7 +65,7 @@ Public Class CajaCierre
                 efectivotarjeta = " and tipo04<>0 "
 
         End Select
-        TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a left Join MelmeTecTx b on a.Idtipotx=b.Idtipotx left join MelmeTecCompanyEstacion c on a.IdEstacion=c.token left join PosUpclientes d on a.IdResponsable = d.rut and a.Idcompany=d.Idcompany left join MelmeTecUsers e on a.login=e.login and a.IdcompanyUser=e.IdCompany&campos=e.nombre as UserName,b.TitCto as Tx,a.Idtipotx,a.IdEstacion,c.etiqueta as Estacion,Idtx, DATE_FORMAT(a.Fectxclient,'%d/%m/%Y %h:%i:%s %p') as Fecha, format(MontoPagar*b.caja,2) as Total,format(Contado*b.caja,2) as Contado,format(Credito*b.caja,2) As Credito,(Efectivo-vuelto)*b.caja as Efectivo,Tarjeta*b.caja as Tarjetas,cheque*b.caja as Cheques,Tipo01*b.caja as Tipo01,Tipo02*b.caja as Tipo02,Tipo03*b.caja as Tipo03,Tipo04*b.caja as Tipo04,a.IdResponsable,d.Nombre as NomBeneficiario&where=and a.idestacion='" & EstacionActual.token & "' and a.Caja=" & Comercio.CajaActual & " order by a.Fectxclient desc")
+        TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a left Join MelmeTecTx b on a.Idtipotx=b.Idtipotx left join MelmeTecCompanyEstacion c on a.IdEstacion=c.token left join PosUpclientes d on a.IdResponsable = d.rut and a.Idcompany=d.Idcompany left join MelmeTecUsers e on a.login=e.login and a.IdcompanyUser=e.IdCompany&campos=e.nombre as UserName,b.TitCto as Tx,a.Idtipotx,a.IdEstacion,c.etiqueta as Estacion,Idtx, DATE_FORMAT(a.Fectxclient,'%d/%m/%Y %h:%i:%s %p') as Fecha, format(MontoPagar*b.caja,2) as Total,format(Contado*b.caja,2) as Contado,format(Credito*b.caja,2) As Credito,(Efectivo-vuelto)*b.caja as Efectivo,Tarjeta*b.caja as Tarjetas,cheque*b.caja as Cheques,Tipo01*b.caja as Tipo01,Tipo02*b.caja as Tipo02,Tipo03*b.caja as Tipo03,Tipo04*b.caja as Tipo04,a.IdResponsable,d.Nombre as NomBeneficiario&where=and a.idestacion='" & EstacionActual.token & "' and a.Caja=" & Comercio.CajaActual & tipotxx & cajax & usuariox & Idtxx & responsable & contadocredito & efectivotarjeta & " order by a.Fectxclient desc&@idtx=" & Uri.EscapeDataString(TextBox17.Text.Trim) & "&@responsable=" & Uri.EscapeDataString(TextBox1.Text.Trim))
         Dim Therpta As ApiResponseTxMovCaja
         Therpta = JsonConvert.DeserializeObject(Of ApiResponseTxMovCaja)(TextBox2.Text)
         TotalTx.Text = FormatNumber(0, cd)

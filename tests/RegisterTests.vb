@@ -82,6 +82,13 @@ Public Class RegisterTests
         Dim divisas = CType(cierre.DataGridView3.DataSource, List(Of CJADIV))
         Assert.Equal("600", divisas.Single(Function(x) x.Tipo = "EFECTIVO").Monto)
         Assert.Equal("400", divisas.Single(Function(x) x.Tipo = "TARJETA").Monto)
+        ' F9 lists again with the chosen filters: cash out only leaves the cash in out.
+        cierre.ComboBox1.SelectedValue = "5"
+        Using d As New Dialogos()
+            Tecla(cierre, Keys.F9)
+            Assert.Equal({"No hay Registros para mostrar"}, d.Mensajes)
+        End Using
+        Assert.Equal(0, cierre.DataGridView1.RowCount)
     End Sub
 
     <Fact>
