@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # The updater's FTP server for runs and tests: Debian's vsftpd on 127.0.0.1:21, with the user names
-# and passwords the code has as virtual users (pam_userdb), read only, each in its own folder:
+# and passwords of the programs' settings as virtual users (pam_userdb), read only, each in its own folder:
 #   FTP_USER             raiz/                      (MelmeTec's DescargarInstalador: public_html/version/Instalador.exe)
 #   api@api.example      raiz/public_html/          (Instalador: lists and downloads version/)
 #   version@ftp.example  raiz/public_html/version/  (Instalador's hidden Button2)

@@ -5,12 +5,12 @@ Imports System.Net
 Public Class Instalador
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        listarFTP(System.Configuration.ConfigurationManager.AppSettings("FtpServidor"), "ftpuser", "FTP_PASSWORD_PLACEHOLDER")
+        listarFTP(System.Configuration.ConfigurationManager.AppSettings("FtpServidor"), System.Configuration.ConfigurationManager.AppSettings("FtpListaUsuario"), System.Configuration.ConfigurationManager.AppSettings("FtpListaClave"))
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        DescargarFichero(System.Configuration.ConfigurationManager.AppSettings("FtpServidor"), "version@ftp.example", "FTP_PASSWORD_PLACEHOLDER", Path.GetDirectoryName(Application.ExecutablePath))
+        DescargarFichero(System.Configuration.ConfigurationManager.AppSettings("FtpServidor"), System.Configuration.ConfigurationManager.AppSettings("FtpDescargaUsuario"), System.Configuration.ConfigurationManager.AppSettings("FtpDescargaClave"), Path.GetDirectoryName(Application.ExecutablePath))
 
     End Sub
 
@@ -96,28 +96,30 @@ Public Class Instalador
 
     Public Sub listarFTP(ByVal dir As String, ByVal user As String, ByVal pass As String)
 
+        Try
+            Dim request As FtpWebRequest = WebRequest.Create(dir)
+            Dim credentials As NetworkCredential = New NetworkCredential(user, pass)
+            request.Credentials = credentials
+            request.Method = WebRequestMethods.Ftp.ListDirectoryDetails
+            request.Method = WebRequestMethods.Ftp.ListDirectory
+            Using response As FtpWebResponse = request.GetResponse(), streamReader As New StreamReader(response.GetResponseStream())
+                Dim lista As List(Of String) = New List(Of String)()
+                While Not streamReader.EndOfStream
+                    Application.DoEvents()
+                    lista.Add(Replace(streamReader.ReadLine, "version/", "", Compare:=CompareMethod.Text))
+                End While
 
-        Dim request As FtpWebRequest = WebRequest.Create(dir)
-        Dim credentials As NetworkCredential = New NetworkCredential("api@api.example", "API_PASSWORD_PLACEHOLDER")
-        request.Credentials = credentials
-        request.Method = WebRequestMethods.Ftp.ListDirectoryDetails
-        request.Method = WebRequestMethods.Ftp.ListDirectory
-        Dim streamReader As StreamReader
-        streamReader = New StreamReader(request.GetResponse().GetResponseStream())
-        Dim lista As List(Of String) = New List(Of String)()
-        While Not streamReader.EndOfStream
-            Application.DoEvents()
-            lista.Add(Replace(streamReader.ReadLine, "version/", "", Compare:=CompareMethod.Text))
-        End While
+                For Each archivo As String In lista
+                    If archivo = "." Or archivo = ".." Or archivo = "Instalador.exe" Or archivo = "instalador.exe" Then
+                    Else
+                        listboxFiles.Items.Add(archivo)
+                    End If
 
-        For Each archivo As String In lista
-            If archivo = "." Or archivo = ".." Or archivo = "Instalador.exe" Or archivo = "instalador.exe" Then
-            Else
-                listboxFiles.Items.Add(archivo)
-            End If
-
-        Next
-        streamReader.Close()
+                Next
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Instalador_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -146,10 +148,10 @@ Public Class Instalador
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
         Application.DoEvents()
-        listarFTP(System.Configuration.ConfigurationManager.AppSettings("FtpVersion"), "api@api.example", "API_PASSWORD_PLACEHOLDER")
+        listarFTP(System.Configuration.ConfigurationManager.AppSettings("FtpVersion"), System.Configuration.ConfigurationManager.AppSettings("FtpVersionUsuario"), System.Configuration.ConfigurationManager.AppSettings("FtpVersionClave"))
         Application.DoEvents()
         If listboxFiles.Items.Count > 0 Then
-            DescargarFichero(System.Configuration.ConfigurationManager.AppSettings("FtpVersion") & "/", "api@api.example", "API_PASSWORD_PLACEHOLDER", Path.GetDirectoryName(Application.ExecutablePath))
+            DescargarFichero(System.Configuration.ConfigurationManager.AppSettings("FtpVersion") & "/", System.Configuration.ConfigurationManager.AppSettings("FtpVersionUsuario"), System.Configuration.ConfigurationManager.AppSettings("FtpVersionClave"), Path.GetDirectoryName(Application.ExecutablePath))
         End If
 
         Me.Dispose()

@@ -40,7 +40,7 @@ Partial Module Module1
         Dim json As String
         Dim doc As TextWriter
         Dim lp As ListaPrecio
-        Dim jsonResponse As String = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a left join (select a.IdCompany,b.CodIdBasico,sum(coalesce(a.Cant)*coalesce(d.Inventario)) as Cantidad from  MelmeTecTxD a inner join MelmeTecProducto b on a.IdCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join MelmeTecAlmacen c on a.IdCompany=c.IdCompany and a.IdAlm=c.IdAlm inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx group by a.IdCompany,b.CodIdBasico) z on a.idcompany=z.idcompany and a.codidbasico=z.codidbasico&campos=a.*,COALESCE(z.cantidad,0) as cantidad &where=")
+        Dim jsonResponse As String = ApiRest("submit=registrox&correo=" & Uri.EscapeDataString(Comercio.correorep) & "&tabla=MelmeTecProducto a left join (select a.IdCompany,b.CodIdBasico,sum(coalesce(a.Cant)*coalesce(d.Inventario)) as Cantidad from  MelmeTecTxD a inner join MelmeTecProducto b on a.IdCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join MelmeTecAlmacen c on a.IdCompany=c.IdCompany and a.IdAlm=c.IdAlm inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx group by a.IdCompany,b.CodIdBasico) z on a.idcompany=z.idcompany and a.codidbasico=z.codidbasico&campos=a.*,COALESCE(z.cantidad,0) as cantidad &where=")
         Dim response As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(jsonResponse)
 
         If response.status = 100 Then
@@ -104,6 +104,7 @@ Partial Module Module1
         If miapi.data <> My.Application.Info.Version.ToString Then
             If System.IO.File.Exists(Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Instalador.exe")) = False Then
                 DescargarInstalador()
+                If System.IO.File.Exists(Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Instalador.exe")) = False Then Exit Sub
             End If
             Dim proceso As New Process()
             proceso.StartInfo.FileName = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "Instalador.exe")
@@ -114,10 +115,10 @@ Partial Module Module1
     End Sub
 
     Sub DescargarInstalador()
+        Dim RutaFTP As String = System.Configuration.ConfigurationManager.AppSettings("FtpInstalador") 'Ruta de guardado en server
         Try
             Dim miCredencial As System.Net.NetworkCredential _
-                     = New System.Net.NetworkCredential("FTP_USER", "FTP_PASSWORD") 'Credencial
-            Dim RutaFTP As String = System.Configuration.ConfigurationManager.AppSettings("FtpInstalador") 'Ruta de guardado en server
+                     = New System.Net.NetworkCredential(System.Configuration.ConfigurationManager.AppSettings("FtpInstaladorUsuario"), System.Configuration.ConfigurationManager.AppSettings("FtpInstaladorClave")) 'Credencial
             Dim peticionFtp As System.Net.FtpWebRequest
             peticionFtp = CType(System.Net.FtpWebRequest.Create(RutaFTP), _
             System.Net.FtpWebRequest)
@@ -150,7 +151,9 @@ Partial Module Module1
                 response.Close()
             End Using
         Catch ex As Exception
-
+            ' A download cut short leaves no partial installer for VersionEstable to start.
+            IO.File.Delete(IO.Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), IO.Path.GetFileName(RutaFTP & "")))
+            MsgBox(ex.Message, vbCritical + vbOKOnly, Nothing)
         End Try
     End Sub
     Public mtpedido As List(Of txD2)
@@ -449,7 +452,7 @@ Partial Module Module1
         Try
             address = New Uri(System.Configuration.ConfigurationManager.AppSettings("ApiUrl"))
             ' Create the web request  
-            System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls
+            System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
 
             request = DirectCast(HttpWebRequest.Create(address), HttpWebRequest)
             request.Method = "POST"

@@ -1,10 +1,15 @@
 ' The updater: Principal's version check (VersionEstable, DescargarInstalador) and the Instalador
-' program, over the FTP server of scripts/ftp.sh. VersionEstable ends the application, so the
-' program runs as its own process, from an install folder of its own.
+' program, over the FTP server of scripts/ftp.sh. VersionEstable ends the application once it starts
+' the installer, so there the program runs as its own process, from an install folder of its own.
 Public Class UpdaterTests
 
     ''' <summary>The version folder that scripts/ftp.sh serves.</summary>
     Private Shared ReadOnly Version As String = IO.Path.Combine(If(Environment.GetEnvironmentVariable("MELMETEC_FTP_RUN"), "/tmp/melmetec-ftp"), "raiz", "public_html", "version")
+
+    ''' <summary>A Principal that another job left open would run its own version check while a test here waits.</summary>
+    Public Sub New()
+        Global.MelmeTec.My.MyProject.Forms.Principal = Nothing
+    End Sub
 
     <Fact>
     Public Sub VersionEstable_FetchesAndStartsInstaladorWhichBringsTheNewVersion()
@@ -51,6 +56,52 @@ Public Class UpdaterTests
         Finally
             IO.Directory.Delete(carpeta, True)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub VersionEstable_TellsAndStartsNothingWhenTheInstallerDownloadFails()
+        Backend("reset")
+        Backend("version", "2.0.0.0")
+        Dim instalador = IO.Path.Combine(Version, "Instalador.exe")
+        Dim destino = IO.Path.Combine(IO.Path.GetDirectoryName(Application.ExecutablePath), "Instalador.exe")
+        Assert.False(IO.File.Exists(destino))
+        IO.File.Move(instalador, instalador & ".fuera")
+        Try
+            Using dialogos As New Dialogos()
+                VersionEstable()
+                Assert.Single(dialogos.Mensajes)
+            End Using
+            Assert.False(IO.File.Exists(destino))
+        Finally
+            IO.File.Move(instalador & ".fuera", instalador)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Instalador_TellsAndClosesWhenTheFtpServerIsStopped()
+        Dim instalador As Form = Activator.CreateInstance(Reflection.Assembly.LoadFrom(IO.Path.Combine(Raiz, "src", "bin", "Debug", "Instalador.exe")).GetType("MelmeTec.Instalador"))
+        Ftp("stop")
+        Try
+            Using dialogos As New Dialogos()
+                instalador.Show()
+                Dim fin = Now.AddSeconds(30)
+                While Not instalador.IsDisposed AndAlso Now < fin
+                    Esperar(100)
+                End While
+                Assert.True(instalador.IsDisposed)
+                Assert.Single(dialogos.Mensajes)
+            End Using
+        Finally
+            Ftp("start")
+        End Try
+    End Sub
+
+    ''' <summary>scripts/ftp.sh start or stop.</summary>
+    Private Sub Ftp(orden As String)
+        Using proceso = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("bash", "scripts/ftp.sh " & orden) With {.WorkingDirectory = Raiz, .UseShellExecute = False})
+            proceso.WaitForExit()
+            Assert.Equal(0, proceso.ExitCode)
+        End Using
     End Sub
 
     ''' <summary>A copy of the built program's folder without Instalador.exe.</summary>
