@@ -43,23 +43,23 @@ Partial Public Class ImpTx
             Select Case ComboBox1.SelectedItem.ID
 
                 Case 1, 2, 3, 15
-                    If Not Comercio.impboletafactura = "SIN ASIGNAR" And Not Comercio.impboletafactura = "VISTA PREVIA" Then
+                    If Not EstacionActual.impboletafactura = "SIN ASIGNAR" And Not EstacionActual.impboletafactura = "VISTA PREVIA" Then
                         HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impboletafactura
                     End If
                     Copies1.Value = EstacionActual.cantvalimp
                 Case 4, 5, 6
-                    If Not Comercio.impmovcaja = "SIN ASIGNAR" And Not Comercio.impmovcaja = "VISTA PREVIA" Then
+                    If Not EstacionActual.impmovcaja = "SIN ASIGNAR" And Not EstacionActual.impmovcaja = "VISTA PREVIA" Then
                         HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmovcaja
                     End If
                     Copies1.Value = EstacionActual.cantcajaalimp
                 Case 7, 8, 9, 10
-                    If Not Comercio.impinventario = "SIN ASIGNAR" And Not Comercio.impinventario = "VISTA PREVIA" Then
+                    If Not EstacionActual.impinventario = "SIN ASIGNAR" And Not EstacionActual.impinventario = "VISTA PREVIA" Then
                         HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impinventario
                     End If
                     Copies1.Value = EstacionActual.cantinvalimp
 
                 Case 11, 22
-                    If Not Comercio.impmeson = "SIN ASIGNAR" And Not Comercio.impmeson = "VISTA PREVIA" Then
+                    If Not EstacionActual.impmeson = "SIN ASIGNAR" And Not EstacionActual.impmeson = "VISTA PREVIA" Then
                         HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmeson
                     End If
 
@@ -74,7 +74,7 @@ Partial Public Class ImpTx
                     Select Case TipoTx
                         Case 1, 2, 3, 15
 
-                            If EstacionActual.impboletafactura = "SIN ASIGNAR" Or EstacionActual.impboletafactura = "" Then : Me.Close() : End If
+                            If EstacionActual.impboletafactura = "SIN ASIGNAR" Or EstacionActual.impboletafactura = "" Then : Me.Close() : Exit Sub : End If
 
                             If EstacionActual.impboletafactura <> "VISTA PREVIA" Then
                                 HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impboletafactura
@@ -90,7 +90,7 @@ Partial Public Class ImpTx
 
                         Case 4, 5, 6
 
-                            If EstacionActual.impmovcaja = "SIN ASIGNAR" Or EstacionActual.impmovcaja = "" Then : Me.Close() : End If
+                            If EstacionActual.impmovcaja = "SIN ASIGNAR" Or EstacionActual.impmovcaja = "" Then : Me.Close() : Exit Sub : End If
 
                             If EstacionActual.impmovcaja <> "VISTA PREVIA" Then
                                 HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmovcaja
@@ -104,7 +104,7 @@ Partial Public Class ImpTx
                             End If
                         Case 7, 8, 9, 10
 
-                            If EstacionActual.impinventario = "SIN ASIGNAR" Or EstacionActual.impinventario = "" Then : Me.Close() : End If
+                            If EstacionActual.impinventario = "SIN ASIGNAR" Or EstacionActual.impinventario = "" Then : Me.Close() : Exit Sub : End If
 
                             If EstacionActual.impinventario <> "VISTA PREVIA" Then
                                 HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impinventario
@@ -119,7 +119,7 @@ Partial Public Class ImpTx
 
                         Case 11, 22
 
-                            If EstacionActual.impmeson = "SIN ASIGNAR" Or EstacionActual.impmeson = "" Then : Me.Close() : End If
+                            If EstacionActual.impmeson = "SIN ASIGNAR" Or EstacionActual.impmeson = "" Then : Me.Close() : Exit Sub : End If
 
                             If EstacionActual.impmeson <> "VISTA PREVIA" Then
                                 HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmeson

@@ -15,18 +15,18 @@ Partial Public Class ImpTx
             Exit Sub
         End If
         ' Rebuilding the number from the parsed Long with the invariant culture means only digits
-        ' and an optional minus sign reach the query text. For example, " 00123 " becomes "123",
+        ' and an optional minus sign are sent as the number. For example, " 00123 " becomes "123",
         ' so leading zeros typed by the user are dropped from the lookup but are still present in
         ' TextBox17.Text.
         Dim idTx As String = idTxNum.ToString(Globalization.CultureInfo.InvariantCulture)
         ' The header query joins the users table twice: once for the operator through IdUser and
         ' once, under alias D, for the seller through UserVendedor. The client is matched by RUT.
         ' The type and station come from the two combo boxes.
-        Dim a As String = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxC a left join MelmeTecUsers b on a.IdUser=b.Login and a.IdCompanyUser=b.IdCompany left join MelmeTecUsers D on a.UserVendedor=D.Login and a.IdCompanyUser=D.IdCompany left join PosUpclientes c on a.IdCompany=c.IdCompany and a.IdBen=c.RUT&campos=a.*,b.Nombre as NombreUser,c.Direccion,c.Comuna,c.Giro,c.Fono,D.Nombre as NombreVendedor&where=and Idtipotx='" & ComboBox1.SelectedItem.ID.ToString & "' and Idtx='" & idTx & "' and IdEstacion='" & ComboBox2.SelectedItem.id.ToString & "'")
+        Dim a As String = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxC a left join MelmeTecUsers b on a.IdUser=b.Login and a.IdCompanyUser=b.IdCompany left join MelmeTecUsers D on a.UserVendedor=D.Login and a.IdCompanyUser=D.IdCompany left join PosUpclientes c on a.IdCompany=c.IdCompany and a.IdBen=c.RUT&campos=a.*,b.Nombre as NombreUser,c.Direccion,c.Comuna,c.Giro,c.Fono,D.Nombre as NombreVendedor&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
         Dim ApiResponseC As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(a)
 
         ' Status 100 is the only value treated as a hit. Any other status, or an unknown document,
-        ' ends the method with no message and nothing printed.
+        ' shows "DOCUMENTO NO ENCONTRADO" and prints nothing.
         If ApiResponseC.status = 100 Then
             Dim tableC = ApiResponseC.data
             ' Every later print step reads the bound grids, not tableC, tableD or tableP. The
@@ -41,49 +41,47 @@ Partial Public Class ImpTx
             ' this campos order. Inserting or removing a field before Seriales moves all of them.
             ' The inner joins drop any line whose product or tax row (TipoItem=0) is missing, so
             ' such a line is never printed.
-            a = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner Join MelmeTecProducto b on a.idCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join PosUpvarios c on a.Impuesto = c.Idvarios and c.TipoItem=0 and a.IdCompany=c.IdCompany &campos=a.CodIdBasico,a.Descripcion as Producto,a.Precio,a.Dcto,a.Cant,a.Total,0 as Stock,a.Costo,a.Margen,0 as IdFamilia, a.LoginAut as Login, a.IdCompanyUserAut as IdCompanyAut, a.Seriales,b.CodBarra,c.VALOR*100 as Impuesto,MontoImpuesto,a.tasa,a.seriales as serial,b.Medida,CantP1 &where=and a.Idtipotx=" & ComboBox1.SelectedItem.ID.ToString & " and a.Idtx=" & idTx & " and a.IdEstacion='" & ComboBox2.SelectedItem.id.ToString & "'")
+            a = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner Join MelmeTecProducto b on a.idCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join PosUpvarios c on a.Impuesto = c.Idvarios and c.TipoItem=0 and a.IdCompany=c.IdCompany &campos=a.CodIdBasico,a.Descripcion as Producto,a.Precio,a.Dcto,a.Cant,a.Total,0 as Stock,a.Costo,a.Margen,0 as IdFamilia, a.LoginAut as Login, a.IdCompanyUserAut as IdCompanyAut, a.Seriales,b.CodBarra,c.VALOR*100 as Impuesto,MontoImpuesto,a.tasa,a.seriales as serial,b.Medida,CantP1 &where=and a.Idtipotx=@tipo and a.Idtx=@idtx and a.IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
             Dim ApiResponseTXd As ApiResponseTXd = JsonConvert.DeserializeObject(Of ApiResponseTXd)(a)
             Dim tableD = ApiResponseTXd.data
             DataGridView1.DataSource = tableD
 
             ' Only the first payment row is ever printed. Printing expects at least one header row
             ' and one payment row to come back.
-            a = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a&campos=a.*&where=and Idtipotx=" & ComboBox1.SelectedItem.ID.ToString & " and Idtx=" & idTx & " and IdEstacion='" & ComboBox2.SelectedItem.id.ToString & "'")
+            a = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a&campos=a.*&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
             Dim ApiResponse As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(a)
             Dim tableP = ApiResponse.data
             DataGridView3.DataSource = tableP
 
-            ' The printer name only changes for document types 1 and 2. Every other type prints to
-            ' whatever name HojaImpresion already holds. The "SIN ASIGNAR" and "VISTA PREVIA"
-            ' settings leave the name unchanged. Option Compare Text makes these and all other
-            ' string comparisons in this file case-insensitive.
+            ' Types 1 and 2 first take the company's receipt printer, then each type takes the
+            ' station's printer for its kind; a type outside the cases prints to whatever name
+            ' HojaImpresion already holds. The "SIN ASIGNAR" and "VISTA PREVIA" settings leave the
+            ' name unchanged. Option Compare Text makes these and all other string comparisons in
+            ' this file case-insensitive.
             If ComboBox1.SelectedItem.ID = 2 Or ComboBox1.SelectedItem.ID = 1 Then
                 If Not Comercio.impboletafactura = "SIN ASIGNAR" And Not Comercio.impboletafactura = "VISTA PREVIA" Then
                     HojaImpresion.PrinterSettings.PrinterName = Comercio.impboletafactura
                 End If
-                ' For types 1 and 2 this branch runs under the same condition as the check above.
-                ' As a result, the station's printer name replaces the one just taken from
-                ' Comercio.
-                Select Case ComboBox1.SelectedItem.ID
-                    Case 1, 2, 3
-                        If Not Comercio.impboletafactura = "SIN ASIGNAR" And Not Comercio.impboletafactura = "VISTA PREVIA" Then
-                            HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impboletafactura
-                        End If
-                    Case 4, 5, 6
-                        If Not Comercio.impmovcaja = "SIN ASIGNAR" And Not Comercio.impmovcaja = "VISTA PREVIA" Then
-                            HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmovcaja
-                        End If
-                    Case 7, 8, 9, 10
-                        If Not Comercio.impinventario = "SIN ASIGNAR" And Not Comercio.impinventario = "VISTA PREVIA" Then
-                            HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impinventario
-                        End If
-                    Case 11, 22
-                        If Not Comercio.impmeson = "SIN ASIGNAR" And Not Comercio.impmeson = "VISTA PREVIA" Then
-                            HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmeson
-                        End If
-                End Select
-
             End If
+            Select Case ComboBox1.SelectedItem.ID
+                Case 1, 2, 3
+                    If Not EstacionActual.impboletafactura = "SIN ASIGNAR" And Not EstacionActual.impboletafactura = "VISTA PREVIA" Then
+                        HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impboletafactura
+                    End If
+                Case 4, 5, 6
+                    If Not EstacionActual.impmovcaja = "SIN ASIGNAR" And Not EstacionActual.impmovcaja = "VISTA PREVIA" Then
+                        HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmovcaja
+                    End If
+                Case 7, 8, 9, 10
+                    If Not EstacionActual.impinventario = "SIN ASIGNAR" And Not EstacionActual.impinventario = "VISTA PREVIA" Then
+                        HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impinventario
+                    End If
+                Case 11, 22
+                    If Not EstacionActual.impmeson = "SIN ASIGNAR" And Not EstacionActual.impmeson = "VISTA PREVIA" Then
+                        HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmeson
+                    End If
+            End Select
+
             ' The SDK path opens a network connection (port type 2) with an empty connection
             ' string. Per the comments above, the serial settings only matter for serial ports.
             ' Receipts on this path are 33 columns wide, against 40 on the raw text path.
@@ -112,8 +110,8 @@ Partial Public Class ImpTx
 
                 ' Amount lines are right-aligned as title, then lMaxCol minus the combined length
                 ' in spaces, then value. For example, "TOTAL" (5 chars) and "1,234.50" (8 chars)
-                ' get 20 spaces and fill 33 columns. A title plus value longer than the width
-                ' gives StrDup a negative count, which throws instead of wrapping.
+                ' get 20 spaces and fill 33 columns. A title plus value longer than the width gets
+                ' no spaces and is left for the printer to wrap.
                 lMaxCol = 33
                 CTitle = ""
                 CVal = ""
@@ -148,7 +146,7 @@ Partial Public Class ImpTx
                     ' The document number is padded to 8 digits from the text as typed. For
                     ' example, "123" becomes "00000123", and text longer than 8 characters is kept
                     ' whole.
-                    BXLAPI.PrintText(IIf(ComboBox1.Text = "BOLETA 001-002-01-", "# ", "") & ((TextBox1.Text.Trim & TextBox17.Text.PadLeft(8, "0")) & Environment.NewLine), 0, 4, 0)
+                    BXLAPI.PrintText(IIf(ComboBox1.Text = "BOLETA", "# 001-002-01-", "") & ((TextBox1.Text.Trim & TextBox17.Text.PadLeft(8, "0")) & Environment.NewLine), 0, 4, 0)
                     ' Double quotes are stripped from each header value before it is printed.
                     BXLAPI.PrintText("FECHA: " & Replace(DataGridView2.Rows(0).Cells(4).Value.ToString, """", "") & Environment.NewLine, 0, 4, 0)
                     BXLAPI.PrintText("OPERADOR: " & Replace(DataGridView2.Rows(0).Cells("NombreUser").Value.ToString, """", "") & Environment.NewLine, 0, 4, 0)
@@ -162,7 +160,7 @@ Partial Public Class ImpTx
                         ' Only the literal text null, in any case, hides the address. An empty
                         ' address still prints a blank line.
                         If Replace(DataGridView2.Rows(0).Cells("Direccion").Value.ToString, """", "") <> "null" Then
-                            BXLAPI.PrintText(DataGridView2.Rows(0).Cells("Direccion").Value.ToString.ToUpper & Environment.NewLine, 0, 4, 0)
+                            BXLAPI.PrintText(Replace(DataGridView2.Rows(0).Cells("Direccion").Value.ToString.ToUpper, """", "") & Environment.NewLine, 0, 4, 0)
                         End If
                         If Replace(DataGridView2.Rows(0).Cells("Comuna").Value.ToString, """", "") <> "null" Then
                             BXLAPI.PrintText(Replace(DataGridView2.Rows(0).Cells("Comuna").Value.ToString.ToUpper, """", "") & Environment.NewLine, 1, 4, 0)
@@ -181,7 +179,7 @@ Partial Public Class ImpTx
                     CVal = "VALOR"
                     ' The column header is 17 + 5 = 22 characters. It gets 11 spaces at 33 columns
                     ' and 18 at 40.
-                    BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                    BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     BXLAPI.PrintText(StrDup(lMaxCol, "-") & Environment.NewLine, 0, 4, 0)
                     If DataGridView1.RowCount > 0 Then
                         For Each registro As DataGridViewRow In DataGridView1.Rows
@@ -195,7 +193,7 @@ Partial Public Class ImpTx
                                 ' discount 10 prints "2 x " plus the formatted price plus "-10%".
                                 CTitle = registro.Cells(4).Value.ToString + " x " + FormatRegion(registro.Cells(2).Value.ToString, Cd) + IIf(registro.Cells(3).Value.ToString <> "0", "-" & registro.Cells(3).Value.ToString & "%", "")
                                 CVal = FormatRegion(registro.Cells(5).Value, Cd)
-                                BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                                BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                                 If Trim(registro.Cells(12).Value.ToString) <> "" Then
                                     BXLAPI.PrintText(" S/N: " & registro.Cells(12).Value.ToString & Environment.NewLine, 0, 4, 0)
                                 End If
@@ -209,119 +207,118 @@ Partial Public Class ImpTx
                     If Replace(DataGridView2.Rows(0).Cells("EXCENTO").Value.ToString, """", "") <> "0" Then
                         CTitle = "EXENTO"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("EXCENTO").Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     End If
                     If Replace(DataGridView2.Rows(0).Cells("imponible").Value.ToString, """", "") <> "0" Then
                         CTitle = "MONTO NETO"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("imponible").Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     End If
                     If Replace(DataGridView2.Rows(0).Cells("impuesto").Value.ToString, """", "") <> "0" Then
                         CTitle = "IVA 15%"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("impuesto").Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     End If
                     If Replace(DataGridView2.Rows(0).Cells("totalimp").Value.ToString, """", "") <> "0" Then
                         CTitle = "SUBTOTAL"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("totalimp").Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     End If
                     If Replace(DataGridView2.Rows(0).Cells("Dcto").Value.ToString, """", "") <> "0" Then
                         CTitle = "- DESCUENTO"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("Dcto").Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     End If
                     If Replace(DataGridView2.Rows(0).Cells("Total").Value.ToString, """", "") <> "0" Then
                         CTitle = "TOTAL"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("Total").Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     End If
                     BXLAPI.PrintText(StrDup(lMaxCol, "-") & Environment.NewLine, 0, 4, 0)
                     ' Header cells 17 and 16 are read by position and printed as credit and cash.
                     If Replace(DataGridView2.Rows(0).Cells(17).Value.ToString, """", "") <> "0" Then
                         CTitle = "CREDITO"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells(17).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     End If
                     If Replace(DataGridView2.Rows(0).Cells(16).Value.ToString, """", "") <> "0" Then
                         CTitle = "CONTADO"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells(16).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     End If
                     BXLAPI.PrintText(StrDup(lMaxCol, "-") & Environment.NewLine, 0, 4, 0)
                     ' Payment amounts sit in the payment grid's cells 10 to 22 by position. Cell
                     ' 11 prints as change, and each of cells 12, 14, 16, 18, 20 and 22 is followed
                     ' by its reference text in the next cell. A reference line is padded like an
-                    ' amount with an empty value, so a reference longer than lMaxCol minus 4
-                    ' throws.
+                    ' amount with an empty value.
                     If Replace(DataGridView3.Rows(0).Cells(10).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitEfectivo
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(10).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(11).Value.ToString, """", "") <> "0" Then
                         CTitle = "VUELTO"
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(11).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(12).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitTarjeta
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(12).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         If Replace(DataGridView3.Rows(0).Cells(13).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(13).Value.ToString, """", "")
                             CVal = ""
-                            BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                            BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(14).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitCheque
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(14).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         If Replace(DataGridView3.Rows(0).Cells(15).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(15).Value.ToString, """", "")
                             CVal = ""
-                            BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                            BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(16).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitO01
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(16).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         If Replace(DataGridView3.Rows(0).Cells(17).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(17).Value.ToString, """", "")
                             CVal = ""
-                            BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                            BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(18).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitO02
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(18).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         If Replace(DataGridView3.Rows(0).Cells(19).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(19).Value.ToString, """", "")
                             CVal = ""
-                            BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                            BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitO03
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         If Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "")
                             CVal = ""
-                            BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                            BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(22).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitO04
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(22).Value.ToString, """", ""), Cd)
-                        BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                        BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         If Replace(DataGridView3.Rows(0).Cells(23).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(23).Value.ToString, """", "")
                             CVal = ""
-                            BXLAPI.PrintText(CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & Environment.NewLine, 0, 4, 0)
+                            BXLAPI.PrintText(CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & Environment.NewLine, 0, 4, 0)
                         End If
                     End If
                     BXLAPI.PrintText(StrDup(lMaxCol, "-") & Environment.NewLine, 0, 4, 0)
@@ -410,7 +407,7 @@ Partial Public Class ImpTx
 
                     CTitle = "CANTxP.UNIT-%DCTO"
                     CVal = "VALOR"
-                    cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                    cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
 
                     cPrintCmd += StrDup(lMaxCol, "-") & vbCrLf
 
@@ -420,7 +417,7 @@ Partial Public Class ImpTx
                             If registro.Cells(4).Value <> 0 Then
                                 CTitle = registro.Cells(4).Value.ToString + " x " + FormatRegion(registro.Cells(2).Value.ToString, Cd) + IIf(registro.Cells(3).Value.ToString <> "0", "-" & registro.Cells(3).Value.ToString & "%", "")
                                 CVal = FormatRegion(registro.Cells(5).Value, Cd)
-                                cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                                cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                                 If Trim(registro.Cells(12).Value.ToString) <> "" Then
                                     cPrintCmd += " S/N: " & registro.Cells(12).Value.ToString & vbCrLf
                                 End If
@@ -434,137 +431,137 @@ Partial Public Class ImpTx
                     If Replace(DataGridView2.Rows(0).Cells("EXCENTO").Value.ToString, """", "") <> "0" Then
                         CTitle = "IMP. EXENTO"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("EXCENTO").Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
 
                     End If
                     CTitle = "IMP. EXONERADO"
                     CVal = FormatRegion(0, Cd)
-                    cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                    cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     If Replace(DataGridView2.Rows(0).Cells("imponible").Value.ToString, """", "") <> "0" Then
                         CTitle = "IMP. GRAVADO 15%"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("imponible").Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     End If
                     CTitle = "IMP. EXONERADO 18%"
                     CVal = FormatRegion(0, Cd)
                     If Replace(DataGridView2.Rows(0).Cells("totalimp").Value.ToString, """", "") <> "0" Then
                         CTitle = "SUBTOTAL"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("totalimp").Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     End If
 
 
                     CTitle = "IMPUESTO 0%"
                     CVal = FormatRegion(0, Cd)
-                    cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                    cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     If Replace(DataGridView2.Rows(0).Cells("impuesto").Value.ToString, """", "") <> "0" Then
                         CTitle = "IMPUESTO GRAVADO 15%"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("impuesto").Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     End If
                     CTitle = "IMPUESTO 18%"
                     CVal = FormatRegion(0, Cd)
-                    cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
-                    If Replace(DataGridView2.Rows(0).Cells("totalimp").Value.ToString, """", "") <> "0" Then
+                    cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
+                    If Replace(DataGridView2.Rows(0).Cells("impuesto").Value.ToString, """", "") <> "0" Then
                         CTitle = "TOTAL IMPUESTO"
-                        CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("totalimp").Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("impuesto").Value.ToString, """", ""), Cd)
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     End If
 
                     If Replace(DataGridView2.Rows(0).Cells("Dcto").Value.ToString, """", "") <> "0" Then
                         CTitle = "DSCTO. Y REBAJAS"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("Dcto").Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     End If
                     CTitle = "PROPINA OPCIONAL"
                     CVal = FormatRegion(0, Cd)
                     If Replace(DataGridView2.Rows(0).Cells("Total").Value.ToString, """", "") <> "0" Then
                         CTitle = "TOTAL PAGAR"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells("Total").Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     End If
                     cPrintCmd += StrDup(lMaxCol, "-") & vbCrLf
 
                     If Replace(DataGridView2.Rows(0).Cells(17).Value.ToString, """", "") <> "0" Then
                         CTitle = "CREDITO"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells(17).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     End If
                     If Replace(DataGridView2.Rows(0).Cells(16).Value.ToString, """", "") <> "0" Then
                         CTitle = "CONTADO"
                         CVal = FormatRegion(Replace(DataGridView2.Rows(0).Cells(16).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     End If
                     cPrintCmd += StrDup(lMaxCol, "-") & vbCrLf
 
                     If Replace(DataGridView3.Rows(0).Cells(10).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitEfectivo
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(10).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(11).Value.ToString, """", "") <> "0" Then
                         CTitle = "VUELTO"
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(11).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(12).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitTarjeta
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(12).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         If Replace(DataGridView3.Rows(0).Cells(13).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(13).Value.ToString, """", "")
                             CVal = ""
-                            cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                            cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(14).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitCheque
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(14).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         If Replace(DataGridView3.Rows(0).Cells(15).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(15).Value.ToString, """", "")
                             CVal = ""
-                            cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                            cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(16).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitO01
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(16).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         If Replace(DataGridView3.Rows(0).Cells(17).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(17).Value.ToString, """", "")
                             CVal = ""
-                            cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                            cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(18).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitO02
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(18).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         If Replace(DataGridView3.Rows(0).Cells(19).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(19).Value.ToString, """", "")
                             CVal = ""
-                            cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                            cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitO03
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(20).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         If Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(21).Value.ToString, """", "")
                             CVal = ""
-                            cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                            cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         End If
                     End If
                     If Replace(DataGridView3.Rows(0).Cells(22).Value.ToString, """", "") <> "0" Then
                         CTitle = Comercio.LitO04
                         CVal = FormatRegion(Replace(DataGridView3.Rows(0).Cells(22).Value.ToString, """", ""), Cd)
-                        cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                        cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         If Replace(DataGridView3.Rows(0).Cells(23).Value.ToString, """", "") <> "" Then
                             CTitle = "Ref." & Replace(DataGridView3.Rows(0).Cells(23).Value.ToString, """", "")
                             CVal = ""
-                            cPrintCmd += CTitle & StrDup(lMaxCol - Len(CTitle & CVal), " ") & CVal & vbCrLf
+                            cPrintCmd += CTitle & StrDup(Math.Max(lMaxCol - Len(CTitle & CVal), 0), " ") & CVal & vbCrLf
                         End If
                     End If
                     cPrintCmd += StrDup(lMaxCol, "-") & vbCrLf
@@ -593,20 +590,19 @@ Partial Public Class ImpTx
 
                     Close()
 
-                Else
-                    ' Any PrinterType other than the two exact names reaches here, even though the
-                    ' document was fetched. The line and header grids are cleared, and the inputs
-                    ' are enabled again so another number can be entered.
-                    MsgBox("DOCUMENTO NO ENCONTRADO")
-                    DataGridView1.DataSource = Nothing
-                    DataGridView2.DataSource = Nothing
-                    TextBox17.Enabled = True
-                    ComboBox1.Enabled = True
-                    ComboBox2.Enabled = True
-                    Button17.Enabled = True
-                    TextBox17.Focus()
                 End If
             End If
+        Else
+            ' The line and header grids are cleared, and the inputs are enabled again so another
+            ' number can be entered.
+            MsgBox("DOCUMENTO NO ENCONTRADO")
+            DataGridView1.DataSource = Nothing
+            DataGridView2.DataSource = Nothing
+            TextBox17.Enabled = True
+            ComboBox1.Enabled = True
+            ComboBox2.Enabled = True
+            Button17.Enabled = True
+            TextBox17.Focus()
         End If
     End Sub
 End Class

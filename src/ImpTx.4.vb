@@ -78,6 +78,7 @@ Partial Public Class ImpTx
         For Each p In TextBox4.Text.Split("|")
             If p <> "" Then Linea(p)
         Next
+        Letra.Dispose()
     End Sub
 
 End Class

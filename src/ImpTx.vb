@@ -45,14 +45,14 @@ Partial Public Class ImpTx
         Dim rawResponse As String = ""
         Dim Response As ApiResponse = Nothing
         If idTxValido Then
-            rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxC a left join MelmeTecUsers b on a.IdUser=b.Login and a.IdCompanyUser=b.IdCompany left join MelmeTecUsers D on a.UserVendedor=D.Login and a.IdCompanyUser=D.IdCompany left join PosUpclientes c on a.IdCompany=c.IdCompany and a.IdBen=c.RUT&campos=a.*,b.Nombre as NombreUser,c.Direccion,c.Comuna,c.Giro,c.Fono,D.Nombre as NombreVendedor&where=and Idtipotx='" & ComboBox1.SelectedItem.ID.ToString & "' and Idtx='" & idTx.ToString() & "' and IdEstacion='" & ComboBox2.SelectedItem.id.ToString & "'")
+            rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxC a left join MelmeTecUsers b on a.IdUser=b.Login and a.IdCompanyUser=b.IdCompany left join MelmeTecUsers D on a.UserVendedor=D.Login and a.IdCompanyUser=D.IdCompany left join PosUpclientes c on a.IdCompany=c.IdCompany and a.IdBen=c.RUT&campos=a.*,b.Nombre as NombreUser,c.Direccion,c.Comuna,c.Giro,c.Fono,D.Nombre as NombreVendedor&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx.ToString() & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
             Response = JsonConvert.DeserializeObject(Of ApiResponse)(rawResponse)
         End If
         If idTxValido AndAlso Response.status = 100 Then
             Dim dato2 As Object
             dato2 = Response.data
             DataGridView2.DataSource = Response.data
-            rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner Join MelmeTecProducto b on a.idCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join PosUpvarios c on a.Impuesto = c.Idvarios and c.TipoItem=0 and a.IdCompany=c.IdCompany &campos=a.CodIdBasico,a.Descripcion as Producto,a.Precio,a.Dcto,a.Cant,a.Total,0 as Stock,a.Costo,a.Margen,0 as IdFamilia, a.LoginAut as Login, a.IdCompanyUserAut as IdCompanyAut, a.Seriales,b.CodBarra,c.VALOR*100 as Impuesto,MontoImpuesto,a.tasa,a.seriales as serial,b.Medida,CantP1 &where=and a.Idtipotx=" & ComboBox1.SelectedItem.ID.ToString & " and a.Idtx=" & idTx.ToString() & " and a.IdEstacion='" & ComboBox2.SelectedItem.id.ToString & "'")
+            rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner Join MelmeTecProducto b on a.idCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join PosUpvarios c on a.Impuesto = c.Idvarios and c.TipoItem=0 and a.IdCompany=c.IdCompany &campos=a.CodIdBasico,a.Descripcion as Producto,a.Precio,a.Dcto,a.Cant,a.Total,0 as Stock,a.Costo,a.Margen,0 as IdFamilia, a.LoginAut as Login, a.IdCompanyUserAut as IdCompanyAut, a.Seriales,b.CodBarra,c.VALOR*100 as Impuesto,MontoImpuesto,a.tasa,a.seriales as serial,b.Medida,CantP1 &where=and a.Idtipotx=@tipo and a.Idtx=@idtx and a.IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx.ToString() & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
 
 
             Dim Type As ApiResponseTXd = JsonConvert.DeserializeObject(Of ApiResponseTXd)(rawResponse)
@@ -61,7 +61,7 @@ Partial Public Class ImpTx
 
             Dim list As List(Of txD2) = Type.data
             DataGridView1.DataSource = list
-            rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a&campos=a.*&where=and Idtipotx=" & ComboBox1.SelectedItem.ID.ToString & " and Idtx=" & idTx.ToString() & " and IdEstacion='" & ComboBox2.SelectedItem.id.ToString & "'")
+            rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a&campos=a.*&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx.ToString() & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
             Dim dato As Object
             Dim Response2 As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(rawResponse)
             dato = Response2.data
@@ -72,27 +72,27 @@ Partial Public Class ImpTx
                 If Comercio.impboletafactura <> "SIN ASIGNAR" And Comercio.impboletafactura <> "VISTA PREVIA" Then
                     HojaImpresion.PrinterSettings.PrinterName = Comercio.impboletafactura
                 End If
-                Select Case ComboBox1.SelectedItem.ID
-                    Case 1, 2, 3
-                        If Comercio.impboletafactura <> "SIN ASIGNAR" And Comercio.impboletafactura <> "VISTA PREVIA" Then
-                            HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impboletafactura
-                        End If
-                    Case 4, 5, 6
-                        If Comercio.impmovcaja <> "SIN ASIGNAR" And Comercio.impmovcaja <> "VISTA PREVIA" Then
-                            HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmovcaja
-                        End If
-                    Case 7, 8, 9, 10
-                        If Comercio.impinventario <> "SIN ASIGNAR" And Comercio.impinventario <> "VISTA PREVIA" Then
-                            HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impinventario
-                        End If
-                    Case 11, 22
-                        If Comercio.impmeson <> "SIN ASIGNAR" And Comercio.impmeson <> "VISTA PREVIA" Then
-
-                            HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmeson
-                        End If
-                End Select
-
             End If
+            Select Case ComboBox1.SelectedItem.ID
+                Case 1, 2, 3
+                    If EstacionActual.impboletafactura <> "SIN ASIGNAR" And EstacionActual.impboletafactura <> "VISTA PREVIA" Then
+                        HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impboletafactura
+                    End If
+                Case 4, 5, 6
+                    If EstacionActual.impmovcaja <> "SIN ASIGNAR" And EstacionActual.impmovcaja <> "VISTA PREVIA" Then
+                        HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmovcaja
+                    End If
+                Case 7, 8, 9, 10
+                    If EstacionActual.impinventario <> "SIN ASIGNAR" And EstacionActual.impinventario <> "VISTA PREVIA" Then
+                        HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impinventario
+                    End If
+                Case 11, 22
+                    If EstacionActual.impmeson <> "SIN ASIGNAR" And EstacionActual.impmeson <> "VISTA PREVIA" Then
+
+                        HojaImpresion.PrinterSettings.PrinterName = EstacionActual.impmeson
+                    End If
+            End Select
+
             If CheckBox1.Checked = True Then  'Vista previa
                 Dim previewPrintDialog = New PrintPreviewDialog()
                 previewPrintDialog.WindowState = FormWindowState.Maximized

@@ -102,6 +102,8 @@ Public Class LabelTests
         Assert.Equal(ChrW(210) & ",Br" & ChrW(211), BarCodes.CodifyCode128("1234"))
         Assert.Equal(ChrW(&H2C6) & "AB" & ChrW(&H2020) & ChrW(&H160), BarCodes.codigo128B("AB"))
         Assert.Equal(ChrW(&H2021) & "AB" & ChrW(&H2026) & ChrW(&H160), BarCodes.codigo128A("AB"))
+        ' "ab" has the code B check value 95: still code B, lowercase kept.
+        Assert.Equal(ChrW(&H2C6) & "ab" & ChrW(&HC8) & ChrW(&H160), BarCodes.codigo128B("ab"))
         Assert.Equal(ChrW(210) & ",Br" & ChrW(211), BarCodes.code128("1234"))
     End Sub
 

@@ -80,6 +80,87 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub Reimprimir_GenericText_TotalImpuestoYReferenciaLarga()
+        Entrar()
+        Vaciar()
+        Dim referencia = "TRANSFERENCIA BANCO ESTADO 000123456789"
+        Dim idtx = Venta("2", Comercio.estacion, New FormaPago With {.Tarjeta = "3000", .TarjetaD = referencia})
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecTxC set excento=0, imponible=2608.7, impuesto=391.3, totalimp=3000 where Idtipotx=2 and Idtx=@idtx and IdEstacion=@estacion&@idtx=" & idtx & "&@estacion=" & Uri.EscapeDataString(Comercio.estacion))
+
+        PrintTx(Comercio.Id, "2", Comercio.estacion, idtx, False, Comercio.impboletafactura)
+
+        Dim recibo = Cola("MELMETEC_RAW", "GRACIAS POR SU COMPRA")
+        Assert.Contains("TOTAL IMPUESTO" & StrDup(40 - 14 - 6, " ") & "391.30" & vbCrLf, recibo)
+        Assert.Contains("Ref." & referencia & vbCrLf, recibo)
+    End Sub
+
+    <Fact>
+    Public Sub Reimprimir_Bixolon_ReferenciaLargaCierraLaImpresora()
+        Entrar()
+        Dim archivo = Path.GetFullPath(ConfigurationManager.AppSettings("BXLAPIArchivo"))
+        File.Delete(archivo)
+        EstacionActual.PrinterType = "Bixolon"
+        Dim referencia = "VOUCHER 000123456789 AUT 654321"
+        Dim idtx = Venta("1", Comercio.estacion, New FormaPago With {.Tarjeta = "3000", .TarjetaD = referencia})
+
+        PrintTx(Comercio.Id, "1", Comercio.estacion, idtx, False, Comercio.impboletafactura)
+
+        Dim recibo = File.ReadAllText(archivo)
+        Assert.Contains("Ref." & referencia & Environment.NewLine, recibo)
+        Assert.EndsWith("[PrinterClose]" & Environment.NewLine, recibo)
+    End Sub
+
+    <Fact>
+    Public Sub Reimprimir_MovimientoDeCaja_VaALaImpresoraDeCaja()
+        Entrar()
+        ' Receipts on MELMETEC_INV, cash movements on MELMETEC_RAW (the reference rows' impmovcaja).
+        EstacionActual.impboletafactura = "MELMETEC_INV" : Comercio.impboletafactura = "MELMETEC_INV"
+        Vaciar()
+        Dim entrada = Venta("4", Comercio.estacion, New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
+        ' The print station's raw receipt.
+        PrintTx(Comercio.Id, "4", Comercio.estacion, entrada, False, Comercio.impboletafactura)
+        Assert.Contains("GASEOSA COLA 1.5L", Cola("MELMETEC_RAW", "GASEOSA COLA 1.5L"))
+
+        ' The reprint screen opened on a boleta, then asked for the cash entry without preview.
+        Dim boleta = Venta("1", Comercio.estacion, New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
+        Using d As New Dialogos()
+            d.Al(Of ImpTx)(Sub(f)
+                               CboValorDB(f.ComboBox1, "4")
+                               f.TextBox17.Text = entrada
+                               f.CheckBox1.Checked = False
+                               f.Button17.PerformClick()
+                           End Sub)
+            PrintTx(Comercio.Id, "1", Comercio.estacion, boleta, True, "")
+        End Using
+        Assert.Contains("%!PS", Cola("MELMETEC_RAW", "%!PS"))
+    End Sub
+
+    <Fact>
+    Public Sub Reimprimir_SinImpresoraAsignada_DejaElProgramaAbierto()
+        Entrar()
+        EstacionActual.impboletafactura = "" : Comercio.impboletafactura = ""
+        Dim idtx = Venta("1", Comercio.estacion, New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
+        Dim menu = Global.MelmeTec.My.MyProject.Forms.menuDios
+        menu.Show()
+
+        PrintTx(Comercio.Id, "1", Comercio.estacion, idtx, False, "")
+
+        Dim abierto = menu.Visible
+        menu.Dispose()
+        Assert.True(abierto)
+    End Sub
+
+    <Fact>
+    Public Sub Reimprimir_NumeroInexistenteLoAvisa()
+        Entrar()
+        Using d As New Dialogos()
+            d.Al(Of ImpTx)(Sub(f) f.Close())
+            PrintTx(Comercio.Id, "2", Comercio.estacion, "999999", False, Comercio.impboletafactura)
+            Assert.Equal({"DOCUMENTO NO ENCONTRADO"}, d.Mensajes)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub VistaPrevia_DibujaElDocumento()
         Entrar()
         Dim idtx = Venta("1", Comercio.estacion, New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})

@@ -235,8 +235,7 @@ Module CBEncoder
     'cod128(Cadena a codificar)
     'Rutina de c¢digo de barras C128B actualizada en funci¢n de la longitud de la cadena y enlace con C128A cuando es necesario
     Public Function codigo128B(ByVal cod As String) As String
-        ' The array holds 51 characters, so a longer cod throws IndexOutOfRangeException.
-        Dim car(50) As Char
+        Dim car(cod.Length) As Char
         Dim val, k, i, c, checksum, cara As Integer
         Dim s, carfin As String
 
@@ -278,11 +277,10 @@ Module CBEncoder
                 carfin = "…"
             Case 102
                 carfin = "†"
-            ' Checksums 95 and 97 have no character here, so these inputs are encoded by
-            ' codigo128A instead.
             Case Else
-                s = codigo128A(cod)
-                Return s
+                ' 95 and 97 become Chr(200) and Chr(202), as in codigo128A.
+                checksum += 105
+                carfin = Chr(checksum)
         End Select
 
         ' construcci¢n de la cadena
@@ -295,7 +293,7 @@ Module CBEncoder
     'cod128(Cadena a codificar)
     'Rutina de c¢digo de barras C128A act
     Public Function codigo128A(ByVal cod As String) As String
-        Dim car(50) As Char
+        Dim car(cod.Length) As Char
         Dim val, k, i, c, checksum, cara As Integer
         Dim s, carfin As String
 
