@@ -4,6 +4,7 @@
 #   FTP_USER             raiz/                      (MelmeTec's DescargarInstalador: public_html/version/Instalador.exe)
 #   api@api.example      raiz/public_html/          (Instalador: lists and downloads version/)
 #   version@ftp.example  raiz/public_html/version/  (Instalador's hidden Button2)
+#   ftpuser              raiz/public_html/version/  (Instalador's hidden Button1: lists it)
 # The version folder holds the built Instalador.exe and the files of the new version (MelmeTec.exe
 # and its .config from src/bin/Debug/). This script does not build.
 #
@@ -42,12 +43,13 @@ start() {
     for f in Instalador.exe MelmeTec.exe MelmeTec.exe.config; do
         cp "$ROOT/src/bin/Debug/$f" "$VERSION/"
     done
-    printf '%s\n' FTP_USER FTP_PASSWORD api@api.example API_PASSWORD_PLACEHOLDER version@ftp.example FTP_PASSWORD_PLACEHOLDER >"$RUN/usuarios.txt"
+    printf '%s\n' FTP_USER FTP_PASSWORD api@api.example API_PASSWORD_PLACEHOLDER version@ftp.example FTP_PASSWORD_PLACEHOLDER ftpuser FTP_PASSWORD_PLACEHOLDER >"$RUN/usuarios.txt"
     rm -f "$RUN/usuarios.db"
     db_load -T -t hash -f "$RUN/usuarios.txt" "$RUN/usuarios.db"
     echo "local_root=$RAIZ" >"$RUN/usuarios/FTP_USER"
     echo "local_root=$RAIZ/public_html" >"$RUN/usuarios/api@api.example"
     echo "local_root=$VERSION" >"$RUN/usuarios/version@ftp.example"
+    echo "local_root=$VERSION" >"$RUN/usuarios/ftpuser"
     printf 'auth required pam_userdb.so db=%s\naccount required pam_userdb.so db=%s\n' "$RUN/usuarios" "$RUN/usuarios" >"$PAM"
     cat >"$RUN/vsftpd.conf" <<CONF
 listen=YES
