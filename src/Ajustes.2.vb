@@ -143,7 +143,7 @@ Partial Public Class Ajustes
             Dim jfp As String = ""
 
             ' The raw response is kept in TextBox2 so the error message below can show it.
-            TextBox2.Text = ApiRest("submit=tx&correo=" + Comercio.correorep + "&idcompanyuser=" + UserActual.IdCompany.ToString + "&login=" + UserActual.Login + "&cabecera=" + jsoncb + "&detalle=" + jdet + "&fpago=" + jfp)
+            TextBox2.Text = ApiRest("submit=tx&correo=" + Comercio.correorep + "&idcompanyuser=" + UserActual.IdCompany.ToString + "&login=" + Uri.EscapeDataString(UserActual.Login) + "&cabecera=" + Uri.EscapeDataString(jsoncb) + "&detalle=" + System.Net.WebUtility.UrlEncode(jdet) + "&fpago=" + Uri.EscapeDataString(jfp))
 
             Dim resp As ApiResponse = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
             ' Only status 100 counts as saved. The local sale file is deleted only then, so a

@@ -10,7 +10,7 @@ Partial Public Class Ajustes
     ''' 26/ComboBox2, 25/ComboBox3, 24/ComboBox4, 20/ComboBox1, 38/ComboBox5, 41/ComboBox6.
     ''' </summary>
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        Dim cantd As Integer
+        Dim cantd As Decimal
 
         Dim log As String
         Dim com As String
@@ -25,9 +25,6 @@ Partial Public Class Ajustes
                 ' so codes match by numeric value: "007" matches "7". A cell with no leading
                 ' digits reads as 0.
                 If Val(Fila.Cells(0).Value) = CDbl(TextBox1.Text) Then
-                    ' Adding to an Integer rounds the running sum at each row, so fractional
-                    ' quantities can round away. A product whose rows total 0.4 ends at zero and
-                    ' is rejected.
                     cantd = cantd + Fila.Cells(5).Value
                 End If
             Next
@@ -272,8 +269,7 @@ Partial Public Class Ajustes
                 itm.Precio = formatbd(FormatRegion(CDbl(TextBox27.Text), Cd))
                 itm.IdAlm = CStr(ComboBox6.SelectedValue)
                 itm.Cant = formatbd(CDbl(TextBox41.Text))
-                ' This slot rounds Total to 2 decimals instead of Cd.
-                itm.Total = formatbd(FormatRegion(CDbl(TextBox41.Text) * CDbl(TextBox30.Text), 2))
+                itm.Total = formatbd(FormatRegion(CDbl(TextBox41.Text) * CDbl(TextBox30.Text), Cd))
                 itm.Alm = ComboBox6.Text
                 itm.Costo = formatbd(TextBox30.Text)
                 itm.Login = log

@@ -195,7 +195,7 @@ Partial Public Class Ajustes
                 Dim objet1 As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
                 If objet1.status = 100 Then
                     Dim procesar As Boolean = True
-                    Dim q As Integer
+                    Dim q As Decimal
                     Dim blocks As List(Of ProductosT) = objet1.data
                     If TextBox14.Text = "-1" Then
                         For Each row As DataGridViewRow In DataGridView1.Rows

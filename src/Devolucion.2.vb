@@ -55,7 +55,7 @@ Partial Public Class Devolucion
                 Dim jsonx As String = JsonConvert.SerializeObject(mipedido)
                 Dim jsond As String = JsonConvert.SerializeObject(DataGridView3.DataSource)
                 Dim jsoncierre As String = JsonConvert.SerializeObject(cierre)
-                TextBox2.Text = ApiRest(String.Concat("submit=tx&correo=", Comercio.correorep, "&idcompanyuser=", UserActual.IdCompany.ToString, "&login=", UserActual.Login, "&cabecera=", jsonx, "&detalle=", jsond, "&fpago=", jsoncierre))
+                TextBox2.Text = ApiRest(String.Concat("submit=tx&correo=", Comercio.correorep, "&idcompanyuser=", UserActual.IdCompany.ToString, "&login=", Uri.EscapeDataString(UserActual.Login), "&cabecera=", Uri.EscapeDataString(jsonx), "&detalle=", System.Net.WebUtility.UrlEncode(jsond), "&fpago=", Uri.EscapeDataString(jsoncierre)))
                 Dim data As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
                 If data.status = 100 Then
                     If File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec") Then
@@ -144,9 +144,9 @@ Partial Public Class Devolucion
                 Dim prodvalidado As Boolean = True
                 Dim result = PRODUCTOS.data
                 'Cantidades en grilla.
-                Dim cantidadglinea As Integer = 0
-                Dim cantidadgdv As Integer = 0
-                Dim cantidadgtx As Integer = 0
+                Dim cantidadglinea As Decimal = 0
+                Dim cantidadgdv As Decimal = 0
+                Dim cantidadgtx As Decimal = 0
 
 
                 For Each row As DataGridViewRow In DataGridView1.Rows
@@ -201,8 +201,13 @@ Partial Public Class Devolucion
                     oCajaVenta.IdcompanyAut = idcompany
                     oCajaVenta.Margen = Fila.Cells(8).Value
                     oCajaVenta.Seriales = Fila.Cells(12).Value
-                    For index = 1 To cantidadglinea - cantidadgdv - cantidadgtx
-
+                    For index = 1 To Math.Ceiling(cantidadglinea - cantidadgdv - cantidadgtx)
+                        ' The last line carries what is left of a weighed quantity, e.g. 0.75 of 1.75.
+                        If index > cantidadglinea - cantidadgdv - cantidadgtx Then
+                            oCajaVenta.Cant = cantidadglinea - cantidadgdv - cantidadgtx - index + 1
+                            oCajaVenta.Total = oCajaVenta.Total * oCajaVenta.Cant
+                            oCajaVenta.Costo = oCajaVenta.Costo * oCajaVenta.Cant
+                        End If
 
                         Dim stringjson As String = JsonConvert.SerializeObject(oCajaVenta)
                         Dim existe As Boolean

@@ -19,14 +19,14 @@ Partial Public Class Devolucion
                 e.Handled = True
                 Dim login As String = UserActual.Login
                 Dim idcompanyaut As String = UserActual.IdCompany
-                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=*&where=and (codidbasico='" & Me.TextBox20.Text.PadLeft(10, "0").Replace("'", "''") & "' or codidampliado='" & Me.TextBox20.Text.PadLeft(4, "0").Replace("'", "''") & "' or codbarra='" & Me.TextBox20.Text.Trim().Replace("'", "''") & "')")
+                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=*&where=and (codidbasico=@basico or codidampliado=@ampliado or codbarra=@barra)&@basico=" & Uri.EscapeDataString(Me.TextBox20.Text.PadLeft(10, "0")) & "&@ampliado=" & Uri.EscapeDataString(Me.TextBox20.Text.PadLeft(4, "0")) & "&@barra=" & Uri.EscapeDataString(Me.TextBox20.Text.Trim()))
                 Dim json As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
                 If (json.status = 100) Then
                     Dim esvalido As Boolean = True
                     Dim result As List(Of ProductosT) = json.data
-                    Dim Cant As Integer = 0
-                    Dim CantDev As Integer = 0
-                    Dim CantP As Integer = 0
+                    Dim Cant As Decimal = 0
+                    Dim CantDev As Decimal = 0
+                    Dim CantP As Decimal = 0
                     If TextBox14.Text = 1 Then
                         For Each fila As DataGridViewRow In DataGridView1.Rows
                             If Val(fila.Cells(0).Value) = result(0).CodIdBasico Then
@@ -76,6 +76,11 @@ Partial Public Class Devolucion
                         Dim PesoKilo As String
                         If result(0).PorKilo = "1" Then
                             PesoKilo = PedirPeso()
+                            ' Never more weight than is left to return, or, when taking out, than this return holds.
+                            If PesoKilo > Cant - CantDev - CantP Then
+                                MsgBox("PRODUCTO YA DEVUELTA LA CANTIDAD MAXIMA EN ESTA DEVOLUCION")
+                                PesoKilo = 0
+                            End If
                         Else
                             PesoKilo = "1"
                         End If
@@ -86,10 +91,11 @@ Partial Public Class Devolucion
                             VarJson.Producto = result(0).Descripcion
                             VarJson.Precio = formatbd(FormatRegion(result(0).PrecioVenta, Cd))
                             VarJson.Dcto = 0
-                            VarJson.Cant = formatbd(PesoKilo)
-                            VarJson.Total = formatbd(FormatRegion((result(0).PrecioVenta * PesoKilo), Cd))
+                            ' "Devolver / Quitar" (TextBox14 = -1) takes the product out of this return.
+                            VarJson.Cant = formatbd(PesoKilo * TextBox14.Text)
+                            VarJson.Total = formatbd(FormatRegion((result(0).PrecioVenta * PesoKilo * TextBox14.Text), Cd))
                             VarJson.Stock = formatbd(FormatRegion((result(0).Exis), Cd))
-                            VarJson.Costo = formatbd(FormatRegion((result(0).Costo * PesoKilo), Cd))
+                            VarJson.Costo = formatbd(FormatRegion((result(0).Costo * PesoKilo * TextBox14.Text), Cd))
                             VarJson.IdFamilia = result(0).Idfamilia
                             VarJson.Login = login
                             VarJson.IdcompanyAut = idcompanyaut
@@ -217,9 +223,9 @@ Partial Public Class Devolucion
             If (json.status = 100) Then
                 Dim esvalido As Boolean = True
                 Dim result As List(Of ProductosT) = json.data
-                Dim Cant As Integer = 0
-                Dim CantDev As Integer = 0
-                Dim CantP As Integer = 0
+                Dim Cant As Decimal = 0
+                Dim CantDev As Decimal = 0
+                Dim CantP As Decimal = 0
                 For Each fila As DataGridViewRow In DataGridView1.Rows
                     If Val(fila.Cells(0).Value) = result(0).CodIdBasico Then
                         Cant = Cant + fila.Cells(4).Value

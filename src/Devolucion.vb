@@ -149,8 +149,8 @@ Partial Public Class Devolucion
                 Me.DataGridView3.Columns(10).Visible = False
                 Me.DataGridView3.Columns(11).Visible = False
                 Dim index As Integer = 0
-                Dim SumaTotal As Single
-                Dim sumacosto As Single
+                Dim SumaTotal As Double
+                Dim sumacosto As Double
                 For Each row As DataGridViewRow In DataGridView3.Rows
                     SumaTotal += FormatRegion(row.Cells(5).Value, Cd)
                     sumacosto += FormatRegion(row.Cells(7).Value, Cd)
@@ -272,8 +272,8 @@ Partial Public Class Devolucion
     End Sub
     Public Sub llenarGridDocu()
         Try
-            Dim idDoc As String = Me.TextBox17.Text.Trim.Replace("\", "\\").Replace("'", "''")
-            Me.TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxC a left join MelmeTecUsers b on a.IdUserAutDcto=b.Login and a.IdCompanyUserAutDcto=b.IdCompany" & "&campos=a.*,b.Nombre as NombreUserAut" & "&where=and Idtipotx='" & Me.ComboBox1.SelectedItem.ID.ToString & "' and Idtx='" & idDoc & "' and IdEstacion='" & Me.ComboBox2.SelectedItem.id.ToString & "'")
+            Dim idDoc As String = Uri.EscapeDataString(Me.TextBox17.Text.Trim)
+            Me.TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxC a left join MelmeTecUsers b on a.IdUserAutDcto=b.Login and a.IdCompanyUserAutDcto=b.IdCompany" & "&campos=a.*,b.Nombre as NombreUserAut" & "&where=and Idtipotx='" & Me.ComboBox1.SelectedItem.ID.ToString & "' and Idtx=@idtx and IdEstacion='" & Me.ComboBox2.SelectedItem.id.ToString & "'&@idtx=" & idDoc)
             Dim alldata As ApiResponseTXc = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponseTXc)(Me.TextBox2.Text)
             If alldata.status = 100 Then
                 Dim data As List(Of TXcB) = alldata.data
@@ -284,7 +284,7 @@ Partial Public Class Devolucion
                 Me.TextBox13.Text = data.Item(0).IdCompanyUserAutDcto
                 Me.TextBox7.Text = data.Item(0).NombreUserAut
                 Me.TextBox27.Text = data.Item(0).tasa
-                Me.TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a" & "&campos=CodIdBasico,Descripcion as Producto,Precio,Dcto,Cant,Total,0 as Stock,Costo,Margen,0 as IdFamilia, LoginAut as Login, IdCompanyUserAut as IdCompanyAut,Seriales " & "&where=and Idtipotx=" & Me.ComboBox1.SelectedItem.ID.ToString & " and Idtx='" & idDoc & "' and IdEstacion='" & Me.ComboBox2.SelectedItem.id.ToString & "'")
+                Me.TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a" & "&campos=CodIdBasico,Descripcion as Producto,Precio,Dcto,Cant,Total,0 as Stock,Costo,Margen,0 as IdFamilia, LoginAut as Login, IdCompanyUserAut as IdCompanyAut,Seriales " & "&where=and Idtipotx=" & Me.ComboBox1.SelectedItem.ID.ToString & " and Idtx=@idtx and IdEstacion='" & Me.ComboBox2.SelectedItem.id.ToString & "'&@idtx=" & idDoc)
                 Dim allDataD As ApiResponseTXd = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponseTXd)(Me.TextBox2.Text)
                 Dim dataD As List(Of txD2) = allDataD.data
 
@@ -316,7 +316,7 @@ Partial Public Class Devolucion
                 Me.DataGridView1.Columns(11).Visible = False
 
 
-                Me.TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner join MelmeTecTxC b on a.IdCompany=b.IdCompany and a.Idtipotx=b.Idtipotx and a.idtx=b.idtx and a.Idestacion=b.IdEstacion inner join MelmeTecCompanyEstacion c on b.IdEstacion= c.token inner join MelmeTecTx d on b.idtipotx=d.Idtipotx inner join MelmeTecUsers e on b.IdUser=e.login and b.idCompanyUser=e.idCompany" & "&campos=concat(c.etiqueta,'(',d.TitCto,':',b.Idtx,') - ',DATE_FORMAT(b.Fectxserver,'%d/%m/%Y %h:%i:%s %p'),' - ',e.nombre) As Trx,a.CodIdBasico,a.Descripcion as Producto,a.Cant,a.Seriales " & "&where=and b.Idtipotxpadre=" & Me.ComboBox1.SelectedItem.ID.ToString & " and b.Idtxpadre='" & idDoc & "' and b.Idestacionpadre='" & Me.ComboBox2.SelectedItem.id.ToString & "'")
+                Me.TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner join MelmeTecTxC b on a.IdCompany=b.IdCompany and a.Idtipotx=b.Idtipotx and a.idtx=b.idtx and a.Idestacion=b.IdEstacion inner join MelmeTecCompanyEstacion c on b.IdEstacion= c.token inner join MelmeTecTx d on b.idtipotx=d.Idtipotx inner join MelmeTecUsers e on b.IdUser=e.login and b.idCompanyUser=e.idCompany" & "&campos=concat(c.etiqueta,'(',d.TitCto,':',b.Idtx,') - ',DATE_FORMAT(b.Fectxserver,'%d/%m/%Y %h:%i:%s %p'),' - ',e.nombre) As Trx,a.CodIdBasico,a.Descripcion as Producto,a.Cant,a.Seriales " & "&where=and b.Idtipotxpadre=" & Me.ComboBox1.SelectedItem.ID.ToString & " and b.Idtxpadre=@idtx and b.Idestacionpadre='" & Me.ComboBox2.SelectedItem.id.ToString & "'&@idtx=" & idDoc)
 
                 Dim alldataTD As ApiResponseTXdDevo = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponseTXdDevo)(Me.TextBox2.Text)
 

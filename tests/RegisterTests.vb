@@ -194,6 +194,7 @@ Public Class RegisterTests
 
     <Fact>
     Public Sub Devolucion_GuardaParteDeUnaVentaConSuPadreYNoDevuelveMasDeLoVendido()
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecProducto set Descripcion=@d where CodIdBasico=@p&@p=0000000001&@d=" & Uri.EscapeDataString("GASEOSA COLA & LIMON"))
         Dim venta = Documento("1", "4500", "[{""CodIdBasico"":""0000000001"",""Producto"":""GASEOSA COLA 1.5L"",""Precio"":""1500"",""Cant"":""3"",""Total"":""4500"",""Costo"":""3000""}]")
         menu.Button37.PerformClick()
         Dim dev = Abierta(Of Devolucion)()
@@ -214,6 +215,7 @@ Public Class RegisterTests
             Dim cab = Filas("MelmeTecTxC", "IdtipotxPadre,IdtxPadre,IdEstacionPadre,Total,IdAlmO", "where Idtipotx=@p0", 3)(0)
             Assert.Equal({"1", venta, Comercio.estacion, "3000", "1"}, cab.Values.Select(Function(v) v.ToString).ToArray)
             Assert.Equal("2", Filas("MelmeTecTxD", "sum(Cant) as n", "where Idtipotx=@p0", 3)(0)("n").ToString)
+            Assert.Equal("GASEOSA COLA & LIMON", Filas("MelmeTecTxD", "Descripcion", "where Idtipotx=@p0", 3)(0)("Descripcion").ToString)
             Assert.Equal("3000", Filas("MelmeTecTxP", "MontoPagar", "where Idtipotx=@p0", 3)(0)("MontoPagar").ToString)
             Assert.Equal(2, dev.DataGridView4.RowCount)
 
@@ -232,7 +234,10 @@ Public Class RegisterTests
 
     <Fact>
     Public Sub Devolucion_DevolverTodoDevuelveLoVendido()
-        Dim venta = Documento("1", "4500", "[{""CodIdBasico"":""0000000001"",""Producto"":""GASEOSA COLA 1.5L"",""Precio"":""1500"",""Cant"":""3"",""Total"":""4500"",""Costo"":""3000""}]")
+        ' Units, a weighed product (1.75 kg) and a line of millions.
+        Dim venta = Documento("1", "4143706.78", "[{""CodIdBasico"":""0000000001"",""Producto"":""GASEOSA COLA 1.5L"",""Precio"":""1500"",""Cant"":""3"",""Total"":""4500"",""Costo"":""3000""}," &
+                              "{""CodIdBasico"":""0000000003"",""Producto"":""QUESO GAUDA"",""Precio"":""9000"",""Cant"":""1.75"",""Total"":""15750"",""Costo"":""10500""}," &
+                              "{""CodIdBasico"":""0000000004"",""Producto"":""SERVICIO DE ENTREGA"",""Precio"":""4123456.78"",""Cant"":""1"",""Total"":""4123456.78"",""Costo"":""0""}]")
         menu.Button37.PerformClick()
         Dim dev = Abierta(Of Devolucion)()
         dev.ComboBox2.SelectedValue = Comercio.estacion
@@ -240,9 +245,37 @@ Public Class RegisterTests
         dev.Button17.PerformClick()
         dev.Button2.PerformClick()
         Dim lineas = CType(dev.DataGridView3.DataSource, List(Of CajaVenta))
-        Assert.Equal(3, lineas.Sum(Function(l) CDbl(l.Cant)))
+        Assert.Equal(5.75, lineas.Sum(Function(l) CDbl(l.Cant)))
+        Assert.Equal(FormatNumber(4143706.78, Cd), dev.TextBox26.Text)
+        Assert.Equal(FormatNumber(13500, Cd), dev.TextBox23.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Devolucion_UnProductoPesadoSeDevuelveYSeQuitaHastaLoQueQueda()
+        Dim venta = Documento("1", "4500", "[{""CodIdBasico"":""0000000003"",""Producto"":""QUESO GAUDA"",""Precio"":""9000"",""Cant"":""0.5"",""Total"":""4500"",""Costo"":""3000""}]")
+        menu.Button37.PerformClick()
+        Dim dev = Abierta(Of Devolucion)()
+        dev.ComboBox2.SelectedValue = Comercio.estacion
+        dev.TextBox17.Text = venta
+        dev.Button17.PerformClick()
+        Using d As New Dialogos()
+            ' 600 g of the 500 sold, then 400 g, then 100 g taken out again ("Devolver / Quitar").
+            For Each gramos In {"600", "400", "100"}
+                d.Al(Of Pesada)(Sub(f)
+                                    f.TextBox1.Text = gramos
+                                    Tecla(f.TextBox1, Keys.Enter)
+                                End Sub)
+                If gramos = "100" Then dev.Button1.PerformClick()
+                dev.TextBox20.Text = "3"
+                Caracter(dev.TextBox20, ChrW(13))
+            Next
+            ' The sold line: what is left of it.
+            dev.Button4.PerformClick()
+            Assert.Equal({"PRODUCTO YA DEVUELTA LA CANTIDAD MAXIMA EN ESTA DEVOLUCION"}, d.Mensajes)
+        End Using
+        Dim lineas = CType(dev.DataGridView3.DataSource, List(Of CajaVenta))
+        Assert.Equal({0.2, -0.1, 0.4}, lineas.Select(Function(l) CDbl(l.Cant)).ToArray)
         Assert.Equal(FormatNumber(4500, Cd), dev.TextBox26.Text)
-        Assert.Equal(FormatNumber(3000, Cd), dev.TextBox23.Text)
     End Sub
 
     <Fact>

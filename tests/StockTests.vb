@@ -75,9 +75,19 @@ Public Class StockTests
         Return String.Join(" ", CType(fila, Newtonsoft.Json.Linq.JObject).Properties().Select(Function(p) p.Value.ToString))
     End Function
 
+    ''' <summary>Keys one at a time, as the keyboard delivers them to a box (WM_CHAR).</summary>
+    Private Shared Sub Teclear(ByVal caja As TextBox, ByVal texto As String)
+        caja.Focus()
+        caja.SelectAll()
+        For Each c In texto
+            GetType(TextBox).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(caja, {Message.Create(caja.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+        Next
+    End Sub
+
     <Fact>
     Public Sub Ajustes_SavesTheCountedDifferenceInTwoWarehouses()
         Abrir()
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecProducto set Descripcion=@d where CodIdBasico=@p&@p=0000000001&@d=" & Uri.EscapeDataString("GASEOSA COLA & LIMON"))
         Dim ajustes = Pantalla(Of Ajustes)(menu.Button44)
         Assert.Equal("SALA", ajustes.ComboBox2.Text)
         Assert.Equal("BODEGA", ajustes.ComboBox3.Text)
@@ -88,11 +98,30 @@ Public Class StockTests
         Assert.Equal({-3.0, -16.0, 11.0, -19.0}, {CDbl(ajustes.TextBox26.Text), CDbl(ajustes.TextBox25.Text), CDbl(ajustes.TextBox17.Text), CDbl(ajustes.TextBox18.Text)})
         ajustes.Button4.PerformClick()
         Esperar(300)
-        ajustes.Button15.PerformClick()
+        Using d As New Dialogos()
+            ajustes.Button15.PerformClick()
+            Assert.Empty(d.Mensajes)
+        End Using
 
         Assert.Equal(0, ajustes.DataGridView1.RowCount)
         Assert.Equal({7.0, 4.0}, {Stock("1"), Stock("2")})
         Assert.Equal("2", Filas("MelmeTecTxC", "Items", "where Idtipotx=@p0 and Idtx=@p1", 8, 1)(0)("Items").ToString)
+        Assert.Equal("GASEOSA COLA & LIMON", Filas("MelmeTecTxD", "Descripcion", "where Idtipotx=@p0", 8)(0)("Descripcion").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Ajustes_TypedCountsKeepEveryDigitAndRefuseOtherKeys()
+        Abrir()
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=insert into MelmeTecAlmacen (IdCompany, IdAlm, Nombre, IdUbi) values (1, 3, 'A3', 1), (1, 4, 'A4', 1), (1, 5, 'A5', 1), (1, 6, 'A6', 1)")
+        Dim ajustes = Pantalla(Of Ajustes)(menu.Button44)
+        Elegir(ajustes.Button2, "GASEOSA")
+        For Each caja In {ajustes.TextBox37, ajustes.TextBox40, ajustes.TextBox46}
+            Teclear(caja, "-1a2")
+        Next
+        ajustes.TextBox31.Focus()
+        Esperar(100)
+        Assert.Equal({"12.000", "12.000", "12.000", "12.000", "12.000", "12.000"},
+                     {ajustes.TextBox37.Text, ajustes.TextBox40.Text, ajustes.TextBox46.Text, ajustes.TextBox20.Text, ajustes.TextBox38.Text, ajustes.TextBox41.Text})
     End Sub
 
     <Fact>
