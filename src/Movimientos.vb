@@ -321,7 +321,7 @@ Partial Public Class Movimientos
             Dim jdet As String = JsonConvert.SerializeObject(DataGridView1.DataSource)
             Dim jfp As String = ""
 
-            TextBox2.Text = ApiRest("submit=tx&correo=" + Comercio.correorep + "&idcompanyuser=" + UserActual.IdCompany.ToString + "&login=" + UserActual.Login + "&cabecera=" + jsoncb + "&detalle=" + jdet + "&fpago=" + jfp)
+            TextBox2.Text = ApiRest("submit=tx&correo=" + Comercio.correorep + "&idcompanyuser=" + UserActual.IdCompany.ToString + "&login=" + Uri.EscapeDataString(UserActual.Login) + "&cabecera=" + Uri.EscapeDataString(jsoncb) + "&detalle=" + System.Net.WebUtility.UrlEncode(jdet) + "&fpago=" + Uri.EscapeDataString(jfp))
 
             Dim resp As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
             If resp.status = 100 Then

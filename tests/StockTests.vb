@@ -75,6 +75,11 @@ Public Class StockTests
         Return String.Join(" ", CType(fila, Newtonsoft.Json.Linq.JObject).Properties().Select(Function(p) p.Value.ToString))
     End Function
 
+    ''' <summary>GASEOSA's description with an ampersand, which a saved document's lines keep.</summary>
+    Private Shared Sub ConAmpersand()
+        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecProducto set Descripcion=@d where CodIdBasico=@p&@p=0000000001&@d=" & Uri.EscapeDataString("GASEOSA COLA & LIMON"))
+    End Sub
+
     ''' <summary>Keys one at a time, as the keyboard delivers them to a box (WM_CHAR).</summary>
     Private Shared Sub Teclear(ByVal caja As TextBox, ByVal texto As String)
         caja.Focus()
@@ -87,7 +92,7 @@ Public Class StockTests
     <Fact>
     Public Sub Ajustes_SavesTheCountedDifferenceInTwoWarehouses()
         Abrir()
-        ApiRest("submit=sqltransaccion&SERVER_NAME=1&sql=update MelmeTecProducto set Descripcion=@d where CodIdBasico=@p&@p=0000000001&@d=" & Uri.EscapeDataString("GASEOSA COLA & LIMON"))
+        ConAmpersand()
         Dim ajustes = Pantalla(Of Ajustes)(menu.Button44)
         Assert.Equal("SALA", ajustes.ComboBox2.Text)
         Assert.Equal("BODEGA", ajustes.ComboBox3.Text)
@@ -127,6 +132,7 @@ Public Class StockTests
     <Fact>
     Public Sub Compras_SavesPurchasesOfASupplierAsType7WithTheNextNumber()
         Abrir()
+        ConAmpersand()
         Dim compras = Pantalla(Of Compras)(menu.Button39)
         Assert.Equal("SALA", compras.ComboBox2.Text)
         Using d As New Dialogos()
@@ -140,13 +146,17 @@ Public Class StockTests
             Elegir(compras.Button2, "GASEOSA")
             Escribir(compras.TextBox21, cantidad, compras.TextBox22)
             compras.Button3.PerformClick()
-            Tecla(compras.TextBox1, Keys.F10)
+            Using d As New Dialogos()
+                Tecla(compras.TextBox1, Keys.F10)
+                Assert.Empty(d.Mensajes)
+            End Using
         Next
 
         Assert.Equal(0, compras.DataGridView1.RowCount)
         Dim lineas = Filas("MelmeTecTxD", "Idtx,IdAlm,Cant,Costo,Total,LoginAut,IdCompanyUserAut", "where Idtipotx=@p0 order by Idtx", 7)
         Assert.Equal({"1 1 5 1150 5750 11111111-1 CLIENTE DE PRUEBA", "2 1 2 1150 2300 11111111-1 CLIENTE DE PRUEBA"},
                      lineas.Select(AddressOf Texto).ToArray())
+        Assert.Equal("GASEOSA COLA & LIMON", Filas("MelmeTecTxD", "Descripcion", "where Idtipotx=@p0", 7)(0)("Descripcion").ToString)
         Assert.Equal(17.0, Stock("1"))
     End Sub
 
@@ -199,6 +209,7 @@ Public Class StockTests
     <Fact>
     Public Sub Movimientos_TransferMovesTheStockAndKeepsTheTotal()
         Abrir()
+        ConAmpersand()
         Dim movimientos = Pantalla(Of Movimientos)(menu.Button45)
         Elegir(movimientos.Button2, "GASEOSA")
         movimientos.ComboBox12.SelectedIndex = movimientos.ComboBox12.FindStringExact("MOVER A -> BODEGA")
@@ -206,11 +217,15 @@ Public Class StockTests
         movimientos.Button1.PerformClick()
         Assert.Equal(2, movimientos.DataGridView1.RowCount)
         Assert.Equal(0.0, CDbl(movimientos.TextBox3.Text))
-        Tecla(movimientos.TextBox1, Keys.F10)
+        Using d As New Dialogos()
+            Tecla(movimientos.TextBox1, Keys.F10)
+            Assert.Empty(d.Mensajes)
+        End Using
 
         Assert.Equal(0, movimientos.DataGridView1.RowCount)
         Assert.Equal({6.0, 24.0}, {Stock("1"), Stock("2")})
         Assert.Equal("2", Filas("MelmeTecTxC", "Items", "where Idtipotx=@p0 and Idtx=@p1", 9, 1)(0)("Items").ToString)
+        Assert.Equal("GASEOSA COLA & LIMON", Filas("MelmeTecTxD", "Descripcion", "where Idtipotx=@p0", 9)(0)("Descripcion").ToString)
     End Sub
 
     <Fact>
