@@ -68,12 +68,15 @@ Public Class PrintTests
         Dim archivo = Path.GetFullPath(ConfigurationManager.AppSettings("BXLAPIArchivo"))
         File.Delete(archivo)
         EstacionActual.PrinterType = "Bixolon"
-        Dim idtx = Venta("1", Comercio.estacion, New FormaPago With {.Efectivo = "3000", .Vuelto = "0"})
+        ' A payment reference wider than the receipt prints whole, and the printer is still closed.
+        Dim referencia = "VOUCHER 000123456789 AUT 654321"
+        Dim idtx = Venta("1", Comercio.estacion, New FormaPago With {.Tarjeta = "3000", .TarjetaD = referencia})
 
         PrintTx(Comercio.Id, "1", Comercio.estacion, idtx, False, Comercio.impboletafactura)
 
         Dim recibo = File.ReadAllText(archivo)
         Assert.StartsWith("[PrinterOpen 2 ]", recibo)
+        Assert.Contains("Ref." & referencia & Environment.NewLine, recibo)
         Assert.Contains("GASEOSA COLA 1.5L" & Environment.NewLine & "2 x 1,500.00", recibo)
         Assert.Contains("TOTAL" & StrDup(33 - 5 - 8, " ") & "3,000.00", recibo)
         Assert.EndsWith(String.Join(Environment.NewLine, {"[CutPaper]", "[PaperEject 1]", "[TransactionEnd]", "[PrinterClose]", ""}), recibo)
@@ -92,22 +95,6 @@ Public Class PrintTests
         Dim recibo = Cola("MELMETEC_RAW", "GRACIAS POR SU COMPRA")
         Assert.Contains("TOTAL IMPUESTO" & StrDup(40 - 14 - 6, " ") & "391.30" & vbCrLf, recibo)
         Assert.Contains("Ref." & referencia & vbCrLf, recibo)
-    End Sub
-
-    <Fact>
-    Public Sub Reimprimir_Bixolon_ReferenciaLargaCierraLaImpresora()
-        Entrar()
-        Dim archivo = Path.GetFullPath(ConfigurationManager.AppSettings("BXLAPIArchivo"))
-        File.Delete(archivo)
-        EstacionActual.PrinterType = "Bixolon"
-        Dim referencia = "VOUCHER 000123456789 AUT 654321"
-        Dim idtx = Venta("1", Comercio.estacion, New FormaPago With {.Tarjeta = "3000", .TarjetaD = referencia})
-
-        PrintTx(Comercio.Id, "1", Comercio.estacion, idtx, False, Comercio.impboletafactura)
-
-        Dim recibo = File.ReadAllText(archivo)
-        Assert.Contains("Ref." & referencia & Environment.NewLine, recibo)
-        Assert.EndsWith("[PrinterClose]" & Environment.NewLine, recibo)
     End Sub
 
     <Fact>
