@@ -201,10 +201,11 @@ Partial Public Class Devolucion
                     oCajaVenta.IdcompanyAut = idcompany
                     oCajaVenta.Margen = Fila.Cells(8).Value
                     oCajaVenta.Seriales = Fila.Cells(12).Value
-                    For index = 1 To Math.Ceiling(cantidadglinea - cantidadgdv - cantidadgtx)
+                    Dim resto As Decimal = cantidadglinea - cantidadgdv - cantidadgtx
+                    For index = 1 To Math.Ceiling(resto)
                         ' The last line carries what is left of a weighed quantity, e.g. 0.75 of 1.75.
-                        If index > cantidadglinea - cantidadgdv - cantidadgtx Then
-                            oCajaVenta.Cant = cantidadglinea - cantidadgdv - cantidadgtx - index + 1
+                        If index > resto Then
+                            oCajaVenta.Cant = resto - index + 1
                             oCajaVenta.Total = oCajaVenta.Total * oCajaVenta.Cant
                             oCajaVenta.Costo = oCajaVenta.Costo * oCajaVenta.Cant
                         End If
