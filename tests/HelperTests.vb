@@ -135,11 +135,9 @@ Public Class HelperTests
         Dim hallados As String = "", fallo As Exception = Nothing, abierta As Boolean = False
         Using d As New Dialogos()
             d.Al(Of bprod)(Sub(f)
-                               f.TextBox1.Text = "QUESO & PAN"
-                               Esperar(1000)
+                               Buscar(f, "QUESO & PAN")
                                hallados = f.DataGridView1.RowCount & " " & f.CanRegs.Text
-                               f.TextBox1.Text = "NADA"
-                               Esperar(1000)
+                               Buscar(f, "NADA")
                                Try
                                    f.Button1.PerformClick()
                                Catch ex As Exception

@@ -109,4 +109,14 @@ Friend Module Espera
             Threading.Thread.Sleep(20)
         End While
     End Sub
+
+    ''' <summary>Types a search into the product search and waits, as a user waits for the list, until
+    ''' the search for that text has run (bprod's Tic goes back to -1).</summary>
+    Public Sub Buscar(ByVal f As bprod, ByVal texto As String)
+        f.TextBox1.Text = texto
+        Dim fin As Date = Now.AddSeconds(30)
+        Do
+            Esperar(100)
+        Loop Until f.Tic.Text = "-1" OrElse Now > fin
+    End Sub
 End Module

@@ -45,8 +45,7 @@ Public Class StockTests
     Private Shared Sub Elegir(ByVal boton As Button, ByVal texto As String)
         Using d As New Dialogos()
             d.Al(Of bprod)(Sub(f)
-                               f.TextBox1.Text = texto
-                               Esperar(1000)
+                               Buscar(f, texto)
                                f.Button1.PerformClick()
                                If f.Visible Then f.Close()
                            End Sub)

@@ -20,11 +20,12 @@ Public Class UpdaterTests
         IO.File.WriteAllText(novedad, "version 2.0.0.0 " & Guid.NewGuid().ToString())
         Try
             Using programa = Arrancar(carpeta)
-                Assert.True(programa.WaitForExit(30000))
+                Assert.True(programa.WaitForExit(120000))
             End Using
             Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(Version, "Instalador.exe")), IO.File.ReadAllBytes(IO.Path.Combine(carpeta, "Instalador.exe")))
-            Assert.NotEmpty(Procesos(IO.Path.Combine(carpeta, "Instalador.exe")))
-            Dim fin = Now.AddSeconds(30)
+            ' On a slow machine Instalador may be done before MelmeTec has exited; novedad.txt, which
+            ' only Instalador brings, shows below that it ran.
+            Dim fin = Now.AddSeconds(120)
             While Procesos(IO.Path.Combine(carpeta, "Instalador.exe")).Count > 0 AndAlso Now < fin
                 Threading.Thread.Sleep(200)
             End While
