@@ -844,7 +844,7 @@ Partial Public Class Devolucion
 
     End Sub
 
-    'Controles que solo crea el diseñador (los demás están declarados en Devolucion.vb y Devolucion.2.vb).
+    'Controles que solo crea el diseñador (los demás están declarados en Devolucion.vb y Devolucion.Cobro.vb).
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label

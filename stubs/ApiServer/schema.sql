@@ -14,7 +14,7 @@ DROP TABLE IF EXISTS MelmeTecCompany, MelmeTecCompanyEstacion, MelmeTecUsers, Me
     MelmeTecProducto, MelmeTecTxC, MelmeTecTxD, MelmeTecTxP;
 
 -- Companies: correorep is the correo every request carries; the other columns are its settings
--- (the Company class, src/Module1.3.vb and Module1.4.vb).
+-- (the Company class, src/Module1.PaymentAndCompany.vb and Module1.CompanySettings.vb).
 CREATE TABLE MelmeTecCompany (
     Id INT NOT NULL PRIMARY KEY,
     Nombre VARCHAR(100) NOT NULL DEFAULT '',
