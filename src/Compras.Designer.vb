@@ -1060,7 +1060,7 @@ Partial Public Class Compras
 
     End Sub
 
-    ' Controls that no piece file declares.
+    ' Controls declared only here.
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Button2 As System.Windows.Forms.Button

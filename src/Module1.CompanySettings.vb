@@ -36,7 +36,6 @@ Partial Module Module1
         Public Property impinventario As String
         Public Property checkventanega As String
     End Class
-    'End Class Company
 
     Public Class ApiResponseCompany
         Public Property status As Integer
@@ -135,4 +134,3 @@ Partial Module Module1
 #End Region 'API Classes
 
 End Module
-' End Module1

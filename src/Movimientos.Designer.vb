@@ -1087,7 +1087,7 @@ Partial Public Class Movimientos
 
     End Sub
 
-    ' Controls that no piece file declares.
+    ' Controls declared only here.
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label

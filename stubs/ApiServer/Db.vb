@@ -1,8 +1,8 @@
 ' ApiServer: the stand-in for the MelmeTec program's backend.
 ' This file: the MariaDB side shared by the verbs: connections with the session sql_mode the
-' client's SQL needs (server.md §4.4), rows as JSON strings in the SELECT's column order (§1.5),
+' client's SQL needs, rows as JSON strings in the SELECT's column order,
 ' the company of a correo, and typed inserts/upserts from the client's JSON with the numbers
-' normalised from its culture text (§4.5).
+' normalised from its culture text.
 
 Friend Module Db
 

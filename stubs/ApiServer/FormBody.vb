@@ -1,5 +1,5 @@
 ' ApiServer: the stand-in for the MelmeTec program's backend.
-' This file: the request body as the client sends it (server.md §1). The client does not
+' This file: the request body as the client sends it. The client does not
 ' URL-encode, so decoding is lenient: pairs split on "&", each on its first "=", "+" is a space,
 ' "%XX" is a byte, any other "%" stays; then tabla, campos, where and sql turn "|" into "+" and
 ' "~" into "%".

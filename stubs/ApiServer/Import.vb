@@ -1,5 +1,5 @@
 ' ApiServer: the stand-in for the MelmeTec program's backend.
-' This file: the migrarcomerciopro verb (server.md §2.6): the ComercioPro tables varios, clientes,
+' This file: the migrarcomerciopro verb: the ComercioPro tables varios, clientes,
 ' marcas and producto, sent as a JSON array of rows, upserted for the company of correo into
 ' PosUpvarios, PosUpclientes, PosUpc_marcas and MelmeTecProducto. Keys are matched to columns by
 ' name (case-insensitively), through the renames below; unknown keys are left out.

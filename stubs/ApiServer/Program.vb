@@ -1,5 +1,5 @@
 ' ApiServer: the stand-in for the MelmeTec program's backend, the HTTP API that ApiRest
-' (src/Module1.vb) posts to. Specification: shared/notes/server.md and issue 3.
+' (src/Module1.vb) posts to.
 ' This file: start-up, the HttpListener loop, the verb dispatch and the reply envelope.
 
 ''' <summary>One reply: always HTTP 200 with {status, status_message, data}.</summary>

@@ -1,6 +1,6 @@
 ' ApiServer: the stand-in for the MelmeTec program's backend.
 ' This file: the reading and plain-SQL verbs: registrox, registroxSC (with the combo items of
-' todos/todos2), sqltransaccion and CAJADIVISA (server.md §2.1-2.4, §2.7). Pairs "@name=value"
+' todos/todos2), sqltransaccion and CAJADIVISA. Pairs "@name=value"
 ' of the request are bound as the statement's parameters @name.
 
 Friend Module Queries

@@ -1,5 +1,5 @@
 ' ApiServer: the stand-in for the MelmeTec program's backend.
-' This file: the tx verb (server.md §2.5): one MelmeTecTxC row from cabecera, one MelmeTecTxD
+' This file: the tx verb: one MelmeTecTxC row from cabecera, one MelmeTecTxD
 ' row per element of detalle and one MelmeTecTxP row from fpago when it is not empty, in one
 ' database transaction, under a new Idtx = 1 + the largest for (IdCompany, Idtipotx, IdEstacion).
 

@@ -1,8 +1,8 @@
--- ApiServer: the stand-in for the MelmeTec program's backend. Its database (MariaDB), from
--- shared/notes/server.md §3: the tables and columns the client names, MelmeTecTxC and MelmeTecTxP
+-- ApiServer: the stand-in for the MelmeTec program's backend. Its database (MariaDB):
+-- the tables and columns the client names, MelmeTecTxC and MelmeTecTxP
 -- in the column order ImpTx reads by position, and the reference rows every job needs.
 -- Loaded afresh by scripts/backend.sh start|reset (every table is dropped and created again).
--- Amounts are DOUBLE so that the stand-in's replies print zero as "0" (server.md §1.5).
+-- Amounts are DOUBLE so that the stand-in's replies print zero as "0".
 -- The session sql_mode the client's SQL needs is set by the stand-in on each connection.
 
 SET NAMES utf8mb4;
