@@ -67,8 +67,8 @@ Partial Public Class Ajustes
                 ' Tax amount is quantity times the per-unit tax in TextBox29: 3 × 1.90 = 5.70.
                 itm.MontoImpto = formatbd(CDbl(TextBox26.Text) * CDbl(TextBox29.Text))
                 itm.IdImpto = TextBox44.Text
-                Dim json3 As String
-                json3 = JsonConvert.SerializeObject(itm)
+                Dim json As String
+                json = JsonConvert.SerializeObject(itm)
                 Dim existe As Boolean
                 ' The pending file sits beside the executable and is named after the current sale,
                 ' so the program needs write access to its own folder.
@@ -87,7 +87,7 @@ Partial Public Class Ajustes
                 ' The old content goes back after it, which keeps the newest line at the top of
                 ' the file.
                 objWriter = New StreamWriter(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                objWriter.WriteLine(json3)
+                objWriter.WriteLine(json)
                 objWriter.Close()
                 If existe Then
                     objWriter = New StreamWriter(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -118,8 +118,8 @@ Partial Public Class Ajustes
                 itm.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                 itm.MontoImpto = formatbd(FormatRegion(CDbl(TextBox25.Text) * CDbl(TextBox29.Text), Cd))
                 itm.IdImpto = TextBox44.Text
-                Dim json2 As String
-                json2 = JsonConvert.SerializeObject(itm)
+                Dim json As String
+                json = JsonConvert.SerializeObject(itm)
                 Dim existe As Boolean
                 existe = File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
                 Dim conten As Object
@@ -133,7 +133,7 @@ Partial Public Class Ajustes
                 End If
                 Dim objWriter As StreamWriter
                 objWriter = New StreamWriter(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                objWriter.WriteLine(json2)
+                objWriter.WriteLine(json)
                 objWriter.Close()
                 If existe Then
                     objWriter = New StreamWriter(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -159,8 +159,8 @@ Partial Public Class Ajustes
                 itm.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                 itm.MontoImpto = formatbd(FormatRegion(CDbl(TextBox24.Text) * CDbl(TextBox29.Text), Cd))
                 itm.IdImpto = TextBox44.Text
-                Dim json5 As String
-                json5 = JsonConvert.SerializeObject(itm)
+                Dim json As String
+                json = JsonConvert.SerializeObject(itm)
                 Dim existe As Boolean
                 existe = File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
                 Dim conten As Object
@@ -174,7 +174,7 @@ Partial Public Class Ajustes
                 End If
                 Dim objWriter As StreamWriter
                 objWriter = New StreamWriter(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                objWriter.WriteLine(json5)
+                objWriter.WriteLine(json)
                 objWriter.Close()
                 If existe Then
                     objWriter = New StreamWriter(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -241,8 +241,8 @@ Partial Public Class Ajustes
                 itm.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                 itm.MontoImpto = formatbd(FormatRegion(CDbl(TextBox38.Text) * CDbl(TextBox29.Text), Cd))
                 itm.IdImpto = TextBox44.Text
-                Dim json6 As String
-                json6 = JsonConvert.SerializeObject(itm)
+                Dim json As String
+                json = JsonConvert.SerializeObject(itm)
                 Dim existe As Boolean
                 existe = File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
                 Dim conten As Object
@@ -255,7 +255,7 @@ Partial Public Class Ajustes
                 End If
                 Dim objWriter As StreamWriter
                 objWriter = New StreamWriter(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                objWriter.WriteLine(json6)
+                objWriter.WriteLine(json)
                 objWriter.Close()
                 If existe Then
                     objWriter = New StreamWriter(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -281,8 +281,8 @@ Partial Public Class Ajustes
                 itm.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                 itm.MontoImpto = formatbd(FormatRegion(CDbl(TextBox41.Text) * CDbl(TextBox29.Text), Cd))
                 itm.IdImpto = TextBox44.Text
-                Dim json4 As String
-                json4 = JsonConvert.SerializeObject(itm)
+                Dim json As String
+                json = JsonConvert.SerializeObject(itm)
                 Dim existe As Boolean
                 existe = File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
                 Dim conten As Object
@@ -295,7 +295,7 @@ Partial Public Class Ajustes
                 End If
                 Dim objWriter As StreamWriter
                 objWriter = New StreamWriter(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                objWriter.WriteLine(json4)
+                objWriter.WriteLine(json)
                 objWriter.Close()
                 If existe Then
                     objWriter = New StreamWriter(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)

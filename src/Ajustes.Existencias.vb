@@ -27,9 +27,9 @@ Partial Public Class Ajustes
         TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecProducto a inner join PosUpvarios b on a.idcompany=b.idcompany and a.Idfamilia =b.IdVarios and b.tipoitem=2 inner join PosUpvarios c on a.idcompany=c.idcompany and a.Impuesto =c.IdVarios and c.tipoitem=0 inner join PosUpc_marcas d on a.idcompany=d.idcompany and a.marca=d.idmarca" + "&campos=" + "a.*,upper(b.Item) as NFam, concat(upper(c.Item),' ==> ',c.valor*100) as NImp,c.valor*100 as MImp, d.nombre as Nmarca" + "&where=" + "and a.CodIdBasico = '" + datos.Id.Replace("\", "\\").Replace("'", "''") + "'")
 
 
-        Dim jsonDict = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
-        If jsonDict.status = 100 Then
-            Dim Reg As List(Of ProductosT) = jsonDict.data
+        Dim respuesta = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
+        If respuesta.status = 100 Then
+            Dim Reg As List(Of ProductosT) = respuesta.data
             If Reg.Count > 0 Then
                 TextBox30.Text = Reg(0).CostoNeto
                 SepDecFormat(TextBox30, Cd)
@@ -105,9 +105,9 @@ Partial Public Class Ajustes
         TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxD a inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx" + "&campos=" + "sum(a.cant*d.Inventario) as Cantidad" + "&where=" + "and a.CodIdBasico = '" + TextBox1.Text.Replace("\", "\\").Replace("'", "''") + "'")
 
 
-        Dim jsonDict = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
-        If jsonDict.status = 100 Then
-            Dim Reg As List(Of ExisT) = jsonDict.data
+        Dim respuesta = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
+        If respuesta.status = 100 Then
+            Dim Reg As List(Of ExisT) = respuesta.data
             If Reg.Count > 0 Then
                 TextBox21.Text = IIf(Reg(0).Cantidad Is Nothing, "0", Reg(0).Cantidad)
                 SepDecFormat(TextBox21, 3)
@@ -120,10 +120,10 @@ Partial Public Class Ajustes
             TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxD a inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx" + "&campos=" + "sum(a.cant*d.Inventario) as Cantidad" + "&where=" + "and a.CodIdBasico = '" + TextBox1.Text.Replace("\", "\\").Replace("'", "''") + "' and a.IdAlm='" + ComboBox2.SelectedValue.ToString.Replace("\", "\\").Replace("'", "''") + "'")
 
 
-            Dim jsonDict1 = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
+            Dim respuestaAlm = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
             TextBox31.Enabled = True
-            If jsonDict1.status = 100 Then
-                Dim Reg As List(Of ExisT) = jsonDict1.data
+            If respuestaAlm.status = 100 Then
+                Dim Reg As List(Of ExisT) = respuestaAlm.data
                 If Reg.Count > 0 Then
                     TextBox23.Text = IIf(Reg(0).Cantidad Is Nothing, "0", Reg(0).Cantidad)
                     SepDecFormat(TextBox23, 3)
@@ -141,10 +141,10 @@ Partial Public Class Ajustes
             TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxD a inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx" + "&campos=" + "sum(a.cant*d.Inventario) as Cantidad" + "&where=" + "and a.CodIdBasico = '" + TextBox1.Text.Replace("\", "\\").Replace("'", "''") + "' and a.IdAlm='" + ComboBox3.SelectedValue.ToString.Replace("\", "\\").Replace("'", "''") + "'")
 
 
-            Dim jsonDict2 = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
+            Dim respuestaAlm = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
             TextBox32.Enabled = True
-            If jsonDict2.status = 100 Then
-                Dim Reg As List(Of ExisT) = jsonDict2.data
+            If respuestaAlm.status = 100 Then
+                Dim Reg As List(Of ExisT) = respuestaAlm.data
                 If Reg.Count > 0 Then
                     TextBox22.Text = IIf(Reg(0).Cantidad Is Nothing, "0", Reg(0).Cantidad)
                     SepDecFormat(TextBox22, 3)
@@ -164,11 +164,11 @@ Partial Public Class Ajustes
             TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxD a inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx" + "&campos=" + "sum(a.cant*d.Inventario) as Cantidad" + "&where=" + "and a.CodIdBasico = '" + TextBox1.Text.Replace("\", "\\").Replace("'", "''") + "' and a.IdAlm='" + ComboBox4.SelectedValue.ToString.Replace("\", "\\").Replace("'", "''") + "'")
 
 
-            Dim jsonDict3 = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
+            Dim respuestaAlm = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
             TextBox33.Enabled = True
 
-            If jsonDict3.status = 100 Then
-                Dim Reg As List(Of ExisT) = jsonDict3.data
+            If respuestaAlm.status = 100 Then
+                Dim Reg As List(Of ExisT) = respuestaAlm.data
                 If Reg.Count > 0 Then
                     TextBox8.Text = IIf(Reg(0).Cantidad Is Nothing, "0", Reg(0).Cantidad)
                     SepDecFormat(TextBox8, 3)
@@ -187,10 +187,10 @@ Partial Public Class Ajustes
             TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxD a inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx" + "&campos=" + "sum(a.cant*d.Inventario) as Cantidad" + "&where=" + "and a.CodIdBasico = '" + TextBox1.Text.Replace("\", "\\").Replace("'", "''") + "' and a.IdAlm='" + ComboBox1.SelectedValue.ToString.Replace("\", "\\").Replace("'", "''") + "'")
 
 
-            Dim jsonDict4 = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
+            Dim respuestaAlm = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
             TextBox37.Enabled = True
-            If jsonDict4.status = 100 Then
-                Dim Reg As List(Of ExisT) = jsonDict4.data
+            If respuestaAlm.status = 100 Then
+                Dim Reg As List(Of ExisT) = respuestaAlm.data
                 If Reg.Count > 0 Then
                     TextBox36.Text = IIf(Reg(0).Cantidad Is Nothing, "0", Reg(0).Cantidad)
                     SepDecFormat(TextBox36, 3)
@@ -210,10 +210,10 @@ Partial Public Class Ajustes
             TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxD a inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx" + "&campos=" + "sum(a.cant*d.Inventario) as Cantidad" + "&where=" + "and a.CodIdBasico = '" + TextBox1.Text.Replace("\", "\\").Replace("'", "''") + "' and a.IdAlm='" + ComboBox5.SelectedValue.ToString.Replace("\", "\\").Replace("'", "''") + "'")
 
 
-            Dim jsonDict5 = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
+            Dim respuestaAlm = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
             TextBox40.Enabled = True
-            If jsonDict5.status = 100 Then
-                Dim Reg As List(Of ExisT) = jsonDict5.data
+            If respuestaAlm.status = 100 Then
+                Dim Reg As List(Of ExisT) = respuestaAlm.data
                 If Reg.Count > 0 Then
                     TextBox39.Text = IIf(Reg(0).Cantidad Is Nothing, "0", Reg(0).Cantidad)
                     SepDecFormat(TextBox39, 3)
@@ -235,10 +235,10 @@ Partial Public Class Ajustes
             TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxD a inner join MelmeTecTx d on a.Idtipotx=d.Idtipotx" + "&campos=" + "sum(a.cant*d.Inventario) as Cantidad" + "&where=" + "and a.CodIdBasico = '" + TextBox1.Text.Replace("\", "\\").Replace("'", "''") + "' and a.IdAlm='" + ComboBox6.SelectedValue.ToString.Replace("\", "\\").Replace("'", "''") + "'")
 
 
-            Dim jsonDict6 = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
+            Dim respuestaAlm = JsonConvert.DeserializeObject(Of ApiResponseExisT)(TextBox2.Text)
             TextBox46.Enabled = True
-            If jsonDict6.status = 100 Then
-                Dim Reg As List(Of ExisT) = jsonDict6.data
+            If respuestaAlm.status = 100 Then
+                Dim Reg As List(Of ExisT) = respuestaAlm.data
                 If Reg.Count > 0 Then
                     TextBox45.Text = IIf(Reg(0).Cantidad Is Nothing, "0", Reg(0).Cantidad)
                     SepDecFormat(TextBox45, 3)

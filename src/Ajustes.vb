@@ -35,11 +35,11 @@ Partial Public Class Ajustes
     End Sub
     Function NewID()
         TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Max(a.CodIdBasico) as CodIdBasico &where=")
-        Dim objet1 As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
-        If objet1.status = 100 Then
-            Dim blocks As List(Of ProductosT) = objet1.data
-            If blocks.Count > 0 Then
-                Return blocks(0).CodIdBasico + 1
+        Dim respuesta As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
+        If respuesta.status = 100 Then
+            Dim productos As List(Of ProductosT) = respuesta.data
+            If productos.Count > 0 Then
+                Return productos(0).CodIdBasico + 1
             Else
                 Return "1"
             End If
@@ -72,7 +72,7 @@ Partial Public Class Ajustes
         TextBox1.Focus()
     End Sub
     Public Sub LlenarGrid()
-        If noCargar = True Then
+        If puedeCargar = True Then
             Dim TotalCosto As Double = 0, TotalVenta As Double = 0, strjson = "",
                 strjson1 = ""
             Dim Control As Integer
@@ -95,8 +95,8 @@ Partial Public Class Ajustes
                 strjson = strjson + "]}"
                 sr.Close()
 
-                Dim objet1 As ComprasT = JsonConvert.DeserializeObject(Of ComprasT)(strjson)
-                Dim listado As List(Of ItemCompra) = objet1.Ventas
+                Dim compra As ComprasT = JsonConvert.DeserializeObject(Of ComprasT)(strjson)
+                Dim listado As List(Of ItemCompra) = compra.Ventas
                 DataGridView1.DataSource = listado
             Else
                 DataGridView1.DataSource = Nothing
@@ -192,14 +192,14 @@ Partial Public Class Ajustes
                 e.Handled = True
                 Dim Idemp As String = TextBox15.Text, Idcomp As String = TextBox16.Text
                 TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=*" & "&where=and codidbasico='" & Uri.EscapeDataString(TextBox1.Text.PadLeft(10, "0").Replace("\", "\\").Replace("'", "''")) & "'")
-                Dim objet1 As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
-                If objet1.status = 100 Then
+                Dim respuesta As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
+                If respuesta.status = 100 Then
                     Dim procesar As Boolean = True
                     Dim q As Decimal
-                    Dim blocks As List(Of ProductosT) = objet1.data
+                    Dim productos As List(Of ProductosT) = respuesta.data
                     If TextBox14.Text = "-1" Then
                         For Each row As DataGridViewRow In DataGridView1.Rows
-                            If Val(row.Cells(0).Value) = blocks(0).CodIdBasico Then
+                            If Val(row.Cells(0).Value) = productos(0).CodIdBasico Then
                                 q += row.Cells(5).Value
                             End If
                         Next
@@ -215,16 +215,16 @@ Partial Public Class Ajustes
                     If procesar = True Then
                         Dim PrecioFinal As String = "", CodBarra As String, CodIdAmpliado As String, CodIdBasico As String, Descripcion As String, Costo As String, Ventas As String, Exis As String, Utilidad As String, familia As String
 
-                        CodBarra = blocks(0).CodBarra
-                        CodIdBasico = blocks(0).CodIdBasico
-                        CodIdAmpliado = blocks(0).CodIdAmpliado
-                        Descripcion = blocks(0).Descripcion
-                        Ventas = FormatRegion(blocks(0).PrecioVenta * TextBox14.Text, Cd)
-                        Exis = FormatRegion(blocks(0).Exis, Cd)
-                        Costo = FormatRegion(blocks(0).Costo * TextBox14.Text, Cd)
-                        Utilidad = FormatRegion(blocks(0).Margen * TextBox14.Text, 2)
-                        familia = blocks(0).Idfamilia
-                        TextBox9.Text = blocks(0).Descripcion
+                        CodBarra = productos(0).CodBarra
+                        CodIdBasico = productos(0).CodIdBasico
+                        CodIdAmpliado = productos(0).CodIdAmpliado
+                        Descripcion = productos(0).Descripcion
+                        Ventas = FormatRegion(productos(0).PrecioVenta * TextBox14.Text, Cd)
+                        Exis = FormatRegion(productos(0).Exis, Cd)
+                        Costo = FormatRegion(productos(0).Costo * TextBox14.Text, Cd)
+                        Utilidad = FormatRegion(productos(0).Margen * TextBox14.Text, 2)
+                        familia = productos(0).Idfamilia
+                        TextBox9.Text = productos(0).Descripcion
                         System.Media.SystemSounds.Hand.Play()
                         TextBox1.Text = ""
                         TextBox1.Focus()
@@ -257,7 +257,7 @@ Partial Public Class Ajustes
     Sub cargarPublicidad()
     End Sub
 
-    Private Sub Compras_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Ajustes_KeyPress(sender As Object, e As KeyPressEventArgs)
         If e.KeyChar = Convert.ToChar(Keys.Enter) Then
             e.Handled = True
             SendKeys.Send("{TAB}")
@@ -268,9 +268,9 @@ Partial Public Class Ajustes
 
     End Sub
 
-    Private Sub Productos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        noCargar = False
-        noCargar = True
+    Private Sub Ajustes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        puedeCargar = False
+        puedeCargar = True
         LlenarGrid()
         Limpiar()
     End Sub

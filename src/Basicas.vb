@@ -32,7 +32,7 @@ Public Class txD2Ant
     Public Property Cant As String
 End Class
 
-Public Class Estacionesxx
+Public Class EstacionTextos
     Public Property token As String
     Public Property prefijofactura As String
     Public Property encabezadofactura As String

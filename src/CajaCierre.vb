@@ -79,11 +79,11 @@ Public Class CajaCierre
         TotalT03.Text = FormatNumber(0, cd)
         TotalT04.Text = FormatNumber(0, cd)
 
-        Dim misProd As List(Of txMovCajaB)
+        Dim movsCaja As List(Of txMovCajaB)
         If Therpta.status = 100 Then
 
-            misProd = Therpta.data
-            DataGridView1.DataSource = misProd
+            movsCaja = Therpta.data
+            DataGridView1.DataSource = movsCaja
             If DataGridView1.RowCount > 0 Then
                 DataGridView1.Columns(0).Width = 30
                 DataGridView1.Columns(1).Width = 50
@@ -179,7 +179,7 @@ Public Class CajaCierre
 
     End Sub
 
-    Private Sub EstadoResultado_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub CajaCierre_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F9
                 filtrarmov()
@@ -188,7 +188,7 @@ Public Class CajaCierre
         End Select
     End Sub
 
-    Private Sub CajaMov_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub CajaCierre_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LlenarCombos(Me.ComboBox1, Me.TextBox2, "todos=<TODOS>&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecTx a&campos=Idtipotx as Id,Titulo as Nombre&where=where caja<>'0'", "")
         LlenarCombos(Me.ComboBox2, Me.TextBox2, "todos=<TODAS>&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecCompanyEstacion a&campos=Token as Id, Etiqueta as Nombre&where=where Idcompany=" & Comercio.Id.ToString, "")
         LlenarCombos(Me.ComboBox3, Me.TextBox2, "todos=<TODOS>&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecUsers a&campos=login as Id, Nombre as Nombre&where=where (Idcompany=" & UserActual.IdCompany.ToString & " and login='" & UserActual.Login.ToString & "') or (Idcompany=" & UserActual.IdCompany.ToString & " and idnivel>" & UserActual.IdNivel.ToString & ") or (Idcompany=" & Comercio.Id.ToString().ToString & " and idnivel>" & UserActual.IdNivel.ToString & ")", "")

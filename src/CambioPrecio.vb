@@ -6,9 +6,9 @@ Public Class CambioPrecio
         LlenarGrid()
     End Sub
     Public Sub LlenarGrid()
-        If noCargar Then
+        If puedeCargar Then
             Dim complementar = ""
-            Dim LaFamilia As String
+            Dim ElAjuste As String
             Dim ElPrecio As String
             If ComboBox6.SelectedItem.Id <> 0 Then
                 complementar = " and IdFamilia =" & ComboBox6.SelectedItem.Id.ToString & " "
@@ -18,23 +18,23 @@ Public Class CambioPrecio
             End If
             If ComboBox8.Text = "PRECIO DE VENTA" Then
                 If ComboBox7.Text = "AUMENTAR" Then
-                    LaFamilia = "*" & formatbd(1 + TextBox9.Text / 100)
+                    ElAjuste = "*" & formatbd(1 + TextBox9.Text / 100)
                 Else
-                    LaFamilia = "/" & formatbd(1 + TextBox9.Text / 100)
+                    ElAjuste = "/" & formatbd(1 + TextBox9.Text / 100)
                 End If
-                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Codidbasico,descripcion As Producto,CostoNeto as Costo,Margen,PrecioVenta,round(if(CostoNeto=0,0,(Precioventa" & LaFamilia & "-CostoNeto)*100/CostoNeto),2) as MC,round(Precioventa" & LaFamilia & "," & Cd.ToString & ") as PVC&where=" & complementar & "and concat(Codidbasico,codidampliado,descripcion,codbarra) like '~" & Uri.EscapeDataString(TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~")) & "~'")
+                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Codidbasico,descripcion As Producto,CostoNeto as Costo,Margen,PrecioVenta,round(if(CostoNeto=0,0,(Precioventa" & ElAjuste & "-CostoNeto)*100/CostoNeto),2) as MC,round(Precioventa" & ElAjuste & "," & Cd.ToString & ") as PVC&where=" & complementar & "and concat(Codidbasico,codidampliado,descripcion,codbarra) like '~" & Uri.EscapeDataString(TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~")) & "~'")
 
             Else
                 ElPrecio = "round(CostoNeto|CostoNeto*" & formatbd(TextBox9.Text / 100) & "," & Cd.ToString & ")"
-                LaFamilia = "round(if(CostoNeto=0,0,(round(CostoNeto|CostoNeto*" & formatbd(TextBox9.Text / 100) & "," & Cd.ToString & ")-CostoNeto)*100/CostoNeto),2)"
+                ElAjuste = "round(if(CostoNeto=0,0,(round(CostoNeto|CostoNeto*" & formatbd(TextBox9.Text / 100) & "," & Cd.ToString & ")-CostoNeto)*100/CostoNeto),2)"
 
-                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Codidbasico,descripcion As Producto,costo,Margen,PrecioVenta," & LaFamilia & " as MC," & ElPrecio & " as PVC&where=" & complementar & "and concat(Codidbasico,codidampliado,descripcion,codbarra) like '~" & Uri.EscapeDataString(TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~")) & "~'")
+                TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Codidbasico,descripcion As Producto,costo,Margen,PrecioVenta," & ElAjuste & " as MC," & ElPrecio & " as PVC&where=" & complementar & "and concat(Codidbasico,codidampliado,descripcion,codbarra) like '~" & Uri.EscapeDataString(TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~")) & "~'")
             End If
 
             Dim Respu As ApiResponseProductosPrecios = JsonConvert.DeserializeObject(Of ApiResponseProductosPrecios)(TextBox2.Text)
             If Respu.status = 100 Then
-                Dim oListStrings As List(Of ProductosPreciosB) = Respu.data
-                DataGridView1.DataSource = oListStrings
+                Dim precios As List(Of ProductosPreciosB) = Respu.data
+                DataGridView1.DataSource = precios
                 DataGridView1.Columns(0).Width = 100
                 DataGridView1.Columns(2).Width = 80
                 DataGridView1.Columns(3).Width = 80
@@ -80,7 +80,7 @@ Public Class CambioPrecio
         LlenarGrid()
     End Sub
 
-    Private Sub Productos_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub CambioPrecio_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
 
         If e.KeyChar = Convert.ToChar(Keys.Return) Then
             e.Handled = True
@@ -91,8 +91,8 @@ Public Class CambioPrecio
         End If
     End Sub
 
-    Private Sub Productos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        noCargar = False
+    Private Sub CambioPrecio_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        puedeCargar = False
         LlenarCombos(ComboBox5, TextBox2, "todos=<TODAS>&submit=registrox&correo=" & Comercio.correorep & "&tabla=PosUpc_marcas a&campos=idmarca as Id, concat('[',nombre,']') as Nombre&where= order by nombre", "")
         LlenarCombos(ComboBox6, TextBox2, "todos=<TODAS>&submit=registrox&correo=" & Comercio.correorep & "&tabla=PosUpvarios a&campos=IdVarios as Id,concat('[',upper(Item),']') as Nombre&where=and tipoitem=2 order by Nombre", "")
 
@@ -108,7 +108,7 @@ Public Class CambioPrecio
         ComboBox8.Items.Add(New ListItem(1, "PRECIO DE VENTA"))
         ComboBox8.Items.Add(New ListItem(2, "MARGEN DE GANANCIA"))
         ComboBox8.Text = "PRECIO DE VENTA"
-        noCargar = True
+        puedeCargar = True
         LlenarGrid()
         TextBox1.Focus()
     End Sub
@@ -128,18 +128,18 @@ Public Class CambioPrecio
 
         LlenarGrid()
 
-        Dim LaFamilia As String
+        Dim ElAjuste As String
         Dim ElPrecio As String
         Application.DoEvents()
         If (MsgBox("DESEA MODIFICARLE EL PRECIO A " & Label2.Text, MsgBoxStyle.Critical + MsgBoxStyle.YesNo)) = MsgBoxResult.Yes Then
             If ComboBox8.Text = "PRECIO DE VENTA" Then
                 If ComboBox7.Text = "AUMENTAR" Then
-                    LaFamilia = "*" & formatbd(1 + TextBox9.Text / 100)
+                    ElAjuste = "*" & formatbd(1 + TextBox9.Text / 100)
                 Else
-                    LaFamilia = "/" & formatbd(1 + TextBox9.Text / 100)
+                    ElAjuste = "/" & formatbd(1 + TextBox9.Text / 100)
                 End If
 
-                TextBox2.Text = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecProducto a inner join PosUpvarios b on a.Idcompany=b.idcompany and b.tipoitem=0 and a.Impuesto=b.idvarios set  a.Margen=round(if(a.CostoNeto=0,0,(a.Precioventa" & LaFamilia & "-a.CostoNeto)*100/a.CostoNeto),2),a.PrecioVenta=round(a.Precioventa" & LaFamilia & "," & Cd.ToString & "),a.precioneto=round((a.Precioventa)/(1|b.valor)," & Cd.ToString & "),a.costo=round((a.costoneto)/(1|b.valor)," & Cd.ToString & ") where a.IdCompany=" & Comercio.Id.ToString & " " & complemento & " and concat(a.Codidbasico,a.codidampliado,a.descripcion,a.codbarra) like '~" & Uri.EscapeDataString(TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~")) & "~'")
+                TextBox2.Text = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecProducto a inner join PosUpvarios b on a.Idcompany=b.idcompany and b.tipoitem=0 and a.Impuesto=b.idvarios set  a.Margen=round(if(a.CostoNeto=0,0,(a.Precioventa" & ElAjuste & "-a.CostoNeto)*100/a.CostoNeto),2),a.PrecioVenta=round(a.Precioventa" & ElAjuste & "," & Cd.ToString & "),a.precioneto=round((a.Precioventa)/(1|b.valor)," & Cd.ToString & "),a.costo=round((a.costoneto)/(1|b.valor)," & Cd.ToString & ") where a.IdCompany=" & Comercio.Id.ToString & " " & complemento & " and concat(a.Codidbasico,a.codidampliado,a.descripcion,a.codbarra) like '~" & Uri.EscapeDataString(TextBox1.Text.Trim.Replace("\", "\\").Replace("'", "''").Replace(" ", "~")) & "~'")
             Else
                 ElPrecio = "round(a.CostoNeto|(a.CostoNeto*" & formatbd(TextBox9.Text / 100) & ")," & Cd.ToString & ")"
 

@@ -73,7 +73,7 @@ Partial Public Class Compras
             ' This object is reused by all three warehouse blocks. Each block sets every field
             ' again before serializing, so no value carries over from the previous warehouse.
             Dim productoAdd As New ItemCompra
-            Dim usuarioActivo As Object
+            Dim contenidoPrevio As Object
             Dim existeArchivo As Boolean
             Dim leerArchivo As IO.StreamReader
             Dim grabadorArchivo As IO.StreamWriter
@@ -106,13 +106,13 @@ Partial Public Class Compras
                 ' There is one file per transaction, named after the trimmed VtaActual text and
                 ' kept beside the executable.
                 existeArchivo = IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec")
-                usuarioActivo = New Object
+                contenidoPrevio = New Object
                 ' The existing contents are read before the file is truncated, otherwise they
                 ' would be lost.
                 If existeArchivo Then
-                    'LEER ARCHIVO USUARIOACTIVO
+                    'LEER ARCHIVO
                     leerArchivo = New IO.StreamReader(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec", True)
-                    usuarioActivo = leerArchivo.ReadToEnd()
+                    contenidoPrevio = leerArchivo.ReadToEnd()
                     leerArchivo.Close()
                 End If
                 'GRABAR EL ARCHIVO
@@ -123,7 +123,7 @@ Partial Public Class Compras
                     grabadorArchivo = New IO.StreamWriter(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec", True)
                     ' Trimming drops the trailing line break of the old contents, so no blank line
                     ' builds up between items.
-                    grabadorArchivo.WriteLine(Trim(usuarioActivo))
+                    grabadorArchivo.WriteLine(Trim(contenidoPrevio))
                     grabadorArchivo.Close()
                 End If
             End If
@@ -151,12 +151,12 @@ Partial Public Class Compras
                 Dim productSerialized As String = JsonConvert.SerializeObject(productoAdd)
 
                 existeArchivo = IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec")
-                usuarioActivo = New Object
+                contenidoPrevio = New Object
 
                 If existeArchivo Then
-                    'LEER ARCHIVO USUARIOACTIVO
+                    'LEER ARCHIVO
                     leerArchivo = New IO.StreamReader(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec", True)
-                    usuarioActivo = leerArchivo.ReadToEnd()
+                    contenidoPrevio = leerArchivo.ReadToEnd()
                     leerArchivo.Close()
                 End If
                 'GRABAR EL ARCHIVO
@@ -165,7 +165,7 @@ Partial Public Class Compras
                 grabadorArchivo.Close()
                 If existeArchivo Then
                     grabadorArchivo = New IO.StreamWriter(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec", True)
-                    grabadorArchivo.WriteLine(Trim(usuarioActivo))
+                    grabadorArchivo.WriteLine(Trim(contenidoPrevio))
                     grabadorArchivo.Close()
                 End If
             End If
@@ -195,12 +195,12 @@ Partial Public Class Compras
                 Dim productSerialized As String = JsonConvert.SerializeObject(productoAdd)
 
                 existeArchivo = IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec")
-                usuarioActivo = New Object
+                contenidoPrevio = New Object
 
                 If existeArchivo Then
-                    'LEER ARCHIVO USUARIOACTIVO
+                    'LEER ARCHIVO
                     leerArchivo = New IO.StreamReader(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec", True)
-                    usuarioActivo = leerArchivo.ReadToEnd()
+                    contenidoPrevio = leerArchivo.ReadToEnd()
                     leerArchivo.Close()
                 End If
                 'GRABAR EL ARCHIVO
@@ -209,7 +209,7 @@ Partial Public Class Compras
                 grabadorArchivo.Close()
                 If existeArchivo Then
                     grabadorArchivo = New IO.StreamWriter(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec", True)
-                    grabadorArchivo.WriteLine(Trim(usuarioActivo))
+                    grabadorArchivo.WriteLine(Trim(contenidoPrevio))
                     grabadorArchivo.Close()
                 End If
 

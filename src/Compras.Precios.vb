@@ -41,31 +41,31 @@ Partial Public Class Compras
 
         TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a inner join PosUpvarios b on a.idcompany=b.idcompany and a.Idfamilia =b.IdVarios and b.tipoitem=2 inner join PosUpvarios c on a.idcompany=c.idcompany and a.Impuesto =c.IdVarios and c.tipoitem=0 inner join PosUpc_marcas d on a.idcompany=d.idcompany and a.marca=d.idmarca&campos=a.*,upper(b.Item) as NFam, concat(upper(c.Item),' ==> ',c.valor*100) as NImp,c.valor*100 as MImp, d.nombre as Nmarca&where=and a.CodIdBasico = '" & Replace(Productos.Id, "'", "''") & "'")
 
-        Dim OrdenJson As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
-        If OrdenJson.status = 100 Then
-            Dim ListPrecios As List(Of ProductosT) = OrdenJson.data
-            If ListPrecios.Count > 0 Then
-                TextBox30.Text = ListPrecios(0).CostoNeto
+        Dim respuesta As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
+        If respuesta.status = 100 Then
+            Dim registros As List(Of ProductosT) = respuesta.data
+            If registros.Count > 0 Then
+                TextBox30.Text = registros(0).CostoNeto
                 SepDecFormat(TextBox30, Cd)
-                TextBox28.Text = ListPrecios(0).Costo
+                TextBox28.Text = registros(0).Costo
                 SepDecFormat(TextBox28, Cd)
                 TextBox29.Text = FormatNumber((CDbl(TextBox30.Text) - CDbl(TextBox28.Text)), Cd)
-                TextBox27.Text = ListPrecios(0).PrecioVenta
+                TextBox27.Text = registros(0).PrecioVenta
                 SepDecFormat(TextBox27, Cd)
-                TextBox34.Text = ListPrecios(0).PrecioNeto
+                TextBox34.Text = registros(0).PrecioNeto
                 SepDecFormat(TextBox34, Cd)
                 TextBox35.Text = CDbl(TextBox27.Text) - CDbl(TextBox34.Text)
                 SepDecFormat(TextBox35, Cd)
-                TextBox16.Text = ListPrecios(0).PrecioNeto
+                TextBox16.Text = registros(0).PrecioNeto
                 SepDecFormat(TextBox16, Cd)
-                TextBox24.Text = ListPrecios(0).Margen
+                TextBox24.Text = registros(0).Margen
                 SepDecFormat(TextBox24, 2)
-                TextBox42.Text = ListPrecios(0).Margen
+                TextBox42.Text = registros(0).Margen
                 SepDecFormat(TextBox42, 2)
-                TextBox43.Text = ListPrecios(0).MImp
+                TextBox43.Text = registros(0).MImp
                 SepDecFormat(TextBox43, 2)
-                Label26.Text = ListPrecios(0).NImp
-                TextBox44.Text = ListPrecios(0).Impuesto
+                Label26.Text = registros(0).NImp
+                TextBox44.Text = registros(0).Impuesto
             End If
         End If
 

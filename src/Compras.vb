@@ -84,8 +84,8 @@ Partial Public Class Compras
         TextBox1.Focus()
     End Sub
     Public Sub LlenarGrid()
-        ' Nothing is reloaded or recalculated unless noCargar is True.
-        If noCargar = True Then
+        ' Nothing is reloaded or recalculated unless puedeCargar is True.
+        If puedeCargar = True Then
             ' Pending lines live in "<transaction>.melmetec" beside the executable. Without that file
             ' the grid is cleared.
             If IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec") Then
@@ -113,12 +113,12 @@ Partial Public Class Compras
                 Loop While Not lineaActual Is Nothing
                 listaTexto = listaTexto & "]}"
                 objStreamReader.Close()
-                Dim empresaList As ComprasT
-                Dim empresas As List(Of ItemCompra)
-                empresaList = JsonConvert.DeserializeObject(Of ComprasT)(listaTexto)
+                Dim compra As ComprasT
+                Dim lineas As List(Of ItemCompra)
+                compra = JsonConvert.DeserializeObject(Of ComprasT)(listaTexto)
 
-                empresas = empresaList.Ventas
-                DataGridView1.DataSource = empresas
+                lineas = compra.Ventas
+                DataGridView1.DataSource = lineas
             Else
                 DataGridView1.DataSource = Nothing
             End If
@@ -164,26 +164,26 @@ Partial Public Class Compras
             TextBox16.Text = UserActual.IdCompany
             If DataGridView1.RowCount > 0 Then
 
-                Dim T1, T2 As Double
+                Dim SumaCosto, SumaTotal As Double
                 Dim CeldaActual As Integer
                 Dim FilaActual As Integer
                 FilaActual = 0
                 CeldaActual = DataGridView1.CurrentCell.ColumnIndex
 
 
-                ' Column 8 is summed into T2 and column 2 into T1, each value first rounded to 2
+                ' Column 8 is summed into SumaTotal and column 2 into SumaCosto, each value first rounded to 2
                 ' decimals. Rows with a negative column 8 are highlighted.
                 For Each Row As DataGridViewRow In DataGridView1.Rows
-                    T2 = T2 + FormatRegion(CStr(Row.Cells(8).Value), 2)
-                    T1 = T1 + FormatRegion(CStr(Row.Cells(2).Value), 2)
+                    SumaTotal = SumaTotal + FormatRegion(CStr(Row.Cells(8).Value), 2)
+                    SumaCosto = SumaCosto + FormatRegion(CStr(Row.Cells(2).Value), 2)
                     If CDbl(Row.Cells(8).Value) < 0 Then
                         Row.DefaultCellStyle.BackColor = Color.DeepPink
                     Else
                         Row.DefaultCellStyle.BackColor = Color.White
                     End If
                 Next
-                TextBox3.Text = FormatNumber(T2.ToString, Cd)
-                TextBox10.Text = FormatNumber(T1.ToString, Cd)
+                TextBox3.Text = FormatNumber(SumaTotal.ToString, Cd)
+                TextBox10.Text = FormatNumber(SumaCosto.ToString, Cd)
 
                 ' Margin = TextBox3 - TextBox10, and percent = margin / TextBox10 * 100, e.g. 150
                 ' and 100 give 50 and 50.00. These are computed from the formatted texts, so they
@@ -244,7 +244,7 @@ Partial Public Class Compras
         End Select
     End Sub
     Private Sub Compras_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        noCargar = True
+        puedeCargar = True
         LlenarGrid()
         Limpiar()
     End Sub

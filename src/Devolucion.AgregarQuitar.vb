@@ -17,20 +17,20 @@ Partial Public Class Devolucion
 
             TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=*&where=and codidbasico='" & DataGridView1.CurrentRow.Cells(0).Value.ToString.Replace("'", "''") & "'")
             Dim respuesta As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
-            Dim vnoanterior As Boolean
+            Dim esValido As Boolean
 
 
             TextBox14.Text = 1
             If respuesta.status = 100 Then
-                vnoanterior = True
+                esValido = True
 
                 Dim misdatos As List(Of Module1.ProductosT) = respuesta.data
-                Dim miExist As Integer = 0
-                Dim miAdquirido As Integer = 0
-                Dim miAdquiridoAcum As Integer = 0
+                Dim cantidad As Integer = 0
+                Dim cantDevuelta As Integer = 0
+                Dim cantEnDevolucion As Integer = 0
                 For Each row As DataGridViewRow In DataGridView1.Rows
                     If Val(row.Cells(0).Value) = CDbl(misdatos(0).CodIdBasico) Then
-                        miExist = miExist + row.Cells(4).Value
+                        cantidad = cantidad + row.Cells(4).Value
                     End If
                 Next
 
@@ -38,28 +38,28 @@ Partial Public Class Devolucion
                 If DataGridView4.RowCount > 0 Then
                     For Each row As DataGridViewRow In DataGridView4.Rows
                         If Val(row.Cells(1).Value) = CDbl(misdatos(0).CodIdBasico) Then
-                            miAdquirido = miAdquirido + row.Cells(3).Value
+                            cantDevuelta = cantDevuelta + row.Cells(3).Value
                         End If
                     Next
                 End If
 
-                If miExist - miAdquirido > 0 Then
+                If cantidad - cantDevuelta > 0 Then
                     ''acumulamos la compra sin devol
                     For Each row As DataGridViewRow In DataGridView3.Rows
                         If Val(row.Cells(0).Value) = CDbl(misdatos(0).CodIdBasico) Then
-                            miAdquiridoAcum = miAdquiridoAcum + row.Cells(4).Value
+                            cantEnDevolucion = cantEnDevolucion + row.Cells(4).Value
                         End If
                     Next
-                    If miExist - miAdquirido - miAdquiridoAcum > 0 Then
-                        vnoanterior = True
+                    If cantidad - cantDevuelta - cantEnDevolucion > 0 Then
+                        esValido = True
                     Else
-                        vnoanterior = False
+                        esValido = False
                     End If
                 Else
-                    vnoanterior = False
+                    esValido = False
                 End If
 
-                If vnoanterior = True Then 'revisamos que el producto exista y que no se pase de la cantidad disponible en la compra
+                If esValido = True Then 'revisamos que el producto exista y que no se pase de la cantidad disponible en la compra
                     Dim newitem As New CajaVenta()
                     newitem.CodIdBasico = misdatos(0).CodIdBasico
                     newitem.Producto = misdatos(0).Descripcion
@@ -77,7 +77,7 @@ Partial Public Class Devolucion
                     newitem.Margen = FormatRegion(misdatos(0).Margen * TextBox14.Text, 2)
 
 
-                    For i = 1 To miExist - miAdquirido - miAdquiridoAcum
+                    For i = 1 To cantidad - cantDevuelta - cantEnDevolucion
                         Dim jsonstring As String = JsonConvert.SerializeObject(newitem)
 
                         Dim existe As Boolean = File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -121,31 +121,31 @@ Partial Public Class Devolucion
 
                 TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=*&where=and codidbasico='" & DataGridView3.CurrentRow.Cells(0).Value.ToString.PadLeft(10, "0"c).Replace("'", "''") & "'")
                 Dim respuesta As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
-                Dim vnoanterior As Boolean
+                Dim esValido As Boolean
 
                 If respuesta.status = 100 Then
-                    vnoanterior = True
+                    esValido = True
 
                     Dim misdatos As List(Of Module1.ProductosT) = respuesta.data
-                    Dim miExist As Integer = 0
-                    Dim miAdquirido As Integer = 0
-                    Dim miAdquiridoAcum As Integer = 0
+                    Dim cantidad As Integer = 0
+                    Dim cantDevuelta As Integer = 0
+                    Dim cantEnDevolucion As Integer = 0
                     For Each row As DataGridViewRow In DataGridView3.Rows
                         If Val(row.Cells(0).Value) = CDbl(misdatos(0).CodIdBasico) Then
-                            miExist = miExist + row.Cells(4).Value
+                            cantidad = cantidad + row.Cells(4).Value
                         End If
                     Next
 
-                    If miExist > 0 Then
-                        vnoanterior = True 'revisamos que el producto exista y que no se pase de la cantidad disponible en la compra
+                    If cantidad > 0 Then
+                        esValido = True 'revisamos que el producto exista y que no se pase de la cantidad disponible en la compra
                     Else
                         MsgBox("PRODUCTO YA NO HAY MAS EN ESTA DEVOLUCION PARA DEVOLVER")
-                        vnoanterior = False
+                        esValido = False
                         TextBox20.Focus()
                     End If
 
 
-                    If vnoanterior = True Then
+                    If esValido = True Then
                         Dim newitem As New CajaVenta()
                         newitem.CodIdBasico = misdatos(0).CodIdBasico
                         newitem.Producto = misdatos(0).Descripcion
@@ -225,33 +225,33 @@ Partial Public Class Devolucion
 
                 TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=*&where=and codidbasico='" & DataGridView3.CurrentRow.Cells(0).Value.ToString.PadLeft(10, "0"c).Replace("'", "''") & "'")
                 Dim respuesta As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
-                Dim vnoanterior As Boolean
+                Dim esValido As Boolean
 
                 If respuesta.status = 100 Then
-                    vnoanterior = True
+                    esValido = True
 
                     Dim misdatos As List(Of Module1.ProductosT) = respuesta.data
-                    Dim miExist As Integer = 0
-                    Dim miAdquirido As Integer = 0
-                    Dim miAdquiridoAcum As Integer = 0
+                    Dim cantidad As Integer = 0
+                    Dim cantDevuelta As Integer = 0
+                    Dim cantEnDevolucion As Integer = 0
                     For Each row As DataGridViewRow In DataGridView3.Rows
                         If Val(row.Cells(0).Value) = CDbl(misdatos(0).CodIdBasico) Then
-                            miExist = miExist + row.Cells(4).Value
+                            cantidad = cantidad + row.Cells(4).Value
                         End If
                     Next
 
-                    If miExist > 0 Then
+                    If cantidad > 0 Then
 
-                        vnoanterior = True 'revisamos que el producto exista y que no se pase de la cantidad disponible en la compra
+                        esValido = True 'revisamos que el producto exista y que no se pase de la cantidad disponible en la compra
 
                     Else
                         MsgBox("PRODUCTO YA NO HAY MAS EN ESTA DEVOLUCION PARA DEVOLVER")
-                        vnoanterior = False
+                        esValido = False
                         TextBox20.Focus()
                     End If
 
 
-                    If vnoanterior = True Then
+                    If esValido = True Then
                         Dim newitem As New CajaVenta()
                         newitem.CodIdBasico = misdatos(0).CodIdBasico
                         newitem.Producto = misdatos(0).Descripcion
@@ -268,7 +268,7 @@ Partial Public Class Devolucion
                         newitem.IdcompanyAut = miIdCompanyAut
                         newitem.Margen = FormatRegion(misdatos(0).Margen * TextBox14.Text, 2)
 
-                        For i = 1 To miExist
+                        For i = 1 To cantidad
                             Dim jsonstring As String = JsonConvert.SerializeObject(newitem)
 
                             Dim existe As Boolean = File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")

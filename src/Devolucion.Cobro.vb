@@ -20,39 +20,39 @@ Partial Public Class Devolucion
             Dim cierre As FormaPago
             cierre = CierreVta(TextBox24.Text * TextBox27.Text, "0.00", "0.00", "0.00", "0.00", "", TextBox27.Text)
             If cierre.Ok Then
-                Dim mipedido As New txC
-                mipedido.IdCompany = Comercio.Id
-                mipedido.IdEstacion = Comercio.estacion
-                mipedido.Idtipotx = "3"
-                mipedido.Idtx = VtaActual.Text
-                mipedido.IdUser = UserActual.Login
-                mipedido.IdUserAutDcto = TextBox9.Text
-                mipedido.Costo = formatbd(TextBox23.Text)
-                mipedido.Margen = formatbd(TextBox22.Text)
-                mipedido.MargenDcto = formatbd(TextBox21.Text)
-                mipedido.Dcto = formatbd(TextBox25.Text)
-                mipedido.DctoAplicado = formatbd(FormatNumber(TextBox25.Text / TextBox26.Text * 100, 2))
-                mipedido.SubTotal = formatbd(TextBox26.Text)
-                mipedido.Total = formatbd(TextBox24.Text)
-                mipedido.Fectxclient = String.Concat(Now.Year.ToString, "-", Now.Month.ToString, "-", Now.Day.ToString, " ", Now.Hour.ToString, ":", Now.Minute.ToString, ":", Now.Second.ToString)
-                mipedido.Items = DataGridView3.RowCount.ToString
-                mipedido.Contado = cierre.Contado
-                mipedido.Credito = cierre.Credito
-                mipedido.Cobrado = cierre.Contado
-                mipedido.AutDctoIdCompany = TextBox13.Text
-                mipedido.AutDctoLogin = TextBox6.Text
-                mipedido.IdCompanyUser = UserActual.IdCompany
-                mipedido.IdtipotxPadre = ComboBox1.SelectedItem.ID.ToString
-                mipedido.IdtxPadre = TextBox17.Text
-                mipedido.IdEstacionPadre = ComboBox2.SelectedItem.ID.ToString
-                mipedido.IdAlmO = ComboBox10.SelectedValue
-                mipedido.IdAlmD = ComboBox10.SelectedValue
-                mipedido.motivo = ""
-                mipedido.DAmpliado = ""
-                mipedido.IdBen = ""
-                mipedido.Referencia = ""
+                Dim cabecera As New txC
+                cabecera.IdCompany = Comercio.Id
+                cabecera.IdEstacion = Comercio.estacion
+                cabecera.Idtipotx = "3"
+                cabecera.Idtx = VtaActual.Text
+                cabecera.IdUser = UserActual.Login
+                cabecera.IdUserAutDcto = TextBox9.Text
+                cabecera.Costo = formatbd(TextBox23.Text)
+                cabecera.Margen = formatbd(TextBox22.Text)
+                cabecera.MargenDcto = formatbd(TextBox21.Text)
+                cabecera.Dcto = formatbd(TextBox25.Text)
+                cabecera.DctoAplicado = formatbd(FormatNumber(TextBox25.Text / TextBox26.Text * 100, 2))
+                cabecera.SubTotal = formatbd(TextBox26.Text)
+                cabecera.Total = formatbd(TextBox24.Text)
+                cabecera.Fectxclient = String.Concat(Now.Year.ToString, "-", Now.Month.ToString, "-", Now.Day.ToString, " ", Now.Hour.ToString, ":", Now.Minute.ToString, ":", Now.Second.ToString)
+                cabecera.Items = DataGridView3.RowCount.ToString
+                cabecera.Contado = cierre.Contado
+                cabecera.Credito = cierre.Credito
+                cabecera.Cobrado = cierre.Contado
+                cabecera.AutDctoIdCompany = TextBox13.Text
+                cabecera.AutDctoLogin = TextBox6.Text
+                cabecera.IdCompanyUser = UserActual.IdCompany
+                cabecera.IdtipotxPadre = ComboBox1.SelectedItem.ID.ToString
+                cabecera.IdtxPadre = TextBox17.Text
+                cabecera.IdEstacionPadre = ComboBox2.SelectedItem.ID.ToString
+                cabecera.IdAlmO = ComboBox10.SelectedValue
+                cabecera.IdAlmD = ComboBox10.SelectedValue
+                cabecera.motivo = ""
+                cabecera.DAmpliado = ""
+                cabecera.IdBen = ""
+                cabecera.Referencia = ""
 
-                Dim jsonx As String = JsonConvert.SerializeObject(mipedido)
+                Dim jsonx As String = JsonConvert.SerializeObject(cabecera)
                 Dim jsond As String = JsonConvert.SerializeObject(DataGridView3.DataSource)
                 Dim jsoncierre As String = JsonConvert.SerializeObject(cierre)
                 TextBox2.Text = ApiRest(String.Concat("submit=tx&correo=", Comercio.correorep, "&idcompanyuser=", UserActual.IdCompany.ToString, "&login=", Uri.EscapeDataString(UserActual.Login), "&cabecera=", Uri.EscapeDataString(jsonx), "&detalle=", System.Net.WebUtility.UrlEncode(jsond), "&fpago=", Uri.EscapeDataString(jsoncierre)))
@@ -119,7 +119,7 @@ Partial Public Class Devolucion
         If File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec") Then
             File.Delete(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
         End If
-        noCargar = True
+        puedeCargar = True
 
         TextBox3.Text = FormatNumber(0, Cd)
         TextBox4.Text = FormatNumber(0, Cd)
@@ -222,13 +222,13 @@ Partial Public Class Devolucion
                             oread.Close()
                         End If
 
-                        Dim win As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                        win.WriteLine(stringjson)
-                        win.Close()
+                        Dim writer As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
+                        writer.WriteLine(stringjson)
+                        writer.Close()
                         If existe Then
-                            Dim skyfile As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
-                            skyfile.WriteLine(Trim(prevalor))
-                            skyfile.Close()
+                            Dim appendWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
+                            appendWriter.WriteLine(Trim(prevalor))
+                            appendWriter.Close()
                         End If
 
                     Next

@@ -95,7 +95,7 @@ Partial Public Class Devolucion
 
     End Sub
     Sub LlenarGrid()
-        If noCargar Then
+        If puedeCargar Then
             If IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & Me.VtaActual.Text.Trim & ".melmetec") Then
                 Dim line As String = ""
                 Dim json As String = "{ Ventas: ["

@@ -62,8 +62,8 @@ Public Class EntSalcaja
 
                 Dim fp As String = Newtonsoft.Json.JsonConvert.SerializeObject(ad)
                 TextBox2.Text = ApiRest("submit=tx&correo=" & Comercio.correorep & "&idcompanyuser=" & UserActual.IdCompany.ToString & "&login=" & UserActual.Login & "&cabecera=" & Uri.EscapeDataString(cabecera) & "&detalle=" & Detalle & "&fpago=" & Uri.EscapeDataString(fp))
-                Dim Contacto As ApiResponse = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
-                If Contacto.status = 100 Then
+                Dim resp As ApiResponse = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponse)(TextBox2.Text)
+                If resp.status = 100 Then
                     MsgBox("TRANSACCION GUARDADA", MsgBoxStyle.Information)
                     Me.Close()
                 Else

@@ -30,7 +30,7 @@ Public Class Estaciones
         Dim resp As String = LeerEstacion(ComboBox1.SelectedItem.Id)
         Dim estacion As ApiResponseEstacionesT = JsonConvert.DeserializeObject(Of ApiResponseEstacionesT)(resp)
         If estacion.status <> 100 Then Exit Sub
-        Dim textos As Estacionesxx = JsonConvert.DeserializeObject(Of ApiResponseEst)(resp).data(0)
+        Dim textos As EstacionTextos = JsonConvert.DeserializeObject(Of ApiResponseEst)(resp).data(0)
         With estacion.data(0)
             ComboBox2.Text = .impboletafactura
             ComboBox3.Text = .impmeson

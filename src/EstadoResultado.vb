@@ -5,17 +5,17 @@ Public Class EstadoResultado
         filtrarmov()
     End Sub
     Public Sub filtrarmov()
-        Dim resp As ApiResponseTxMovCaja, fechad, fechah As String, cajanom As String, estacion As String, dctoid As String, tipotx As String, login As String, modalidadsel As String, tipopagosel As String
+        Dim resp As ApiResponseTxMovCaja, fechad, fechah As String, responsable As String, estacion As String, dctoid As String, tipotx As String, login As String, modalidadsel As String, tipopagosel As String
         fechad = DesdeFec.Value.Year.ToString & "-" & DesdeFec.Value.Month.ToString & "-" & DesdeFec.Value.Day.ToString & " " & DesdeFec.Value.Hour.ToString & ":" & DesdeFec.Value.Minute.ToString & ":" & DesdeFec.Value.Second.ToString
         fechah = HastaFec.Value.Year.ToString & "-" & HastaFec.Value.Month.ToString & "-" & HastaFec.Value.Day.ToString & " " & HastaFec.Value.Hour.ToString & ":" & HastaFec.Value.Minute.ToString & ":" & HastaFec.Value.Second.ToString
         'buscar movimientos
-        tipotx = "" : estacion = "" : login = "" : dctoid = "" : cajanom = "" : modalidadsel = "" : tipopagosel = ""
+        tipotx = "" : estacion = "" : login = "" : dctoid = "" : responsable = "" : modalidadsel = "" : tipopagosel = ""
         'filtro tx
         If ComboBox1.SelectedValue <> "0" Then tipotx = " and a.Idtipotx='" & ComboBox1.SelectedValue.ToString & "' "
         If ComboBox2.SelectedValue <> "0" Then estacion = " and a.IdEstacion='" & ComboBox2.SelectedValue.ToString & "' "
         If ComboBox3.SelectedValue <> "0" Then login = " and a.login='" & ComboBox3.SelectedValue.ToString & "' "
         If TextBox17.Text <> "" Then dctoid = " and Idtx=@idtx "
-        If TextBox1.Text <> "" Then cajanom = " and IdResponsable=@responsable "
+        If TextBox1.Text <> "" Then responsable = " and IdResponsable=@responsable "
         Select Case ComboBox5.Text
             Case "CONTADO"
                 modalidadsel = " and contado<>0 "
@@ -38,13 +38,13 @@ Public Class EstadoResultado
             Case "TIPO ADICIONAL 04"
                 tipopagosel = " and tipo04<>0 "
         End Select
-        TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxP a left Join MelmeTecTx b on a.Idtipotx=b.Idtipotx left join MelmeTecCompanyEstacion c on a.IdEstacion=c.token left join PosUpclientes d on a.IdResponsable = d.rut and a.Idcompany=d.Idcompany left join MelmeTecUsers e on a.login=e.login and a.IdcompanyUser=e.IdCompany&campos=e.nombre as UserName,b.TitCto as Tx,a.Idtipotx,a.IdEstacion,c.etiqueta as Estacion,Idtx, DATE_FORMAT(a.Fectxclient,'%d/%m/%Y %h:%i:%s %p') as Fecha, MontoPagar*b.caja as Total,Contado*b.caja as Contado,Credito*b.caja As Credito,(Efectivo-vuelto)*b.caja as Efectivo,Tarjeta*b.caja as Tarjetas,cheque*b.caja as Cheques,Tipo01*b.caja as Tipo01,Tipo02*b.caja as Tipo02,Tipo03*b.caja as Tipo03,Tipo04*b.caja as Tipo04,a.IdResponsable,d.Nombre as NomBeneficiario&where=and a.Fectxclient between '" & fechad & "' and '" & fechah & "'" & tipotx & estacion & login & dctoid & cajanom & modalidadsel & tipopagosel & " order by a.Fectxclient asc&@idtx=" & Uri.EscapeDataString(TextBox17.Text.Trim) & "&@responsable=" & Uri.EscapeDataString(TextBox1.Text.Trim))
+        TextBox2.Text = ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=MelmeTecTxP a left Join MelmeTecTx b on a.Idtipotx=b.Idtipotx left join MelmeTecCompanyEstacion c on a.IdEstacion=c.token left join PosUpclientes d on a.IdResponsable = d.rut and a.Idcompany=d.Idcompany left join MelmeTecUsers e on a.login=e.login and a.IdcompanyUser=e.IdCompany&campos=e.nombre as UserName,b.TitCto as Tx,a.Idtipotx,a.IdEstacion,c.etiqueta as Estacion,Idtx, DATE_FORMAT(a.Fectxclient,'%d/%m/%Y %h:%i:%s %p') as Fecha, MontoPagar*b.caja as Total,Contado*b.caja as Contado,Credito*b.caja As Credito,(Efectivo-vuelto)*b.caja as Efectivo,Tarjeta*b.caja as Tarjetas,cheque*b.caja as Cheques,Tipo01*b.caja as Tipo01,Tipo02*b.caja as Tipo02,Tipo03*b.caja as Tipo03,Tipo04*b.caja as Tipo04,a.IdResponsable,d.Nombre as NomBeneficiario&where=and a.Fectxclient between '" & fechad & "' and '" & fechah & "'" & tipotx & estacion & login & dctoid & responsable & modalidadsel & tipopagosel & " order by a.Fectxclient asc&@idtx=" & Uri.EscapeDataString(TextBox17.Text.Trim) & "&@responsable=" & Uri.EscapeDataString(TextBox1.Text.Trim))
         resp = JsonConvert.DeserializeObject(Of ApiResponseTxMovCaja)(TextBox2.Text)
         TotalTx.Text = FormatNumber(0, Cd)
         TotalContado.Text = FormatNumber(0, Cd) : TotalCredito.Text = FormatNumber(0, Cd) : TotalEfectivo.Text = FormatNumber(0, Cd) : TotalTarjeta.Text = FormatNumber(0, Cd) : TotalCheque.Text = FormatNumber(0, Cd) : TotalT01.Text = FormatNumber(0, Cd) : TotalT02.Text = FormatNumber(0, Cd) : TotalT03.Text = FormatNumber(0, Cd) : TotalT04.Text = FormatNumber(0, Cd)
         If resp.status = 100 Then
-            Dim clientes As List(Of txMovCajaB) = resp.data
-            DataGridView1.DataSource = clientes
+            Dim movsCaja As List(Of txMovCajaB) = resp.data
+            DataGridView1.DataSource = movsCaja
             If DataGridView1.RowCount > 0 Then
                 DataGridView1.Columns(0).Width = 30
                 DataGridView1.Columns(1).Width = 50
@@ -107,7 +107,7 @@ Public Class EstadoResultado
         End Select
     End Sub
 
-    Private Sub CajaMov_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub EstadoResultado_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         LlenarCombos(ComboBox1, TextBox2, "todos=<TODOS>&submit=registroxSC&correo=" + Comercio.correorep + "&tabla=MelmeTecTx a&campos=Idtipotx as Id,Titulo as Nombre&where=where caja<>'0'", "")
         LlenarCombos(ComboBox2, TextBox2, "todos=<TODAS>&submit=registroxSC&correo=" + Comercio.correorep + "&tabla=MelmeTecCompanyEstacion a&campos=Token as Id, Etiqueta as Nombre&where=where Idcompany=" & Comercio.Id.ToString, "")
         LlenarCombos(ComboBox3, TextBox2, "todos=<TODOS>&submit=registroxSC&correo=" + Comercio.correorep + "&tabla=MelmeTecUsers a&campos=login as Id, Nombre as Nombre&where=where (Idcompany=" & UserActual.IdCompany.ToString & " and login='" & UserActual.Login.ToString & "') or (Idcompany=" & UserActual.IdCompany.ToString & " and idnivel>" & UserActual.IdNivel.ToString & ") or (Idcompany=" & Comercio.Id.ToString.ToString & " and idnivel>" & UserActual.IdNivel.ToString & ")", "")

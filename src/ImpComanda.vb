@@ -15,26 +15,26 @@ Public Class ImpComanda
 #Region "Rutinas Generales del Formulario"
     Public Sub ActualizaComanda()
 
-        Dim resultsignup As String
+        Dim respuesta As String
 
-        resultsignup = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecRESComandas set estatus= 200 where IdCompany=@empresa and idubi=@ubi and IdComanda = @comanda&@empresa=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdCompany").Value.ToString) & "&@ubi=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdUbi").Value.ToString) & "&@comanda=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdComanda").Value.ToString))
+        respuesta = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecRESComandas set estatus= 200 where IdCompany=@empresa and idubi=@ubi and IdComanda = @comanda&@empresa=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdCompany").Value.ToString) & "&@ubi=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdUbi").Value.ToString) & "&@comanda=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdComanda").Value.ToString))
 
     End Sub
     Sub ActualizaTx()
-        Dim resultsignup As String
+        Dim respuesta As String
 
-        resultsignup = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecTxC set impfactura=200 where IdCompany=@empresa and Idtipotx=@tipo and Idestacion=@estacion and Idtx = @idtx&@empresa=" & Uri.EscapeDataString(Comercio.Id.ToString) & "&@tipo=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(3).Value.ToString) & "&@estacion=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(2).Value.ToString) & "&@idtx=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(4).Value.ToString))
+        respuesta = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecTxC set impfactura=200 where IdCompany=@empresa and Idtipotx=@tipo and Idestacion=@estacion and Idtx = @idtx&@empresa=" & Uri.EscapeDataString(Comercio.Id.ToString) & "&@tipo=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(3).Value.ToString) & "&@estacion=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(2).Value.ToString) & "&@idtx=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(4).Value.ToString))
 
     End Sub
 
     Sub llenarGridTx()
         'ACTUALIZAR DATOS------------------------------------------------------------------------------
-        Dim resultsignup As String
+        Dim respuesta As String
 
-        resultsignup = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a left Join MelmeTecTx b on a.Idtipotx=b.Idtipotx left join MelmeTecCompanyEstacion c on a.IdEstacion=c.token left join PosUpclientes d on a.IdResponsable = d.rut and a.Idcompany=d.Idcompany left join MelmeTecUsers e on a.login=e.login and a.IdcompanyUser=e.IdCompany inner join MelmeTecTxC f on a.idcompany=f.idcompany and a.idtipotx=f.idtipotx and a.idtx=f.idtx and a.idestacion=f.idestacion  &campos=e.nombre as UserName,b.TitCto as Tx,a.Idtipotx,a.IdEstacion,c.etiqueta as Estacion,a.Idtx, DATE_FORMAT(a.Fectxclient,'%d/%m/%Y %h:%i:%s %p') as Fecha, format(a.MontoPagar*b.caja,2) as Total,format(a.Contado*b.caja,2) as Contado,format(a.Credito*b.caja,2) As Credito,(a.Efectivo-a.vuelto)*b.caja as Efectivo,a.Tarjeta*b.caja as Tarjetas,a.cheque*b.caja as Cheques,a.Tipo01*b.caja as Tipo01,a.Tipo02*b.caja as Tipo02,a.Tipo03*b.caja as Tipo03,a.Tipo04*b.caja as Tipo04,a.IdResponsable,d.Nombre as NomBeneficiario&where= and c.impboletafactura=@token and f.impfactura in (100,101) order by a.Fectxclient desc limit 1&@token=" & Uri.EscapeDataString(EstacionActual.token))
+        respuesta = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a left Join MelmeTecTx b on a.Idtipotx=b.Idtipotx left join MelmeTecCompanyEstacion c on a.IdEstacion=c.token left join PosUpclientes d on a.IdResponsable = d.rut and a.Idcompany=d.Idcompany left join MelmeTecUsers e on a.login=e.login and a.IdcompanyUser=e.IdCompany inner join MelmeTecTxC f on a.idcompany=f.idcompany and a.idtipotx=f.idtipotx and a.idtx=f.idtx and a.idestacion=f.idestacion  &campos=e.nombre as UserName,b.TitCto as Tx,a.Idtipotx,a.IdEstacion,c.etiqueta as Estacion,a.Idtx, DATE_FORMAT(a.Fectxclient,'%d/%m/%Y %h:%i:%s %p') as Fecha, format(a.MontoPagar*b.caja,2) as Total,format(a.Contado*b.caja,2) as Contado,format(a.Credito*b.caja,2) As Credito,(a.Efectivo-a.vuelto)*b.caja as Efectivo,a.Tarjeta*b.caja as Tarjetas,a.cheque*b.caja as Cheques,a.Tipo01*b.caja as Tipo01,a.Tipo02*b.caja as Tipo02,a.Tipo03*b.caja as Tipo03,a.Tipo04*b.caja as Tipo04,a.IdResponsable,d.Nombre as NomBeneficiario&where= and c.impboletafactura=@token and f.impfactura in (100,101) order by a.Fectxclient desc limit 1&@token=" & Uri.EscapeDataString(EstacionActual.token))
 
         'CONVERTIR DE JSONA OBJETO-------------------------------------------------------------------------
-        Dim ApiResponseTx As ApiResponseTxMovCaja = JsonConvert.DeserializeObject(Of ApiResponseTxMovCaja)(resultsignup)
+        Dim ApiResponseTx As ApiResponseTxMovCaja = JsonConvert.DeserializeObject(Of ApiResponseTxMovCaja)(respuesta)
         Dim data As List(Of txMovCajaB)
         If ApiResponseTx.status = 100 Then
 
@@ -96,12 +96,12 @@ Public Class ImpComanda
     Sub llenarGridDocu()
 
         'ACTUALIZAR DATOS------------------------------------------------------------------------------
-        Dim resultsignup As String
+        Dim respuesta As String
 
-        resultsignup = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecRESComandas a left join MelmeTecUbicacion b on a.IdCompany=b.IdCompany and a.IdUbi = b.IdUbi left join MelmeTecAlmacen c on b.IdCompany = c.IdCompany and b.AlmacenProduccion = c.IdAlm left join MelmeTecRESMesas j on a.IdCompany = j.idcompany and a.IdMesa = j.Id left join MelmeTecUsers h on j.IdCompany = h.IdCompany and j.Mesonero = h.Login&campos=a.*,j.Nombre as NomMesa,j.Mesonero,COALESCE(h.Nombre,'-') as MesNom,b.nombre  as NomUbi,b.AlmacenProduccion, coalesce(c.Nombre,'NO ASIGNADO') as NomAlmacen&where= and b.AlmacenProduccion=@almacen and a.Estatus=100 limit 1&@almacen=" & Uri.EscapeDataString(Comercio.AlmacenVentaEstacion))
+        respuesta = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecRESComandas a left join MelmeTecUbicacion b on a.IdCompany=b.IdCompany and a.IdUbi = b.IdUbi left join MelmeTecAlmacen c on b.IdCompany = c.IdCompany and b.AlmacenProduccion = c.IdAlm left join MelmeTecRESMesas j on a.IdCompany = j.idcompany and a.IdMesa = j.Id left join MelmeTecUsers h on j.IdCompany = h.IdCompany and j.Mesonero = h.Login&campos=a.*,j.Nombre as NomMesa,j.Mesonero,COALESCE(h.Nombre,'-') as MesNom,b.nombre  as NomUbi,b.AlmacenProduccion, coalesce(c.Nombre,'NO ASIGNADO') as NomAlmacen&where= and b.AlmacenProduccion=@almacen and a.Estatus=100 limit 1&@almacen=" & Uri.EscapeDataString(Comercio.AlmacenVentaEstacion))
 
         'CONVERTIR DE JSON A OBJETO-------------------------------------------------------------------------
-        Dim ApiResponseComanda As ApiResponseComandas = JsonConvert.DeserializeObject(Of ApiResponseComandas)(resultsignup)
+        Dim ApiResponseComanda As ApiResponseComandas = JsonConvert.DeserializeObject(Of ApiResponseComandas)(respuesta)
         Dim data As List(Of Comandas)
         If ApiResponseComanda.status = 100 Then
             data = ApiResponseComanda.data
@@ -143,7 +143,7 @@ Public Class ImpComanda
     End Sub
 
 
-    Private Sub ImpTx_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub ImpComanda_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F9
                 llenarGridDocu()

@@ -10,14 +10,14 @@ Partial Public Class ImpTx
 
 
         Dim resp As String = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecCompanyEstacion a &campos=a.*&where=")
-        Dim dataset = JsonConvert.DeserializeObject(Of ApiResponseEst)(resp)
+        Dim respEst = JsonConvert.DeserializeObject(Of ApiResponseEst)(resp)
 
 
-        If dataset.status = 100 Then
+        If respEst.status = 100 Then
 
-            Dim listests = dataset.data
+            Dim listests = respEst.data
 
-            DataGridView4.DataSource = dataset.data
+            DataGridView4.DataSource = respEst.data
 
 
         Else

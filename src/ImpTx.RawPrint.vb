@@ -22,8 +22,8 @@ Partial Public Class ImpTx
         ' The header query joins the users table twice: once for the operator through IdUser and
         ' once, under alias D, for the seller through UserVendedor. The client is matched by RUT.
         ' The type and station come from the two combo boxes.
-        Dim a As String = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxC a left join MelmeTecUsers b on a.IdUser=b.Login and a.IdCompanyUser=b.IdCompany left join MelmeTecUsers D on a.UserVendedor=D.Login and a.IdCompanyUser=D.IdCompany left join PosUpclientes c on a.IdCompany=c.IdCompany and a.IdBen=c.RUT&campos=a.*,b.Nombre as NombreUser,c.Direccion,c.Comuna,c.Giro,c.Fono,D.Nombre as NombreVendedor&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
-        Dim ApiResponseC As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(a)
+        Dim rawResponse As String = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxC a left join MelmeTecUsers b on a.IdUser=b.Login and a.IdCompanyUser=b.IdCompany left join MelmeTecUsers D on a.UserVendedor=D.Login and a.IdCompanyUser=D.IdCompany left join PosUpclientes c on a.IdCompany=c.IdCompany and a.IdBen=c.RUT&campos=a.*,b.Nombre as NombreUser,c.Direccion,c.Comuna,c.Giro,c.Fono,D.Nombre as NombreVendedor&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
+        Dim ApiResponseC As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(rawResponse)
 
         ' Status 100 is the only value treated as a hit. Any other status, or an unknown document,
         ' shows "DOCUMENTO NO ENCONTRADO" and prints nothing.
@@ -41,16 +41,16 @@ Partial Public Class ImpTx
             ' this campos order. Inserting or removing a field before Seriales moves all of them.
             ' The inner joins drop any line whose product or tax row (TipoItem=0) is missing, so
             ' such a line is never printed.
-            a = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner Join MelmeTecProducto b on a.idCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join PosUpvarios c on a.Impuesto = c.Idvarios and c.TipoItem=0 and a.IdCompany=c.IdCompany &campos=a.CodIdBasico,a.Descripcion as Producto,a.Precio,a.Dcto,a.Cant,a.Total,0 as Stock,a.Costo,a.Margen,0 as IdFamilia, a.LoginAut as Login, a.IdCompanyUserAut as IdCompanyAut, a.Seriales,b.CodBarra,c.VALOR*100 as Impuesto,MontoImpuesto,a.tasa,a.seriales as serial,b.Medida,CantP1 &where=and a.Idtipotx=@tipo and a.Idtx=@idtx and a.IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
-            Dim ApiResponseTXd As ApiResponseTXd = JsonConvert.DeserializeObject(Of ApiResponseTXd)(a)
-            Dim tableD = ApiResponseTXd.data
+            rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner Join MelmeTecProducto b on a.idCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join PosUpvarios c on a.Impuesto = c.Idvarios and c.TipoItem=0 and a.IdCompany=c.IdCompany &campos=a.CodIdBasico,a.Descripcion as Producto,a.Precio,a.Dcto,a.Cant,a.Total,0 as Stock,a.Costo,a.Margen,0 as IdFamilia, a.LoginAut as Login, a.IdCompanyUserAut as IdCompanyAut, a.Seriales,b.CodBarra,c.VALOR*100 as Impuesto,MontoImpuesto,a.tasa,a.seriales as serial,b.Medida,CantP1 &where=and a.Idtipotx=@tipo and a.Idtx=@idtx and a.IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
+            Dim respDetalle As ApiResponseTXd = JsonConvert.DeserializeObject(Of ApiResponseTXd)(rawResponse)
+            Dim tableD = respDetalle.data
             DataGridView1.DataSource = tableD
 
             ' Only the first payment row is ever printed. Printing expects at least one header row
             ' and one payment row to come back.
-            a = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a&campos=a.*&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
-            Dim ApiResponse As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(a)
-            Dim tableP = ApiResponse.data
+            rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a&campos=a.*&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
+            Dim respPago As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(rawResponse)
+            Dim tableP = respPago.data
             DataGridView3.DataSource = tableP
 
             ' Types 1 and 2 first take the company's receipt printer, then each type takes the

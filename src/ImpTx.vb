@@ -55,11 +55,11 @@ Partial Public Class ImpTx
             rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner Join MelmeTecProducto b on a.idCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join PosUpvarios c on a.Impuesto = c.Idvarios and c.TipoItem=0 and a.IdCompany=c.IdCompany &campos=a.CodIdBasico,a.Descripcion as Producto,a.Precio,a.Dcto,a.Cant,a.Total,0 as Stock,a.Costo,a.Margen,0 as IdFamilia, a.LoginAut as Login, a.IdCompanyUserAut as IdCompanyAut, a.Seriales,b.CodBarra,c.VALOR*100 as Impuesto,MontoImpuesto,a.tasa,a.seriales as serial,b.Medida,CantP1 &where=and a.Idtipotx=@tipo and a.Idtx=@idtx and a.IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx.ToString() & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
 
 
-            Dim Type As ApiResponseTXd = JsonConvert.DeserializeObject(Of ApiResponseTXd)(rawResponse)
+            Dim respDetalle As ApiResponseTXd = JsonConvert.DeserializeObject(Of ApiResponseTXd)(rawResponse)
 
 
 
-            Dim list As List(Of txD2) = Type.data
+            Dim list As List(Of txD2) = respDetalle.data
             DataGridView1.DataSource = list
             rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a&campos=a.*&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx.ToString() & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
             Dim dato As Object

@@ -4,16 +4,16 @@ Public Class ImportComercioPro
     Sub llenarGridDocu()
         Dim rpt As List(Of CajaVenta)
         Dim rpt2 As List(Of CajaVenta)
-        Dim ApiResponse As ApiResponseCajaVentaT
-        Dim ApiResponse2 As ApiResponseCajaVentaT
+        Dim respBodega As ApiResponseCajaVentaT
+        Dim respSala As ApiResponseCajaVentaT
         Dim ApiResponseString As String = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a" & " &campos=a.CodIdBasico, a.Descripcion as Producto,a.PrecioVenta as Precio,0 as Dcto , coalesce(a.bodega,0) as Cant,a.PrecioVenta*coalesce(a.bodega,0) as Total,0 as Stock, a.CostoNEto as Costo,a.Margen,a.IdFamilia,'" & UserActual.Login & "' as Login,'" & UserActual.IdCompany.ToString & "' as IdcompanyAut&where=and a.bodega>0")
-        ApiResponse = JsonConvert.DeserializeObject(Of ApiResponseCajaVentaT)(ApiResponseString)
-        rpt = ApiResponse.data
+        respBodega = JsonConvert.DeserializeObject(Of ApiResponseCajaVentaT)(ApiResponseString)
+        rpt = respBodega.data
         DataGridView1.DataSource = rpt
         'traer detalle
         ApiResponseString = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a" & " &campos=a.CodIdBasico, a.Descripcion as Producto,a.PrecioVenta as Precio,0 as Dcto , coalesce(a.sala,0) as Cant,a.PrecioVenta*coalesce(a.sala,0) as Total,0 as Stock, a.CostoNEto as Costo,a.Margen,a.IdFamilia,'" & UserActual.Login & "' as Login,'" & UserActual.IdCompany.ToString & "' as IdcompanyAut&where=and a.sala>0")
-        ApiResponse2 = JsonConvert.DeserializeObject(Of ApiResponseCajaVentaT)(ApiResponseString)
-        rpt2 = ApiResponse2.data
+        respSala = JsonConvert.DeserializeObject(Of ApiResponseCajaVentaT)(ApiResponseString)
+        rpt2 = respSala.data
         DataGridView2.DataSource = rpt2
     End Sub
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
@@ -51,10 +51,10 @@ Public Class ImportComercioPro
                 Dim query As String
                 'stock
                 query = "SELECT codIdBasico, ActualSala as cant, 1 as Almacen FROM stock where Actualsala>0 union SELECT codIdBasico, ActuaBod as cant, 2 as Almacen FROM stock where ActuaBod>0"
-                Dim da3 As New MySqlDataAdapter(query, conn)
-                Dim ds3 As New DataTable()
-                da3.Fill(ds3)
-                Stock.DataSource = ds3
+                Dim da As New MySqlDataAdapter(query, conn)
+                Dim dt As New DataTable()
+                da.Fill(dt)
+                Stock.DataSource = dt
                 Label16.Text = "Stock [" + Stock.RowCount.ToString + " Registro(s)]"
                 If Errinter = False Then
                     Label21.Text = "Estimado " & UserActual.Nombre & " FAVOR REALIZAR ESTE PROCESO CON PRECAUCION LOS DATOS DE [" & Comercio.comercio & "] SE SUSTITUIRAN POR ESTOS DATOS DE COMERCIOPRO."
@@ -83,10 +83,10 @@ Public Class ImportComercioPro
             Dim conn As New MySqlConnection(connstring)
             Dim query As String
             query = "select " & Campos & " from " & Tabla
-            Dim da3 As New MySqlDataAdapter(query, conn)
-            Dim ds3 As New DataTable()
-            da3.Fill(ds3)
-            dataTab.DataSource = ds3
+            Dim da As New MySqlDataAdapter(query, conn)
+            Dim dt As New DataTable()
+            da.Fill(dt)
+            dataTab.DataSource = dt
             Lab.Text = "[" + dataTab.RowCount.ToString + " Reg(s)] " + Tabla
         Catch
             Errinter = True
@@ -101,10 +101,10 @@ Public Class ImportComercioPro
             Dim conn As New MySqlConnection(connstring)
             Dim query As String
             query = Campos
-            Dim da3 As New MySqlDataAdapter(query, conn)
-            Dim ds3 As New DataTable()
-            da3.Fill(ds3)
-            dataTab.DataSource = ds3
+            Dim da As New MySqlDataAdapter(query, conn)
+            Dim dt As New DataTable()
+            da.Fill(dt)
+            dataTab.DataSource = dt
             Lab.Text = "[" + dataTab.RowCount.ToString + " Reg(s)] "
         Catch
             Errinter = True

@@ -16,7 +16,7 @@ Public Class Instalador
 
     Public Sub DescargarFichero(ByVal ficFTP As String, ByVal user As String, ByVal pass As String, ByVal dirLocal As String)
         Try
-            Dim requestDir As FtpWebRequest
+            Dim request As FtpWebRequest
             Dim credentials As NetworkCredential = New NetworkCredential(user, pass)
             Dim total As Long
             Dim archivo As String
@@ -24,11 +24,11 @@ Public Class Instalador
             For i = 0 To listboxFiles.Items.Count - 1
 
                 archivo = ficFTP + listboxFiles.Items.Item(i).ToString
-                requestDir = FtpWebRequest.Create(archivo)   '//DIR NAME
-                requestDir.Credentials = credentials
-                requestDir.KeepAlive = False
-                requestDir.UseBinary = True
-                requestDir.Method = System.Net.WebRequestMethods.Ftp.DownloadFile
+                request = FtpWebRequest.Create(archivo)
+                request.Credentials = credentials
+                request.KeepAlive = False
+                request.UseBinary = True
+                request.Method = System.Net.WebRequestMethods.Ftp.DownloadFile
 
                 myLabel = CType(Label2, Label)
 
@@ -41,7 +41,7 @@ Public Class Instalador
                 listboxFiles.SelectedIndex = i
                 Application.DoEvents()
 
-                Using response As System.Net.FtpWebResponse = CType(requestDir.GetResponse(), System.Net.FtpWebResponse)
+                Using response As System.Net.FtpWebResponse = CType(request.GetResponse(), System.Net.FtpWebResponse)
 
                     total = 0
                     Using rspStreams As System.IO.Stream = response.GetResponseStream()

@@ -14,69 +14,69 @@ Public Class InvMov
         Dim whe2 As String
         Dim fv As String
         Dim fv1 As String
-        Dim wh1largue As String
-        Dim wh17 As String
-        Dim wh18 As String
-        Dim wh19 As String
-        Dim wh20 As String
-        Dim wh21 As String
+        Dim whTipoTx As String
+        Dim whAlmacen As String
+        Dim whFamilia As String
+        Dim whConMovimiento As String
+        Dim whConExistencia As String
+        Dim orden As String
         Dim wh41 As String
         Dim wh420, wh43 As String
 
         fv = Year(DesdeFec.Value).ToString & "-" & Month(DesdeFec.Value).ToString & "-" & DateAndTime.Day(DesdeFec.Value).ToString & " " & CDbl(Hour(DesdeFec.Value).ToString) & ":" & Minute(DesdeFec.Value).ToString & ":" & Second(DesdeFec.Value).ToString
         fv1 = Year(HastaFec.Value).ToString & "-" & Month(HastaFec.Value).ToString & "-" & DateAndTime.Day(HastaFec.Value).ToString & " " & Hour(HastaFec.Value).ToString & ":" & Minute(HastaFec.Value).ToString & ":" & Second(HastaFec.Value).ToString
 
-        wh1largue = ""
-        wh17 = ""
-        wh18 = ""
+        whTipoTx = ""
+        whAlmacen = ""
+        whFamilia = ""
         wh41 = ""
         whe2 = ""
         wh420 = ""
         wh43 = ""
-        wh21 = ""
-        wh19 = ""
-        wh20 = ""
+        orden = ""
+        whConMovimiento = ""
+        whConExistencia = ""
 
         If ComboBox1.SelectedValue <> "0" Then
-            wh1largue = " and ba.Idtipotx='" + ComboBox1.SelectedValue.ToString + "' "
+            whTipoTx = " and ba.Idtipotx='" + ComboBox1.SelectedValue.ToString + "' "
         End If
 
         If ComboBox2.SelectedValue <> "0" Then
-            wh17 = " and ba.Idalm='" + ComboBox2.SelectedValue.ToString + "' "
+            whAlmacen = " and ba.Idalm='" + ComboBox2.SelectedValue.ToString + "' "
         End If
 
         If ComboBox4.SelectedValue <> "0" Then
-            wh18 = " and a.idfamilia='" + ComboBox4.SelectedValue.ToString + "' "
+            whFamilia = " and a.idfamilia='" + ComboBox4.SelectedValue.ToString + "' "
         End If
 
         If CheckBox1.Checked = True Then
-            wh19 = " and c.cantidad<>0 "
+            whConMovimiento = " and c.cantidad<>0 "
         End If
 
         If CheckBox2.Checked = True Then
-            wh20 = " and abs(round(coalesce(b.cantidad,0)|coalesce(c.cantidad,0),3))<>0 "
+            whConExistencia = " and abs(round(coalesce(b.cantidad,0)|coalesce(c.cantidad,0),3))<>0 "
         End If
 
         Select Case ComboBox3.Text
             Case "CODIGO"
-                wh21 = " order by a.CodIdBasico  "
+                orden = " order by a.CodIdBasico  "
             Case "DESCRIPCION"
-                wh21 = " order by a.Descripcion "
+                orden = " order by a.Descripcion "
             Case "CANTIDAD INVENTARIO"
-                wh21 = " order by coalesce(b.cantidad,0)|coalesce(c.cantidad,0) desc "
+                orden = " order by coalesce(b.cantidad,0)|coalesce(c.cantidad,0) desc "
             Case "MONTO INVENTARIO"
-                wh21 = " order by (coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.Costo desc"
+                orden = " order by (coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.Costo desc"
             Case "MAYOR UTILIDAD"
-                wh21 = " order by ((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.PrecioVenta)-((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.Costo) desc"
+                orden = " order by ((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.PrecioVenta)-((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.Costo) desc"
             Case "MAYOR VENTA"
-                wh21 = " order by coalesce(c.cboletas,0)|coalesce(c.cfacturas,0) asc "
+                orden = " order by coalesce(c.cboletas,0)|coalesce(c.cfacturas,0) asc "
         End Select
 
 
 
-        cmd = "MelmeTecProducto a left join (select ba.IdCompany, ba.CodIdBasico,sum(ba.Cant*bb.Inventario) as cantidad from MelmeTecTxD ba inner join MelmeTecTx bb on ba.Idtipotx = bb.Idtipotx where ba.Fectxclient < '" + fv + "'" + wh17 + " GROUP by ba.IdCompany,ba.CodIdBasico ) b on a.IdCompany = b.IdCompany and a.CodIdBasico = b.CodIdBasico left join (select ba.IdCompany, ba.CodIdBasico,sum(if(ba.Idtipotx=1,ba.Cant*bb.Inventario,0)) as cboletas,sum(if(ba.Idtipotx=2,ba.Cant*bb.Inventario,0)) as cfacturas,sum(if(ba.Idtipotx=3,ba.Cant*bb.Inventario,0)) as cdevolucion,sum(if(ba.Idtipotx=7,ba.Cant*bb.Inventario,0)) as Ccompras,sum(if(ba.Idtipotx=8,ba.Cant*bb.Inventario,0)) as Cajustes,sum(if(ba.Idtipotx=9,ba.Cant*bb.Inventario,0)) as Ctraslados,sum(if(ba.Idtipotx=10,ba.Cant*bb.Inventario,0)) as CTomas,sum(ba.Cant*bb.Inventario) as cantidad from MelmeTecTxD ba inner join MelmeTecTx bb on ba.Idtipotx = bb.Idtipotx where ba.Fectxclient BETWEEN '" + fv + "' and '" + fv1 + "'" + wh1largue + wh17 + " GROUP by ba.IdCompany,ba.CodIdBasico ) c on a.IdCompany = c.IdCompany and a.CodIdBasico = c.CodIdBasico"
+        cmd = "MelmeTecProducto a left join (select ba.IdCompany, ba.CodIdBasico,sum(ba.Cant*bb.Inventario) as cantidad from MelmeTecTxD ba inner join MelmeTecTx bb on ba.Idtipotx = bb.Idtipotx where ba.Fectxclient < '" + fv + "'" + whAlmacen + " GROUP by ba.IdCompany,ba.CodIdBasico ) b on a.IdCompany = b.IdCompany and a.CodIdBasico = b.CodIdBasico left join (select ba.IdCompany, ba.CodIdBasico,sum(if(ba.Idtipotx=1,ba.Cant*bb.Inventario,0)) as cboletas,sum(if(ba.Idtipotx=2,ba.Cant*bb.Inventario,0)) as cfacturas,sum(if(ba.Idtipotx=3,ba.Cant*bb.Inventario,0)) as cdevolucion,sum(if(ba.Idtipotx=7,ba.Cant*bb.Inventario,0)) as Ccompras,sum(if(ba.Idtipotx=8,ba.Cant*bb.Inventario,0)) as Cajustes,sum(if(ba.Idtipotx=9,ba.Cant*bb.Inventario,0)) as Ctraslados,sum(if(ba.Idtipotx=10,ba.Cant*bb.Inventario,0)) as CTomas,sum(ba.Cant*bb.Inventario) as cantidad from MelmeTecTxD ba inner join MelmeTecTx bb on ba.Idtipotx = bb.Idtipotx where ba.Fectxclient BETWEEN '" + fv + "' and '" + fv1 + "'" + whTipoTx + whAlmacen + " GROUP by ba.IdCompany,ba.CodIdBasico ) c on a.IdCompany = c.IdCompany and a.CodIdBasico = c.CodIdBasico"
         cmd1 = "a.CodIdBasico, a.Descripcion,format(a.Costo,2) as Costo ,Format(a.PrecioVenta,2) as PrecioVenta,format(coalesce(b.cantidad,0),3) as IIni,format(coalesce(c.cboletas,0),3) as Cboletas,format(coalesce(c.cfacturas,0),3) as Cfacturas,format(coalesce(c.cdevolucion,0),3) as Cdevolucion,format(coalesce(c.Ccompras,0),3) as Ccompras,format(coalesce(c.Cajustes,0),3) as Cajustes,format(coalesce(c.Ctraslados,0),3) as Ctraslados,format(coalesce(c.CTomas,0),3) as CTomas,format(coalesce(c.cantidad,0),3) as Movimientos ,round(coalesce(b.cantidad,0),3)|round(coalesce(c.cantidad,0),3) as IFin,format((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.Costo,2) as MontoFinal,format((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.PrecioVenta,2) as PrecioVentaFinal,format(((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.PrecioVenta)-((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.Costo),2) as UtiFutura"
-        cmd2 = " " + wh18 + wh19 + wh20 + wh21
+        cmd2 = " " + whFamilia + whConMovimiento + whConExistencia + orden
         cmd3 = "select " + cmd1 + " from " + cmd + cmd2
 
         TextBox2.Text = (ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=" + cmd + "&campos=" + cmd1 + "&where=" + cmd2))
@@ -144,7 +144,7 @@ Public Class InvMov
         End Select
     End Sub
 
-    Private Sub CajaMov_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub InvMov_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LlenarCombos(ComboBox1, TextBox2, "todos=<TODOS>&submit=registroxSC&correo=" + Comercio.correorep + "&tabla=MelmeTecTx a&campos=Idtipotx as Id,Titulo as Nombre&where=where inventario<>'0'", "")
         LlenarCombos(ComboBox2, TextBox2, "todos=<TODAS>&submit=registroxSC&correo=" + Comercio.correorep + "&tabla=MelmeTecAlmacen a&campos=IdAlm as Id, Nombre as Nombre&where=where Idcompany=" + Comercio.Id.ToString, "")
 
@@ -169,10 +169,10 @@ Public Class InvMov
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs)
-        Dim ent As FormaPago
-        ent = ArqueoYA()
+        Dim arqueo As FormaPago
+        arqueo = ArqueoYA()
 
-        If ent.Ok = True Then
+        If arqueo.Ok = True Then
             Dim tc As txC
             tc = New txC
             tc.IdCompany = Comercio.Id
@@ -193,9 +193,9 @@ Public Class InvMov
             tc.Total = formatbd(0)
             tc.Fectxclient = Now.Year.ToString + "-" + Now.Month.ToString + "-" + Now.Day.ToString + " " + Now.Hour.ToString + ":" + Now.Minute.ToString + ":" + Now.Second.ToString
             tc.Items = DataGridView1.RowCount.ToString
-            tc.Contado = ent.Contado
-            tc.Credito = ent.Credito
-            tc.Cobrado = ent.Contado
+            tc.Contado = arqueo.Contado
+            tc.Credito = arqueo.Credito
+            tc.Cobrado = arqueo.Contado
             tc.AutDctoIdCompany = "0"
             tc.AutDctoLogin = "0"
             tc.IdCompanyUser = UserActual.IdCompany
@@ -215,7 +215,7 @@ Public Class InvMov
             r = JsonConvert.SerializeObject(tc)
 
             d = ""
-            fp = JsonConvert.SerializeObject(ent)
+            fp = JsonConvert.SerializeObject(arqueo)
 
 
             TextBox2.Text = (ApiRest("submit=tx&correo=" + Comercio.correorep + "&idcompanyuser=" + UserActual.IdCompany.ToString + "&login=" + UserActual.Login + "&cabecera=" + r + "&detalle=" + d + "&fpago=" + fp))

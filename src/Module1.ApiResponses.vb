@@ -68,7 +68,7 @@ Partial Module Module1
     Public Class ApiResponseEst
         Public Property status As Integer
         Public Property status_message As String
-        Public Property data As List(Of Estacionesxx)
+        Public Property data As List(Of EstacionTextos)
     End Class
     Public Class ApiResponseCJADIV
         Public Property status As Integer

@@ -71,13 +71,13 @@ Partial Module Module1
     End Function
 
     Public Function PedirPeso() As String
-        mpeSADA = "0"
+        mPESADA = "0"
         Dim pe As New Pesada
         pe.ShowDialog()
         pe.Dispose()
         ' The entered value is divided by 1000 with 3 decimals, so "1250" gives 1.250 and an
         ' untouched "0" gives 0.000.
-        Return FormatNumber(mpeSADA / 1000, 3)
+        Return FormatNumber(mPESADA / 1000, 3)
     End Function
 
     Public Function PedirMonto(Optional ByVal monto As String = "0", Optional ByVal Titulo As String = "", Optional ByVal Desc As String = "") As String
@@ -98,9 +98,9 @@ Partial Module Module1
         ' A fresh list each call stops old items leaking in. If the dialog adds nothing, it comes
         ' back empty.
         mtpedido = New List(Of txD2)
-        Dim pe As New Mesontraer
-        pe.ShowDialog()
-        pe.Dispose()
+        Dim frm As New Mesontraer
+        frm.ShowDialog()
+        frm.Dispose()
         Return mtpedido
     End Function
 
@@ -127,9 +127,9 @@ Partial Module Module1
         CierreVtafinal.IdCompanyUser = UserActual.IdCompany
         CierreVtafinal.Login = UserActual.Login
 
-        Dim cob As New Arqueo
-        cob.ShowDialog()
-        cob.Dispose()
+        Dim frm As New Arqueo
+        frm.ShowDialog()
+        frm.Dispose()
         Return CierreVtafinal
     End Function
 
@@ -271,9 +271,9 @@ Partial Module Module1
         ua.Login = ""
         ua.Nombre = ""
         ua.Aut = CualAutorizacion
-        Dim pro As New Autorizar
-        pro.ShowDialog()
-        pro.Dispose()
+        Dim frm As New Autorizar
+        frm.ShowDialog()
+        frm.Dispose()
         Return ua
     End Function
     Public Sub CboValorDB(ByRef Cbo As ComboBox, ByVal ValorDB As String)

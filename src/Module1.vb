@@ -31,8 +31,8 @@ Partial Module Module1
     Private BaseBoard As New ManagementObjectSearcher("SELECT * FROM Win32_BaseBoard")
     Private BoardInfo As New ManagementObject
     Public acceso As Boolean = False
-    Public ComprobarVerEstable As Integer = 1000
-    Public noCargar As Boolean = False
+    Public msHastaComprobarVersion As Integer = 1000
+    Public puedeCargar As Boolean = False
 
 
     Public Sub descargarLP()
@@ -44,19 +44,19 @@ Partial Module Module1
         Dim response As ApiResponseProductosT = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(jsonResponse)
 
         If response.status = 100 Then
-            Dim datar = response.data
+            Dim productos = response.data
             lp = New ListaPrecio
             If System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\lp.melmetec") = True Then
                 System.IO.File.Delete(Path.GetDirectoryName(Application.ExecutablePath) & "\lp.melmetec")
             End If
-            For x = 0 To datar.Count - 1 Step 1
-                lp.CodIdBasico = datar(x).CodIdBasico
-                lp.Descripcion = datar(x).Descripcion
-                lp.PrecioVenta = FormatNumber(FormatRegion(datar(x).PrecioVenta, 2), 2)
-                lp.PrecioVentaBol = FormatNumber(FormatRegion(datar(x).PrecioVenta, 2) * Comercio.FactorDolarCash, Cd)
-                lp.Exis = formatbd(FormatRegion(datar(x).Cantidad, 3))
-                lp.Codbarra = datar(x).CodBarra
-                lp.PorKilo = IIf(datar(x).PorKilo = 1, "POR PESO", "POR UNIDAD")
+            For x = 0 To productos.Count - 1 Step 1
+                lp.CodIdBasico = productos(x).CodIdBasico
+                lp.Descripcion = productos(x).Descripcion
+                lp.PrecioVenta = FormatNumber(FormatRegion(productos(x).PrecioVenta, 2), 2)
+                lp.PrecioVentaBol = FormatNumber(FormatRegion(productos(x).PrecioVenta, 2) * Comercio.FactorDolarCash, Cd)
+                lp.Exis = formatbd(FormatRegion(productos(x).Cantidad, 3))
+                lp.Codbarra = productos(x).CodBarra
+                lp.PorKilo = IIf(productos(x).PorKilo = 1, "POR PESO", "POR UNIDAD")
                 json = JsonConvert.SerializeObject(lp)
                 doc = New StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\lp.melmetec", True)
                 doc.WriteLine(Trim(json))
@@ -134,14 +134,14 @@ Partial Module Module1
                     Using fs As New IO.FileStream(IO.Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), IO.Path.GetFileName(RutaFTP & "")), _
                                                          IO.FileMode.Create)
                         Dim ByteArray(2000000) As Byte
-                        Dim BufferSize As Integer = 0
-                        ts = BufferSize
+                        Dim bytesLeidos As Integer = 0
+                        ts = bytesLeidos
                         Do
-                            BufferSize = ResponseStream.Read(ByteArray, 0, ByteArray.Length)
-                            ts = ts + BufferSize
+                            bytesLeidos = ResponseStream.Read(ByteArray, 0, ByteArray.Length)
+                            ts = ts + bytesLeidos
                             Application.DoEvents()
-                            fs.Write(ByteArray, 0, BufferSize)
-                        Loop While BufferSize <> 0
+                            fs.Write(ByteArray, 0, bytesLeidos)
+                        Loop While bytesLeidos <> 0
                         ResponseStream.Close()
                         fs.Flush()
                         fs.Close()
@@ -162,8 +162,8 @@ Partial Module Module1
     Public Datagv As DataGridView
     Public Mtabla, Mregistro As String
     Public Mpreview As Boolean
-    Public Sub Eapi(ess As String)
-        Aerror = ess
+    Public Sub Eapi(mensaje As String)
+        Aerror = mensaje
         Dim bitacora = New errorapi
         bitacora.ShowDialog()
         bitacora.Dispose()
@@ -543,7 +543,7 @@ Partial Module Module1
     Public CierreVtafinal As New FormaPago
     Public Companytx As String = "", TipoTx As String = "", EstacionTx As String = "", IdTx As String = "", PrinterTx As String = ""
     Public mMonto, mTitulo As String
-    Public mDESCRIPCION, mpeSADA As String
+    Public mDESCRIPCION, mPESADA As String
     Public mValE As Integer
     Public Errinter As Boolean
 End Module

@@ -10,36 +10,34 @@ Partial Public Class Movimientos
         ' These are read once and stamped on every line written by this click.
         Dim UserNow As String = UserActual.Login
         Dim IdCompany As String = UserActual.IdCompany
-        Dim A As Double
+        Dim cantEnFactura As Double
         ' This starts True so that the lines are still written when the invoice check below is
         ' skipped.
-        Dim FacturaNoExiste As Boolean = True
+        Dim PermiteGrabar As Boolean = True
         ' Only a factor of -1 in TextBox14 runs the invoice check. Any other value skips it, and
-        ' FacturaNoExiste stays True.
+        ' PermiteGrabar stays True.
         If TextBox14.Text = "-1" Then ' solo validara cuando sea la factura se dejara pasar las misma cantidad que elegio inicialmente
             ' This sums column 5 of every grid row whose column 0 matches the product code, so
             ' several rows for the same code add up. TextBox1 must hold a number, since it is
             ' compared with Val's Double result.
             For Each fila As DataGridViewRow In DataGridView1.Rows
                 If Val(fila.Cells(0).Value) = TextBox1.Text Then
-                    A += fila.Cells(5).Value
+                    cantEnFactura += fila.Cells(5).Value
                 End If
             Next
 
             ' Only a positive total is checked here. A sum of zero or below, including when no row
             ' matches, ends with the message and no lines written.
-            If A > 0 Then
-                FacturaNoExiste = True
+            If cantEnFactura > 0 Then
+                PermiteGrabar = True
             Else
                 MsgBox("PRODUCTO NO EXISTE EN LA FACTURA O YA LO DEVOLVIERON")
-                ' Despite the name, False here is what stops every write below, and True lets them
-                ' run.
-                FacturaNoExiste = False
+                PermiteGrabar = False
                 TextBox1.Focus()
             End If
         End If
         ' Everything below runs only when the invoice check passed or was skipped.
-        If FacturaNoExiste Then
+        If PermiteGrabar Then
             ' A single ItemCompra is reused for every line written by this click. Each block sets
             ' the same seventeen properties before serializing, so any property a block leaves
             ' unset keeps the previous line's value.
@@ -74,7 +72,7 @@ Partial Public Class Movimientos
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
                     ' The record is serialized before the file is touched, so the text written
                     ' below is fixed before any file access.
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     ' There is one pending file per sale, beside the executable, named after the
@@ -96,7 +94,7 @@ Partial Public Class Movimientos
                     ' earlier contents are then appended after it, so the newest record always
                     ' sits at the top and the oldest at the bottom.
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     ' The old contents are appended only when the file existed before this block.
                     ' On the first line of a sale, the file holds just this record.
@@ -138,7 +136,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox31.Text * TextBox14.Text * TextBox29.Text * -1, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -154,7 +152,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -184,7 +182,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox31.Text * TextBox14.Text * TextBox29.Text * -1, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -200,7 +198,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -230,7 +228,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox31.Text * TextBox14.Text * TextBox29.Text, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    test = JsonConvert.SerializeObject(ItemCompra)
+                    lineaJson = JsonConvert.SerializeObject(ItemCompra)
 
                     ' fe is checked again rather than reused. The negated line above has just
                     ' created or rewritten the file, so this must read it back; otherwise the
@@ -243,7 +241,7 @@ Partial Public Class Movimientos
                     End If
 
                     objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -277,7 +275,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox32.Text * TextBox14.Text * TextBox29.Text, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -291,7 +289,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -325,7 +323,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox32.Text * TextBox14.Text * TextBox29.Text * -1, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -339,7 +337,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -369,7 +367,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox32.Text * TextBox14.Text * TextBox29.Text * -1, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -383,7 +381,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -410,7 +408,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox32.Text * TextBox14.Text * TextBox29.Text, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    test = JsonConvert.SerializeObject(ItemCompra)
+                    lineaJson = JsonConvert.SerializeObject(ItemCompra)
 
                     ' fe is re-evaluated because the negated line was just written. Without the
                     ' re-read, the positive line below would replace the file and lose it.
@@ -422,7 +420,7 @@ Partial Public Class Movimientos
                     End If
 
                     objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -455,7 +453,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox33.Text * TextBox14.Text * TextBox29.Text, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -469,7 +467,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -499,7 +497,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox33.Text * TextBox14.Text * TextBox29.Text * -1, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -513,7 +511,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -543,7 +541,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox33.Text * TextBox14.Text * TextBox29.Text * -1, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -557,7 +555,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -584,7 +582,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion(TextBox33.Text * TextBox14.Text * TextBox29.Text, Cd))
                     ItemCompra.IdImpto = TextBox44.Text ' id impuesto
-                    test = JsonConvert.SerializeObject(ItemCompra)
+                    lineaJson = JsonConvert.SerializeObject(ItemCompra)
 
                     ' The file is re-checked so the negated line written just above is read back
                     ' and kept behind the positive line.
@@ -596,7 +594,7 @@ Partial Public Class Movimientos
                     End If
 
                     objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -629,7 +627,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox37.Text * TextBox14.Text * TextBox29.Text), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -643,7 +641,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -673,7 +671,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox37.Text * TextBox14.Text * TextBox29.Text * -1), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -687,7 +685,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -716,7 +714,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox37.Text * TextBox14.Text * TextBox29.Text * -1), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -730,7 +728,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -757,7 +755,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox37.Text * TextBox14.Text * TextBox29.Text), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    test = JsonConvert.SerializeObject(ItemCompra)
+                    lineaJson = JsonConvert.SerializeObject(ItemCompra)
 
                     ' Re-read after the negated line; reusing the earlier fe would let the next
                     ' truncating write drop that line.
@@ -769,7 +767,7 @@ Partial Public Class Movimientos
                     End If
 
                     objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -802,7 +800,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox40.Text * TextBox14.Text * TextBox29.Text), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -816,7 +814,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -845,7 +843,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox40.Text * TextBox14.Text * TextBox29.Text * -1), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -859,7 +857,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -888,7 +886,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox40.Text * TextBox14.Text * TextBox29.Text * -1), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -902,7 +900,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -929,7 +927,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox40.Text * TextBox14.Text * TextBox29.Text), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    test = JsonConvert.SerializeObject(ItemCompra)
+                    lineaJson = JsonConvert.SerializeObject(ItemCompra)
 
                     ' The file must be read again here, or the positive line below would overwrite
                     ' the negated one just written.
@@ -941,7 +939,7 @@ Partial Public Class Movimientos
                     End If
 
                     objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -973,7 +971,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox46.Text * TextBox14.Text * TextBox29.Text), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -987,7 +985,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -1016,7 +1014,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox46.Text * TextBox14.Text * TextBox29.Text * -1), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -1030,7 +1028,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -1059,7 +1057,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox46.Text * TextBox14.Text * TextBox29.Text * -1), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    Dim test As String = JsonConvert.SerializeObject(ItemCompra)
+                    Dim lineaJson As String = JsonConvert.SerializeObject(ItemCompra)
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
@@ -1073,7 +1071,7 @@ Partial Public Class Movimientos
                     End If
 
                     Dim objWriter As New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -1101,7 +1099,7 @@ Partial Public Class Movimientos
                     ItemCompra.TasImpto = formatbd(FormatRegion(CDbl(TextBox43.Text), 2))
                     ItemCompra.MontoImpto = formatbd(FormatRegion((TextBox46.Text * TextBox14.Text * TextBox29.Text), Cd))
                     ItemCompra.IdImpto = TextBox44.Text
-                    test = JsonConvert.SerializeObject(ItemCompra)
+                    lineaJson = JsonConvert.SerializeObject(ItemCompra)
 
                     ' Re-checked for the same reason as the other discount pairs: the negated line
                     ' above has to survive the truncating write below.
@@ -1113,7 +1111,7 @@ Partial Public Class Movimientos
                     End If
 
                     objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
-                    objWriter.WriteLine(test)
+                    objWriter.WriteLine(lineaJson)
                     objWriter.Close()
                     If fe = True Then
                         objWriter = New System.IO.StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)

@@ -94,9 +94,9 @@ Partial Public Class Movimientos
             TextBox31.Enabled = True
             If Miapi2.status = 100 Then
 
-                Dim pr16 As List(Of ExisT) = Miapi2.data
-                If pr16.Count > 0 Then
-                    TextBox23.Text = IIf(pr16(0).Cantidad Is Nothing, "0", pr16(0).Cantidad)
+                Dim pr2 As List(Of ExisT) = Miapi2.data
+                If pr2.Count > 0 Then
+                    TextBox23.Text = IIf(pr2(0).Cantidad Is Nothing, "0", pr2(0).Cantidad)
                     SepDecFormat(TextBox23, 3)
                     TextBox31.Text = 0
                     SepDecFormat(TextBox31, 3)

@@ -92,7 +92,7 @@ Partial Public Class Movimientos
 
     End Sub
     Sub LlenarGrid()
-        If noCargar Then
+        If puedeCargar Then
             If System.IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec") Then
 
                 Dim r As String = ""
@@ -162,8 +162,8 @@ Partial Public Class Movimientos
             TextBox15.Text = UserActual.Login
             TextBox16.Text = UserActual.IdCompany
             If DataGridView1.RowCount > 0 Then
-                Dim xtot As Double = 0
-                Dim itot As Double = 0
+                Dim sumaCosto As Double = 0
+                Dim sumaTotal As Double = 0
 
                 Dim cont As Integer = 0
                 Dim icolactual As Integer
@@ -171,8 +171,8 @@ Partial Public Class Movimientos
                 'CodProducto()	Descripcion()	Precio	Cantidad	SubTotal	Iva	Ivasubtotal	Descuento	Total	Costo	Costosub	NoLista	BultosAct	BultosCambio	Obserb0vas	CodIdBasico	Id
 
                 For Each row As DataGridViewRow In DataGridView1.Rows
-                    itot = itot + CDbl(row.Cells(8).Value)
-                    xtot = xtot + CDbl(row.Cells(2).Value)
+                    sumaTotal = sumaTotal + CDbl(row.Cells(8).Value)
+                    sumaCosto = sumaCosto + CDbl(row.Cells(2).Value)
 
                     If CDbl(row.Cells(2).Value) < 0 Then
                         row.DefaultCellStyle.BackColor = Color.DeepPink
@@ -182,8 +182,8 @@ Partial Public Class Movimientos
 
                 Next
 
-                TextBox3.Text = FormatNumber(itot.ToString, Cd)
-                TextBox10.Text = FormatNumber(xtot.ToString, Cd)
+                TextBox3.Text = FormatNumber(sumaTotal.ToString, Cd)
+                TextBox10.Text = FormatNumber(sumaCosto.ToString, Cd)
                 TextBox11.Text = FormatNumber((CDbl(TextBox3.Text) - CDbl(TextBox10.Text)), Cd)
                 TextBox12.Text = IIf(CDbl(TextBox10.Text) = 0, FormatNumber("0", 2), FormatNumber(CDbl(TextBox11.Text) / CDbl(TextBox10.Text) * 100, 2))
 
@@ -230,7 +230,7 @@ Partial Public Class Movimientos
 
     End Sub
     Private Sub Movimientos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        noCargar = True
+        puedeCargar = True
         LlenarGrid()
         Limpiar()
     End Sub

@@ -24,14 +24,14 @@ End Sub
 
             ElseIf EstacionActual.tipoestacion = 400 Then
 
-                Dim PP1 = New EtqCompras
+                Dim frm = New EtqCompras
 
-                PP1.ShowDialog()
+                frm.ShowDialog()
             ElseIf EstacionActual.tipoestacion = 420 Then
 
-                Dim PP1 = New EtqProdExt
+                Dim frm = New EtqProdExt
 
-                PP1.ShowDialog()
+                frm.ShowDialog()
           
 
             Else
@@ -96,13 +96,13 @@ End Sub
 
         ' Timer1 ticks every 1000 ms, so each tick takes 1000 off; 60000 means a version check
         ' about every minute.
-        ComprobarVerEstable -= 1000
-        If ComprobarVerEstable <= 0 Then
+        msHastaComprobarVersion -= 1000
+        If msHastaComprobarVersion <= 0 Then
             ' Ticks are stopped while VersionEstable runs, then the countdown restarts.
             Timer1.Enabled = False
             VersionEstable()
             Timer1.Enabled = True
-            ComprobarVerEstable = 60000
+            msHastaComprobarVersion = 60000
             Try
             Catch
 

@@ -6,16 +6,16 @@ Public Class Pesada
 
 
         If e.KeyCode = Keys.Enter Then
-            ' Enter stores the text twice: rounded to whole units in mpeSADA and with Cd decimals
+            ' Enter stores the text twice: rounded to whole units in mPESADA and with Cd decimals
             ' in mMonto. Text that FormatNumber cannot read as a number throws here.
-            mpeSADA = FormatNumber(TextBox1.Text, 0)
+            mPESADA = FormatNumber(TextBox1.Text, 0)
             mMonto = FormatNumber(TextBox1.Text, Cd)
             mDESCRIPCION = TextBox2.Text
             Close()
         End If
 
         If e.KeyCode = Keys.Escape Then
-            mpeSADA = 0
+            mPESADA = 0
             mMonto = 0
             mDESCRIPCION = ""
             Close()
@@ -84,14 +84,14 @@ Public Class Pesada
     ''' </summary>
     Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         If e.KeyCode = Keys.Enter Then
-            mpeSADA = FormatNumber(TextBox1.Text, 0)
+            mPESADA = FormatNumber(TextBox1.Text, 0)
             mMonto = FormatNumber(TextBox1.Text, Cd)
             mDESCRIPCION = TextBox2.Text
             Close()
         End If
 
         If e.KeyCode = Keys.Escape Then
-            mpeSADA = 0
+            mPESADA = 0
             mMonto = 0
             mDESCRIPCION = ""
             Close()

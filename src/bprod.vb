@@ -13,10 +13,10 @@ Public Class bprod
     End Sub
 
     Private Sub bprod_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        noCargar = False
+        puedeCargar = False
         LlenarCombos(ComboBox5, TextBox2, "todos=<TODAS>&submit=registrox&correo=" & Comercio.correorep & "&tabla=PosUpc_marcas a&campos=idmarca as Id, concat('[',nombre,']') as Nombre&where= order by nombre", "")
         LlenarCombos(ComboBox6, TextBox2, "todos=<TODAS>&submit=registrox&correo=" & Comercio.correorep & "&tabla=PosUpvarios a&campos=IdVarios as Id,concat('[',upper(Item),']') as Nombre&where=and tipoitem=2 order by Nombre", "")
-        noCargar = True
+        puedeCargar = True
         Timer1.Stop()
         PagAct.Text = 1
         Pagineo()
@@ -38,7 +38,7 @@ Public Class bprod
 
     Sub Pagineo()
         Try
-            If noCargar Then
+            If puedeCargar Then
                 Dim filtro As String = ""
                 If ComboBox6.SelectedItem.Id <> 0 Then
                     filtro &= " and IdFamilia =" & ComboBox6.SelectedItem.Id.ToString() & " "
@@ -65,7 +65,7 @@ Public Class bprod
 
     Sub LlenarGrid()
         Try
-            If noCargar Then
+            If puedeCargar Then
                 Dim filtro As String = ""
                 If ComboBox6.SelectedItem.Id <> 0 Then
                     filtro &= " and IdFamilia =" & ComboBox6.SelectedItem.Id.ToString() & " "
