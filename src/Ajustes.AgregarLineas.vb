@@ -74,7 +74,6 @@ Partial Public Class Ajustes
                 ' so the program needs write access to its own folder.
                 existe = File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
                 Dim conten As Object
-                conten = New Object
                 If existe Then
                     Dim objReader As StreamReader
                     ' The whole file is held in memory, because the next step truncates it.
@@ -123,7 +122,6 @@ Partial Public Class Ajustes
                 Dim existe As Boolean
                 existe = File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
                 Dim conten As Object
-                conten = New Object
 
                 If existe Then
                     Dim objReader As StreamReader
@@ -164,7 +162,6 @@ Partial Public Class Ajustes
                 Dim existe As Boolean
                 existe = File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
                 Dim conten As Object
-                conten = New Object
 
                 If existe Then
                     Dim objReader As StreamReader
@@ -205,7 +202,6 @@ Partial Public Class Ajustes
                 Dim existe As Boolean
                 existe = File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
                 Dim conten As Object
-                conten = New Object
 
                 If existe Then
                     Dim objReader As StreamReader
@@ -246,7 +242,6 @@ Partial Public Class Ajustes
                 Dim existe As Boolean
                 existe = File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
                 Dim conten As Object
-                conten = New Object
                 If existe Then
                     Dim objReader As StreamReader
                     objReader = New StreamReader(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
@@ -286,7 +281,6 @@ Partial Public Class Ajustes
                 Dim existe As Boolean
                 existe = File.Exists(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
                 Dim conten As Object
-                conten = New Object
                 If existe Then
                     Dim objReader As StreamReader
                     objReader = New StreamReader(System.IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)

@@ -46,7 +46,7 @@ Partial Public Class Ajustes
     Sub dcto()
         ' The text is compared as a number, so the subtotal field must hold numeric text.
         If TextBox3.Text > 0 Then
-            Dim au As New Autorizadcto
+            Dim au As Autorizadcto
             ' A user holding the discount right approves their own discount. Otherwise an
             ' authorizing user is requested, and if none is given the discount fields stay
             ' unchanged.
@@ -67,8 +67,7 @@ Partial Public Class Ajustes
                 End If
                 TextBox1.Focus()
             Else
-                Dim us As New UserAutorizado
-                us = AuUser("AutorizaDcto")
+                Dim us As UserAutorizado = AuUser("AutorizaDcto")
                 If us.OK Then
                     au = ApDcto(TextBox3.Text, TextBox10.Text, TextBox12.Text, TextBox11.Text, us.IdCompany, us.Login, us.Nombre)
                     If au.Monto > 0 Then

@@ -12,8 +12,7 @@ Partial Public Class Ajustes
     Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles Button2.Click
 
 
-        Dim datos As New ProductosBS
-        datos = ProductoBuscar("", 1)
+        Dim datos As ProductosBS = ProductoBuscar("", 1)
 
         If datos.Id = "" Then
             Limpiar()

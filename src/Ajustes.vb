@@ -57,8 +57,7 @@ Partial Public Class Ajustes
             TextBox15.Text = UserActual.Login
             TextBox16.Text = UserActual.IdCompany
         Else
-            Dim au As New UserAutorizado
-            au = AuUser("AutorizaDvta")
+            Dim au As UserAutorizado = AuUser("AutorizaDvta")
             If au.OK = True Then
                 If TextBox14.Text = 1 Then
                     TextBox14.Text = -1
@@ -134,7 +133,7 @@ Partial Public Class Ajustes
             TextBox15.Text = UserActual.Login
             TextBox16.Text = UserActual.IdCompany
             If DataGridView1.RowCount > 0 Then
-                Dim irow As Integer = 0, Columna As Integer
+                Dim Columna As Integer
                 Columna = DataGridView1.CurrentCell.ColumnIndex
                 For Each row As DataGridViewRow In DataGridView1.Rows
                     'GRAN TOTAL FACTURA

@@ -6,10 +6,6 @@ Public Class CajaCierre
         filtrarmov()
     End Sub
     Sub filtrarmov()
-        Dim FechaD As String
-        FechaD = DesdeFec.Value.Year.ToString & "-" & DesdeFec.Value.Month.ToString & "-" & DesdeFec.Value.Day.ToString & " " & CType(DesdeFec.Value.Hour.ToString, Double) & ":" & DesdeFec.Value.Minute.ToString & ":" & DesdeFec.Value.Second.ToString
-        Dim FechaH As String
-        FechaH = HastaFec.Value.Year.ToString & "-" & HastaFec.Value.Month.ToString & "-" & HastaFec.Value.Day.ToString & " " & HastaFec.Value.Hour.ToString & ":" & HastaFec.Value.Minute.ToString & ":" & HastaFec.Value.Second.ToString
         Dim tipotxx As String
         tipotxx = ""
         Dim cajax As String
@@ -161,8 +157,6 @@ Public Class CajaCierre
                 Dim rptmatrizCD As ApiResponseCJADIV
                 rptmatrizCD = JsonConvert.DeserializeObject(Of ApiResponseCJADIV)(rr)
                 If rptmatrizCD.status = 100 Then
-                    Dim datam As List(Of CJADIV)
-                    datam = rptmatrizCD.data
                     DataGridView3.DataSource = rptmatrizCD.data
                 Else
                     DataGridView3.DataSource = Nothing
@@ -191,7 +185,7 @@ Public Class CajaCierre
     Private Sub CajaCierre_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LlenarCombos(Me.ComboBox1, Me.TextBox2, "todos=<TODOS>&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecTx a&campos=Idtipotx as Id,Titulo as Nombre&where=where caja<>'0'", "")
         LlenarCombos(Me.ComboBox2, Me.TextBox2, "todos=<TODAS>&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecCompanyEstacion a&campos=Token as Id, Etiqueta as Nombre&where=where Idcompany=" & Comercio.Id.ToString, "")
-        LlenarCombos(Me.ComboBox3, Me.TextBox2, "todos=<TODOS>&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecUsers a&campos=login as Id, Nombre as Nombre&where=where (Idcompany=" & UserActual.IdCompany.ToString & " and login='" & UserActual.Login.ToString & "') or (Idcompany=" & UserActual.IdCompany.ToString & " and idnivel>" & UserActual.IdNivel.ToString & ") or (Idcompany=" & Comercio.Id.ToString().ToString & " and idnivel>" & UserActual.IdNivel.ToString & ")", "")
+        LlenarCombos(Me.ComboBox3, Me.TextBox2, "todos=<TODOS>&submit=registroxSC&correo=" & Comercio.correorep & "&tabla=MelmeTecUsers a&campos=login as Id, Nombre as Nombre&where=where (Idcompany=" & UserActual.IdCompany.ToString & " and login='" & UserActual.Login.ToString & "') or (Idcompany=" & UserActual.IdCompany.ToString & " and idnivel>" & UserActual.IdNivel.ToString & ") or (Idcompany=" & Comercio.Id.ToString() & " and idnivel>" & UserActual.IdNivel.ToString & ")", "")
         ComboBox5.ValueMember = "Value"
         ComboBox5.DisplayMember = "Text"
         ComboBox5.Items.Add(New ListItem(0, "<TODOS>"))
@@ -224,8 +218,7 @@ Public Class CajaCierre
     End Sub
 
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
-        Dim Cliente As New ClienteBq
-        Cliente = ClienteBuscar()
+        Dim Cliente As ClienteBq = ClienteBuscar()
         If Cliente.RUT = "" Then
             TextBox1.Text = ""
             TextBox3.Text = ""

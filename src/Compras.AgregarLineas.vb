@@ -106,7 +106,6 @@ Partial Public Class Compras
                 ' There is one file per transaction, named after the trimmed VtaActual text and
                 ' kept beside the executable.
                 existeArchivo = IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec")
-                contenidoPrevio = New Object
                 ' The existing contents are read before the file is truncated, otherwise they
                 ' would be lost.
                 If existeArchivo Then
@@ -151,7 +150,6 @@ Partial Public Class Compras
                 Dim productSerialized As String = JsonConvert.SerializeObject(productoAdd)
 
                 existeArchivo = IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec")
-                contenidoPrevio = New Object
 
                 If existeArchivo Then
                     'LEER ARCHIVO
@@ -195,7 +193,6 @@ Partial Public Class Compras
                 Dim productSerialized As String = JsonConvert.SerializeObject(productoAdd)
 
                 existeArchivo = IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim() & ".melmetec")
-                contenidoPrevio = New Object
 
                 If existeArchivo Then
                     'LEER ARCHIVO
@@ -238,8 +235,7 @@ Partial Public Class Compras
     ''' afterwards. An empty RUT clears both fields.
     ''' </summary>
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
-        Dim clienteBuscado As New ClienteBq
-        clienteBuscado = ClienteBuscar()
+        Dim clienteBuscado As ClienteBq = ClienteBuscar()
         If clienteBuscado.RUT = "" Then
             TextBox18.Text = ""
             TextBox17.Text = ""

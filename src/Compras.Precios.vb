@@ -26,8 +26,7 @@ Partial Public Class Compras
     Friend WithEvents TextBox24 As System.Windows.Forms.TextBox
 
     Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim Productos As New ProductosBS
-        Productos = ProductoBuscar("", 0)
+        Dim Productos As ProductosBS = ProductoBuscar("", 0)
         If Productos.Id = "" Then
             Limpiar()
             Exit Sub

@@ -73,8 +73,7 @@ Partial Public Class Compras
             TextBox15.Text = UserActual.Login
             TextBox16.Text = UserActual.IdCompany
         Else
-            Dim modUser As New UserAutorizado
-            modUser = AuUser("AutorizaDvta")
+            Dim modUser As UserAutorizado = AuUser("AutorizaDvta")
             If modUser.OK = True Then
                 If TextBox14.Text = 1 Then TextBox14.Text = -1 Else TextBox14.Text = 1
                 TextBox15.Text = modUser.Login
@@ -166,8 +165,6 @@ Partial Public Class Compras
 
                 Dim SumaCosto, SumaTotal As Double
                 Dim CeldaActual As Integer
-                Dim FilaActual As Integer
-                FilaActual = 0
                 CeldaActual = DataGridView1.CurrentCell.ColumnIndex
 
 
@@ -308,7 +305,7 @@ Partial Public Class Compras
 
     Public Sub dcto()
         If TextBox3.Text > 0 Then
-            Dim au As New Autorizadcto
+            Dim au As Autorizadcto
             If UserActual.AutorizaDcto = "1" Then
                 au = ApDcto(TextBox3.Text, TextBox10.Text, TextBox12.Text, TextBox11.Text, UserActual.IdCompany, UserActual.Login, UserActual.Nombre)
                 If au.Monto > 0 Then
@@ -324,8 +321,7 @@ Partial Public Class Compras
                 End If
                 TextBox1.Focus()
             Else
-                Dim us As New UserAutorizado
-                us = AuUser("AutorizaDcto")
+                Dim us As UserAutorizado = AuUser("AutorizaDcto")
                 If us.OK Then
                     au = ApDcto(TextBox3.Text, TextBox10.Text, TextBox12.Text, TextBox11.Text, us.IdCompany, us.Login, us.Nombre)
                     If au.Monto > 0 Then

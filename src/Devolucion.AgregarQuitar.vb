@@ -82,7 +82,7 @@ Partial Public Class Devolucion
 
                         Dim existe As Boolean = File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
 
-                        Dim txt As Object = New Object
+                        Dim txt As Object
                         If existe Then
                             Dim contents As New StreamReader(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
                             txt = contents.ReadToEnd
@@ -166,7 +166,7 @@ Partial Public Class Devolucion
 
                         Dim existe As Boolean = File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
 
-                        Dim txt As Object = New Object
+                        Dim txt As Object
                         If existe Then
                             Dim contents As New StreamReader(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
                             txt = contents.ReadToEnd
@@ -273,7 +273,7 @@ Partial Public Class Devolucion
 
                             Dim existe As Boolean = File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
 
-                            Dim txt As Object = New Object
+                            Dim txt As Object
                             If existe Then
                                 Dim contents As New StreamReader(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
                                 txt = contents.ReadToEnd
@@ -346,8 +346,7 @@ Partial Public Class Devolucion
 
     Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
         ''Buscar productos por el nombre, descripcion
-        Dim miProducto As New ProductosBS
-        miProducto = ProductoBuscar("", 0)
+        Dim miProducto As ProductosBS = ProductoBuscar("", 0)
         TextBox20.Text = miProducto.Id
         TextBox18.Text = miProducto.Producto
         TextBox20.Focus()

@@ -212,7 +212,7 @@ Partial Public Class Devolucion
 
                         Dim stringjson As String = JsonConvert.SerializeObject(oCajaVenta)
                         Dim existe As Boolean
-                        Dim prevalor = New Object
+                        Dim prevalor As Object
                         existe = File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
 
                         If existe Then

@@ -8,8 +8,7 @@ Partial Public Class Devolucion
     Private Sub TextBox20_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox20.KeyPress
         If e.KeyChar = "+" Then
             e.Handled = True
-            Dim d = New ProductosBS
-            d = ProductoBuscar("", 0)
+            Dim d As ProductosBS = ProductoBuscar("", 0)
             TextBox20.Text = d.Id
             TextBox18.Text = d.Producto
             TextBox20.Focus()
@@ -102,7 +101,7 @@ Partial Public Class Devolucion
                             VarJson.Margen = formatbd(FormatRegion((result(0).Margen), 2))
                             Dim estring As String = JsonConvert.SerializeObject(VarJson)
                             Dim Existe As Boolean = System.IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                            Dim Texto As Object = New Object
+                            Dim Texto As Object
                             If Existe Then
                                 Dim sr As New StreamReader(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
                                 Texto = sr.ReadToEnd()
@@ -271,7 +270,7 @@ Partial Public Class Devolucion
                     VarJson.Seriales = Me.DataGridView1.CurrentRow.Cells(12).Value
                     Dim estring As String = JsonConvert.SerializeObject(VarJson)
                     Dim Existe As Boolean = System.IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim Texto As Object = New Object
+                    Dim Texto As Object
                     If Existe Then
                         Dim sr As New StreamReader(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
                         Texto = sr.ReadToEnd()

@@ -75,9 +75,8 @@ Partial Public Class Devolucion
             Me.TextBox15.Text = UserActual.Login
             Me.TextBox16.Text = UserActual.IdCompany
         Else
-            Dim usuarioaut As New UserAutorizado
 
-            usuarioaut = AuUser("AutorizaDvta")
+            Dim usuarioaut As UserAutorizado = AuUser("AutorizaDvta")
             If usuarioaut.OK = True Then
 
                 If Me.TextBox14.Text = 1 Then
@@ -148,7 +147,6 @@ Partial Public Class Devolucion
                 Me.DataGridView3.Columns(9).Visible = False
                 Me.DataGridView3.Columns(10).Visible = False
                 Me.DataGridView3.Columns(11).Visible = False
-                Dim index As Integer = 0
                 Dim SumaTotal As Double
                 Dim sumacosto As Double
                 For Each row As DataGridViewRow In DataGridView3.Rows
@@ -224,7 +222,7 @@ Partial Public Class Devolucion
 
     Sub dcto()
         If CDbl(Me.TextBox3.Text) > 0 Then
-            Dim autD As New Autorizadcto
+            Dim autD As Autorizadcto
             If UserActual.AutorizaDcto = "1" Then
 
                 autD = ApDcto(Me.TextBox3.Text, Me.TextBox10.Text, TextBox12.Text, TextBox11.Text, UserActual.IdCompany, UserActual.Login, UserActual.Nombre)
@@ -246,9 +244,8 @@ Partial Public Class Devolucion
 
             Else
 
-                Dim usuarioaut As New UserAutorizado
 
-                usuarioaut = AuUser("AutorizaDcto")
+                Dim usuarioaut As UserAutorizado = AuUser("AutorizaDcto")
                 If usuarioaut.OK = True Then
 
                     autD = ApDcto(Me.TextBox3.Text, Me.TextBox10.Text, TextBox12.Text, TextBox11.Text, usuarioaut.IdCompany, usuarioaut.Login, usuarioaut.Nombre)

@@ -139,9 +139,7 @@ Public Class EstadoResultado
     End Sub
 
     Private Sub Button11_Click(sender As System.Object, e As System.EventArgs) Handles Button11.Click
-        Dim clienteP As ClienteBq
-        clienteP = New ClienteBq
-        clienteP = ClienteBuscar()
+        Dim clienteP As ClienteBq = ClienteBuscar()
         If clienteP.RUT = "" Then
             TextBox1.Text = ""
             TextBox3.Text = ""

@@ -15,15 +15,11 @@ Public Class ImpComanda
 #Region "Rutinas Generales del Formulario"
     Public Sub ActualizaComanda()
 
-        Dim respuesta As String
-
-        respuesta = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecRESComandas set estatus= 200 where IdCompany=@empresa and idubi=@ubi and IdComanda = @comanda&@empresa=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdCompany").Value.ToString) & "&@ubi=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdUbi").Value.ToString) & "&@comanda=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdComanda").Value.ToString))
+        ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecRESComandas set estatus= 200 where IdCompany=@empresa and idubi=@ubi and IdComanda = @comanda&@empresa=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdCompany").Value.ToString) & "&@ubi=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdUbi").Value.ToString) & "&@comanda=" & Uri.EscapeDataString(DataGridView2.Rows(0).Cells("IdComanda").Value.ToString))
 
     End Sub
     Sub ActualizaTx()
-        Dim respuesta As String
-
-        respuesta = ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecTxC set impfactura=200 where IdCompany=@empresa and Idtipotx=@tipo and Idestacion=@estacion and Idtx = @idtx&@empresa=" & Uri.EscapeDataString(Comercio.Id.ToString) & "&@tipo=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(3).Value.ToString) & "&@estacion=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(2).Value.ToString) & "&@idtx=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(4).Value.ToString))
+        ApiRest("submit=sqltransaccion&SERVER_NAME=" & UserActual.IdCompany.ToString & "&sql=update MelmeTecTxC set impfactura=200 where IdCompany=@empresa and Idtipotx=@tipo and Idestacion=@estacion and Idtx = @idtx&@empresa=" & Uri.EscapeDataString(Comercio.Id.ToString) & "&@tipo=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(3).Value.ToString) & "&@estacion=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(2).Value.ToString) & "&@idtx=" & Uri.EscapeDataString(DataGridView4.Rows(0).Cells(4).Value.ToString))
 
     End Sub
 
@@ -35,11 +31,9 @@ Public Class ImpComanda
 
         'CONVERTIR DE JSONA OBJETO-------------------------------------------------------------------------
         Dim ApiResponseTx As ApiResponseTxMovCaja = JsonConvert.DeserializeObject(Of ApiResponseTxMovCaja)(respuesta)
-        Dim data As List(Of txMovCajaB)
         If ApiResponseTx.status = 100 Then
 
-            data = ApiResponseTx.data
-            DataGridView4.DataSource = data
+            DataGridView4.DataSource = ApiResponseTx.data
 
             If DataGridView4.RowCount > 0 Then
                 DataGridView4.Columns(0).Width = 30
@@ -102,10 +96,8 @@ Public Class ImpComanda
 
         'CONVERTIR DE JSON A OBJETO-------------------------------------------------------------------------
         Dim ApiResponseComanda As ApiResponseComandas = JsonConvert.DeserializeObject(Of ApiResponseComandas)(respuesta)
-        Dim data As List(Of Comandas)
         If ApiResponseComanda.status = 100 Then
-            data = ApiResponseComanda.data
-            DataGridView2.DataSource = data
+            DataGridView2.DataSource = ApiResponseComanda.data
             Dim dt As DataTable = JsonConvert.DeserializeObject(Of DataTable)(DataGridView2.Rows(0).Cells(5).Value.ToString)
             DataGridView1.DataSource = dt
             If EstacionActual.impmeson <> "SIN ASIGNAR" And EstacionActual.impmeson <> "VISTA PREVIA" And CheckBox1.Checked = False Then
@@ -171,8 +163,6 @@ Public Class ImpComanda
     Public Shared sess_PRINT_BOLD_ON As String = sess_ESC & Chr(17)
     Public Shared sess_PRINT_BOLD_OFF As String = sess_ESC & Chr(0)
     Private Sub HojaImpresion_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles HojaImpresion.PrintPage
-        Dim LineLenght As Integer = 80
-        LineLenght = 36 ' 29 for MFP802 - 40 for MFP803 - 52 for MFP805
         Dim Letra As New Font("Courier New", 12, FontStyle.Bold)
         Dim LetraMedia As New Font("Courier New", 12, FontStyle.Bold)
         Dim i As Integer
@@ -183,7 +173,6 @@ Public Class ImpComanda
 
         '--------------------------------*
 
-        Dim half As Integer
         Dim fech As String
 
         '--------------------------------*
@@ -191,7 +180,6 @@ Public Class ImpComanda
         x = 0
         pasoy = 15
         y = 0
-        half = 40
         i = 0
 
 
@@ -326,8 +314,6 @@ Public Class ImpComanda
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Dim LineLenght As Integer = 80
-        LineLenght = 36 ' 29 for MFP802 - 40 for MFP803 - 52 for MFP805
         Dim Letra8 As New Font("Courier New", 8, FontStyle.Bold)
         Dim Letra9 As New Font("Courier New", 9, FontStyle.Bold)
         Dim Letra10 As New Font("Courier New", 10, FontStyle.Bold)
@@ -340,13 +326,10 @@ Public Class ImpComanda
         Dim y As Integer
         Dim pasoy As Integer
 
-        Dim half As Integer
 
         x = 0
         pasoy = 11
         y = 0
-        half = 40
-        Dim i As Integer = 0
         e.Graphics.DrawString(Comercio.comercio, Letra9, Brushes.Black, x, y)
         y = y + pasoy + 5
 
@@ -381,7 +364,6 @@ Public Class ImpComanda
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim RawPrinterHelper As New RawPrinterHelper
         Dim qParkingTickets As String = "  .: Parking System :. " + vbCrLf
         qParkingTickets += "================================" + vbCrLf
         qParkingTickets += "   GATE   OPERATOR    " + vbCrLf

@@ -15,8 +15,6 @@ Partial Public Class ImpTx
 
         If respEst.status = 100 Then
 
-            Dim listests = respEst.data
-
             DataGridView4.DataSource = respEst.data
 
 

@@ -28,8 +28,7 @@ Partial Public Class ImpTx
         ' Status 100 is the only value treated as a hit. Any other status, or an unknown document,
         ' shows "DOCUMENTO NO ENCONTRADO" and prints nothing.
         If ApiResponseC.status = 100 Then
-            Dim tableC = ApiResponseC.data
-            ' Every later print step reads the bound grids, not tableC, tableD or tableP. The
+            ' Every later print step reads the bound grids. The
             ' grids must stay bound in this order and must not be cleared before printing. Cells
             ' read by position (4, 14, 16, 17) follow the column order of the returned header
             ' data, and a.* comes first in campos. Reordering campos or the table's columns shifts
@@ -43,15 +42,13 @@ Partial Public Class ImpTx
             ' such a line is never printed.
             rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner Join MelmeTecProducto b on a.idCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join PosUpvarios c on a.Impuesto = c.Idvarios and c.TipoItem=0 and a.IdCompany=c.IdCompany &campos=a.CodIdBasico,a.Descripcion as Producto,a.Precio,a.Dcto,a.Cant,a.Total,0 as Stock,a.Costo,a.Margen,0 as IdFamilia, a.LoginAut as Login, a.IdCompanyUserAut as IdCompanyAut, a.Seriales,b.CodBarra,c.VALOR*100 as Impuesto,MontoImpuesto,a.tasa,a.seriales as serial,b.Medida,CantP1 &where=and a.Idtipotx=@tipo and a.Idtx=@idtx and a.IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
             Dim respDetalle As ApiResponseTXd = JsonConvert.DeserializeObject(Of ApiResponseTXd)(rawResponse)
-            Dim tableD = respDetalle.data
-            DataGridView1.DataSource = tableD
+            DataGridView1.DataSource = respDetalle.data
 
             ' Only the first payment row is ever printed. Printing expects at least one header row
             ' and one payment row to come back.
             rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a&campos=a.*&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
             Dim respPago As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(rawResponse)
-            Dim tableP = respPago.data
-            DataGridView3.DataSource = tableP
+            DataGridView3.DataSource = respPago.data
 
             ' Types 1 and 2 first take the company's receipt printer, then each type takes the
             ' station's printer for its kind; a type outside the cases prints to whatever name
@@ -351,10 +348,7 @@ Partial Public Class ImpTx
                 ' change has to be made in both places.
                 If EstacionActual.PrinterType = "Generic/Text" Then
                     'Parto raw para imprimir
-                    Dim RawHelper As New RawPrinterHelper
                     Dim cPrintCmd As String = ""
-                    Dim PRINT_BOLD_ON As String = ImpComanda.sess_PRINT_BOLD_ON
-                    Dim PRINT_BOLD_OFF As String = ImpComanda.sess_PRINT_BOLD_OFF
                     ' Raw text receipts are 40 columns wide, so the padding here yields wider
                     ' lines than on the SDK path.
                     Dim lMaxCol As Integer = 40

@@ -49,8 +49,6 @@ Partial Public Class ImpTx
             Response = JsonConvert.DeserializeObject(Of ApiResponse)(rawResponse)
         End If
         If idTxValido AndAlso Response.status = 100 Then
-            Dim dato2 As Object
-            dato2 = Response.data
             DataGridView2.DataSource = Response.data
             rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxD a inner Join MelmeTecProducto b on a.idCompany=b.IdCompany and a.CodIdBasico=b.CodIdBasico inner join PosUpvarios c on a.Impuesto = c.Idvarios and c.TipoItem=0 and a.IdCompany=c.IdCompany &campos=a.CodIdBasico,a.Descripcion as Producto,a.Precio,a.Dcto,a.Cant,a.Total,0 as Stock,a.Costo,a.Margen,0 as IdFamilia, a.LoginAut as Login, a.IdCompanyUserAut as IdCompanyAut, a.Seriales,b.CodBarra,c.VALOR*100 as Impuesto,MontoImpuesto,a.tasa,a.seriales as serial,b.Medida,CantP1 &where=and a.Idtipotx=@tipo and a.Idtx=@idtx and a.IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx.ToString() & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
 
@@ -59,14 +57,11 @@ Partial Public Class ImpTx
 
 
 
-            Dim list As List(Of txD2) = respDetalle.data
-            DataGridView1.DataSource = list
+            DataGridView1.DataSource = respDetalle.data
             rawResponse = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecTxP a&campos=a.*&where=and Idtipotx=@tipo and Idtx=@idtx and IdEstacion=@estacion&@tipo=" & ComboBox1.SelectedItem.ID.ToString & "&@idtx=" & idTx.ToString() & "&@estacion=" & Uri.EscapeDataString(ComboBox2.SelectedItem.id.ToString))
-            Dim dato As Object
             Dim Response2 As ApiResponse = JsonConvert.DeserializeObject(Of ApiResponse)(rawResponse)
-            dato = Response2.data
 
-            DataGridView3.DataSource = dato
+            DataGridView3.DataSource = Response2.data
 
             If ComboBox1.SelectedItem.ID = 2 Or ComboBox1.SelectedItem.ID = 1 Then
                 If Comercio.impboletafactura <> "SIN ASIGNAR" And Comercio.impboletafactura <> "VISTA PREVIA" Then

@@ -116,8 +116,7 @@ Public Class ImportComercioPro
         Me.Close()
     End Sub
     Function DGV_Json(ByRef d As DataGridView) As String
-        Dim result = JsonConvert.SerializeObject(d.DataSource)
-        Return result.ToString
+        Return JsonConvert.SerializeObject(d.DataSource)
     End Function
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If MsgBox("¿ESTAS REALMENTE SEGURO? " & vbCr & "RECUERDA LOS DATOS SERAN SUSTITUIDOS" & vbCr & "EL PROCESO ES IRREVERSIBLE", vbInformation + vbYesNo, "ATENCION") = vbYes Then
@@ -157,8 +156,8 @@ Public Class ImportComercioPro
                 If Errinter Then MsgBox(Label14.Text, MsgBoxStyle.Critical) : Exit Sub
 
                 des2 = DGV_Json(Producto)
-                TextBox4.Text = TextBox4.Text + vbCr + "(" + (contfila * 50).ToString + "/" + TextBox5.Text.ToString + ")" + vbCr + ApiRest("submit=migrarcomerciopro&tabla=producto&correo=" & Comercio.correorep & "&data=" & System.Net.WebUtility.UrlEncode(des2))
-                Label22.Text = "Importando Tabla PRODUCTO (" + (contfila * 50).ToString + "/" + TextBox5.Text.ToString + ")"
+                TextBox4.Text = TextBox4.Text + vbCr + "(" + (contfila * 50).ToString + "/" + TextBox5.Text + ")" + vbCr + ApiRest("submit=migrarcomerciopro&tabla=producto&correo=" & Comercio.correorep & "&data=" & System.Net.WebUtility.UrlEncode(des2))
+                Label22.Text = "Importando Tabla PRODUCTO (" + (contfila * 50).ToString + "/" + TextBox5.Text + ")"
                 pb1.Value = contfila
                 Application.DoEvents()
 

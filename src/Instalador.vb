@@ -20,7 +20,6 @@ Public Class Instalador
             Dim credentials As NetworkCredential = New NetworkCredential(user, pass)
             Dim total As Long
             Dim archivo As String
-            Dim myLabel As Label
             For i = 0 To listboxFiles.Items.Count - 1
 
                 archivo = ficFTP + listboxFiles.Items.Item(i).ToString
@@ -30,13 +29,9 @@ Public Class Instalador
                 request.UseBinary = True
                 request.Method = System.Net.WebRequestMethods.Ftp.DownloadFile
 
-                myLabel = CType(Label2, Label)
+                Label2.Text = "Preparando para descargar archivo"
 
-                myLabel.Text = "Preparando para descargar archivo"
-
-                myLabel = CType(Label1, Label)
-
-                myLabel.Text = listboxFiles.Items.Item(i).ToString
+                Label1.Text = listboxFiles.Items.Item(i).ToString
 
                 listboxFiles.SelectedIndex = i
                 Application.DoEvents()
@@ -55,13 +50,10 @@ Public Class Instalador
                                 iRead = rspStreams.Read(bBuffer, 0, bBuffer.Length)
 
                                 total += iRead
-                                myLabel = CType(Label2, Label)
-                                myLabel.Text =
+                                Label2.Text =
                 "Leyendo: " & FormatNumber(total / 1024, 2) & " Kb del Archivo"
 
-                                myLabel = CType(Label1, Label)
-
-                                myLabel.Text = listboxFiles.Items.Item(i).ToString
+                                Label1.Text = listboxFiles.Items.Item(i).ToString
                                 Application.DoEvents()
 
                                 fs.Write(bBuffer, 0, iRead)
@@ -80,13 +72,9 @@ Public Class Instalador
                 End Using
 
             Next
-            myLabel = CType(Label2, Label)
+            Label2.Text = ""
 
-            myLabel.Text = ""
-
-            myLabel = CType(Label1, Label)
-
-            myLabel.Text = ""
+            Label1.Text = ""
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -10,8 +10,7 @@ Public Class InvMov
 
     Public Sub filtrarmov()
 
-        Dim cmd, cmd1, cmd2, cmd3 As String
-        Dim whe2 As String
+        Dim cmd, cmd1, cmd2 As String
         Dim fv As String
         Dim fv1 As String
         Dim whTipoTx As String
@@ -20,19 +19,13 @@ Public Class InvMov
         Dim whConMovimiento As String
         Dim whConExistencia As String
         Dim orden As String
-        Dim wh41 As String
-        Dim wh420, wh43 As String
 
-        fv = Year(DesdeFec.Value).ToString & "-" & Month(DesdeFec.Value).ToString & "-" & DateAndTime.Day(DesdeFec.Value).ToString & " " & CDbl(Hour(DesdeFec.Value).ToString) & ":" & Minute(DesdeFec.Value).ToString & ":" & Second(DesdeFec.Value).ToString
+        fv = Year(DesdeFec.Value).ToString & "-" & Month(DesdeFec.Value).ToString & "-" & DateAndTime.Day(DesdeFec.Value).ToString & " " & Hour(DesdeFec.Value).ToString & ":" & Minute(DesdeFec.Value).ToString & ":" & Second(DesdeFec.Value).ToString
         fv1 = Year(HastaFec.Value).ToString & "-" & Month(HastaFec.Value).ToString & "-" & DateAndTime.Day(HastaFec.Value).ToString & " " & Hour(HastaFec.Value).ToString & ":" & Minute(HastaFec.Value).ToString & ":" & Second(HastaFec.Value).ToString
 
         whTipoTx = ""
         whAlmacen = ""
         whFamilia = ""
-        wh41 = ""
-        whe2 = ""
-        wh420 = ""
-        wh43 = ""
         orden = ""
         whConMovimiento = ""
         whConExistencia = ""
@@ -77,7 +70,6 @@ Public Class InvMov
         cmd = "MelmeTecProducto a left join (select ba.IdCompany, ba.CodIdBasico,sum(ba.Cant*bb.Inventario) as cantidad from MelmeTecTxD ba inner join MelmeTecTx bb on ba.Idtipotx = bb.Idtipotx where ba.Fectxclient < '" + fv + "'" + whAlmacen + " GROUP by ba.IdCompany,ba.CodIdBasico ) b on a.IdCompany = b.IdCompany and a.CodIdBasico = b.CodIdBasico left join (select ba.IdCompany, ba.CodIdBasico,sum(if(ba.Idtipotx=1,ba.Cant*bb.Inventario,0)) as cboletas,sum(if(ba.Idtipotx=2,ba.Cant*bb.Inventario,0)) as cfacturas,sum(if(ba.Idtipotx=3,ba.Cant*bb.Inventario,0)) as cdevolucion,sum(if(ba.Idtipotx=7,ba.Cant*bb.Inventario,0)) as Ccompras,sum(if(ba.Idtipotx=8,ba.Cant*bb.Inventario,0)) as Cajustes,sum(if(ba.Idtipotx=9,ba.Cant*bb.Inventario,0)) as Ctraslados,sum(if(ba.Idtipotx=10,ba.Cant*bb.Inventario,0)) as CTomas,sum(ba.Cant*bb.Inventario) as cantidad from MelmeTecTxD ba inner join MelmeTecTx bb on ba.Idtipotx = bb.Idtipotx where ba.Fectxclient BETWEEN '" + fv + "' and '" + fv1 + "'" + whTipoTx + whAlmacen + " GROUP by ba.IdCompany,ba.CodIdBasico ) c on a.IdCompany = c.IdCompany and a.CodIdBasico = c.CodIdBasico"
         cmd1 = "a.CodIdBasico, a.Descripcion,format(a.Costo,2) as Costo ,Format(a.PrecioVenta,2) as PrecioVenta,format(coalesce(b.cantidad,0),3) as IIni,format(coalesce(c.cboletas,0),3) as Cboletas,format(coalesce(c.cfacturas,0),3) as Cfacturas,format(coalesce(c.cdevolucion,0),3) as Cdevolucion,format(coalesce(c.Ccompras,0),3) as Ccompras,format(coalesce(c.Cajustes,0),3) as Cajustes,format(coalesce(c.Ctraslados,0),3) as Ctraslados,format(coalesce(c.CTomas,0),3) as CTomas,format(coalesce(c.cantidad,0),3) as Movimientos ,round(coalesce(b.cantidad,0),3)|round(coalesce(c.cantidad,0),3) as IFin,format((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.Costo,2) as MontoFinal,format((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.PrecioVenta,2) as PrecioVentaFinal,format(((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.PrecioVenta)-((coalesce(b.cantidad,0)|coalesce(c.cantidad,0))*a.Costo),2) as UtiFutura"
         cmd2 = " " + whFamilia + whConMovimiento + whConExistencia + orden
-        cmd3 = "select " + cmd1 + " from " + cmd + cmd2
 
         TextBox2.Text = (ApiRest("submit=registrox&correo=" + Comercio.correorep + "&tabla=" + cmd + "&campos=" + cmd1 + "&where=" + cmd2))
 

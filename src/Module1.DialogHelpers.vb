@@ -194,11 +194,8 @@ Partial Module Module1
     Public Function cuantos(ByVal cadena As String, ByVal caracter As String) As Integer
         Dim veces As Integer
         Dim i As Integer
-        Dim j As Integer
         Dim ch As String
-        i = 1
-        j = Len(cadena)
-        For i = 1 To j
+        For i = 1 To Len(cadena)
             ch = Mid(cadena, i, 1)
             'signifca desde la posicion 1 hasta el final de la cadena de uno en uno
             If ch = caracter Then ' es el caracter buscado
@@ -213,12 +210,11 @@ Partial Module Module1
         response.Text = ApiRest(sentencia)
         Dim r As ApiResponseCombos = JsonConvert.DeserializeObject(Of ApiResponseCombos)(response.Text)
         If r.status = 100 Then ' resultado listado
-            Dim lc As List(Of CombosB) = r.data
             ' ValueMember and DisplayMember are set before DataSource so the first binding already
             ' uses them. Any status other than 100 clears the list.
             Combo.ValueMember = "Id"
             Combo.DisplayMember = "Nombre"
-            Combo.DataSource = lc
+            Combo.DataSource = r.data
         Else
             Combo.DataSource = Nothing
         End If

@@ -129,16 +129,13 @@ Partial Module Module1
             Application.DoEvents()
             Using response As System.Net.FtpWebResponse = _
                         CType(peticionFtp.GetResponse, System.Net.FtpWebResponse)
-                Dim ts As Long = 0
                 Using ResponseStream As IO.Stream = response.GetResponseStream
                     Using fs As New IO.FileStream(IO.Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), IO.Path.GetFileName(RutaFTP & "")), _
                                                          IO.FileMode.Create)
                         Dim ByteArray(2000000) As Byte
                         Dim bytesLeidos As Integer = 0
-                        ts = bytesLeidos
                         Do
                             bytesLeidos = ResponseStream.Read(ByteArray, 0, ByteArray.Length)
-                            ts = ts + bytesLeidos
                             Application.DoEvents()
                             fs.Write(ByteArray, 0, bytesLeidos)
                         Loop While bytesLeidos <> 0

@@ -79,7 +79,7 @@ Partial Public Class Movimientos
                     ' trimmed VtaActual text. Every block in this handler writes to this same
                     ' path.
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -140,7 +140,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -186,7 +186,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -279,7 +279,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -327,7 +327,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -371,7 +371,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -457,7 +457,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -501,7 +501,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -545,7 +545,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -631,7 +631,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -675,7 +675,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -718,7 +718,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -804,7 +804,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -847,7 +847,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -890,7 +890,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -975,7 +975,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -1018,7 +1018,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then
@@ -1061,7 +1061,7 @@ Partial Public Class Movimientos
 
                     Dim fe As Boolean
                     fe = System.IO.File.Exists(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
-                    Dim strRea As New Object
+                    Dim strRea As Object
 
                     Dim oRead As System.IO.StreamReader
                     If fe = True Then

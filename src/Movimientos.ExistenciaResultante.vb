@@ -9,8 +9,7 @@ Partial Public Class Movimientos
     ''' non-numeric text makes CDbl throw, so the groups after it are not recalculated.
     ''' </summary>
     Sub calcular2()
-        Dim b1 As Object = ComboBox12.SelectedValue
-        Select Case b1
+        Select Case ComboBox12.SelectedValue
             Case 0
                 ' Adding has no cap. With stock 10 and amount 12, the result is 22.000.
                 TextBox26.Text = FormatNumber(CDbl(TextBox23.Text) + CDbl(TextBox31.Text), 3)
@@ -36,8 +35,7 @@ Partial Public Class Movimientos
 
         ' Same rules: ComboBox10 picks the type, TextBox22 is the stock, TextBox32 the amount,
         ' TextBox25 the result.
-        Dim y1 As Object = ComboBox10.SelectedValue
-        Select Case y1
+        Select Case ComboBox10.SelectedValue
             Case 0
                 TextBox25.Text = FormatNumber(CDbl(TextBox22.Text) + CDbl(TextBox32.Text), 3)
             Case -1
@@ -53,8 +51,7 @@ Partial Public Class Movimientos
         End Select
 
         ' Same rules: ComboBox11, TextBox8 stock, TextBox33 amount, TextBox24 result.
-        Dim x2 As Object = ComboBox11.SelectedValue
-        Select Case x2
+        Select Case ComboBox11.SelectedValue
             Case 0
                 TextBox24.Text = FormatNumber(CDbl(TextBox8.Text) + CDbl(TextBox33.Text), 3)
             Case -1
@@ -72,8 +69,7 @@ Partial Public Class Movimientos
 
 
         ' Same rules: ComboBox9, TextBox36 stock, TextBox37 amount, TextBox20 result.
-        Dim y2 As Object = ComboBox9.SelectedValue
-        Select Case y2
+        Select Case ComboBox9.SelectedValue
             Case 0
                 TextBox20.Text = FormatNumber(CDbl(TextBox36.Text) + CDbl(TextBox37.Text), 3)
             Case -1
@@ -89,8 +85,7 @@ Partial Public Class Movimientos
         End Select
 
         ' Same rules: ComboBox8, TextBox39 stock, TextBox40 amount, TextBox38 result.
-        Dim z2 As Object = ComboBox8.SelectedValue
-        Select Case z2
+        Select Case ComboBox8.SelectedValue
             Case 0
                 TextBox38.Text = FormatNumber(CDbl(TextBox39.Text) + CDbl(TextBox40.Text), 3)
             Case -1
@@ -106,8 +101,7 @@ Partial Public Class Movimientos
         End Select
 
         ' Same rules: ComboBox7, TextBox45 stock, TextBox46 amount, TextBox41 result.
-        Dim r1 As Object = ComboBox7.SelectedValue
-        Select Case r1
+        Select Case ComboBox7.SelectedValue
             Case 0
                 TextBox41.Text = FormatNumber(CDbl(TextBox45.Text) + CDbl(TextBox46.Text), 3)
             Case -1

@@ -4,8 +4,7 @@ Partial Public Class Movimientos
     Inherits Form
 
     Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim Prod As New ProductosBS
-        Prod = ProductoBuscar("", 0)
+        Dim Prod As ProductosBS = ProductoBuscar("", 0)
         If Prod.Id = "" Then Limpiar() : Exit Sub
         TextBox1.Text = Prod.Id
         TextBox9.Text = Prod.Producto

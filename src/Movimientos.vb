@@ -76,8 +76,7 @@ Partial Public Class Movimientos
             TextBox15.Text = UserActual.Login
             TextBox16.Text = UserActual.IdCompany
         Else
-            Dim xuser As New UserAutorizado
-            xuser = AuUser("AutorizaDvta")
+            Dim xuser As UserAutorizado = AuUser("AutorizaDvta")
             If xuser.OK Then
                 If TextBox14.Text = 1 Then
                     TextBox14.Text = -1
@@ -116,10 +115,8 @@ Partial Public Class Movimientos
                 sr.Close()
 
                 Dim informe As ComprasT = JsonConvert.DeserializeObject(Of ComprasT)(json)
-                Dim ls As List(Of ItemCompra)
-                ls = informe.Ventas
 
-                DataGridView1.DataSource = ls
+                DataGridView1.DataSource = informe.Ventas
             Else
                 DataGridView1.DataSource = Nothing
 
@@ -165,7 +162,6 @@ Partial Public Class Movimientos
                 Dim sumaCosto As Double = 0
                 Dim sumaTotal As Double = 0
 
-                Dim cont As Integer = 0
                 Dim icolactual As Integer
                 icolactual = DataGridView1.CurrentCell.ColumnIndex
                 'CodProducto()	Descripcion()	Precio	Cantidad	SubTotal	Iva	Ivasubtotal	Descuento	Total	Costo	Costosub	NoLista	BultosAct	BultosCambio	Obserb0vas	CodIdBasico	Id
@@ -245,7 +241,7 @@ Partial Public Class Movimientos
 
     Public Sub dcto()
         If TextBox3.Text > 0 Then
-            Dim au As New Autorizadcto
+            Dim au As Autorizadcto
             If UserActual.AutorizaDcto = "1" Then
                 au = ApDcto(TextBox3.Text, TextBox10.Text, TextBox12.Text, TextBox11.Text, UserActual.IdCompany, UserActual.Login, UserActual.Nombre)
                 If au.Monto > 0 Then
@@ -261,8 +257,7 @@ Partial Public Class Movimientos
                 End If
                 TextBox1.Focus()
             Else
-                Dim us As New UserAutorizado
-                us = AuUser("AutorizaDcto")
+                Dim us As UserAutorizado = AuUser("AutorizaDcto")
                 If us.OK Then
                     au = ApDcto(TextBox3.Text, TextBox10.Text, TextBox12.Text, TextBox11.Text, us.IdCompany, us.Login, us.Nombre)
                     If au.Monto > 0 Then

@@ -191,8 +191,6 @@ Public Class bprod
             "&where=and c.CodIdBasico='" & DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells(0).Value.ToString & "'  and c.IdAlm=" & DataGridView2.Rows(DataGridView2.CurrentRow.Index).Cells(0).Value.ToString & " group by c.Seriales HAVING sum(c.Cant*d.Inventario)=1")
         Dim Apistock = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ApiResponseStockSeriales)(TextBox2.Text)
 
-        Dim CantG As Double = 0
-        Dim CantL As Double = 0
         If Apistock.status = 100 Then
             Dim Stock As List(Of StockTSeri) = Apistock.data
             DataGridView3.DataSource = (Stock)
