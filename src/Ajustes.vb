@@ -186,7 +186,7 @@ Partial Public Class Ajustes
         End Select
     End Sub
     Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
+        If e.KeyChar = Convert.ToChar(Keys.Enter) Then
             Try
                 e.Handled = True
                 Dim Idemp As String = TextBox15.Text, Idcomp As String = TextBox16.Text

@@ -282,7 +282,7 @@ Public Class CajaCierre
                 MsgBox("ARQUEO PROCESADO")
 
             Else
-                MsgBox("Error Al Guardar" & Chr(13) & TextBox2.Text, MsgBoxStyle.Information)
+                MsgBox("Error Al Guardar" & vbCr & TextBox2.Text, MsgBoxStyle.Information)
             End If
 
         End If
@@ -316,7 +316,7 @@ Public Class CajaCierre
                 Comercio.CajaActual = 0
                 Me.Dispose()
             Else
-                MsgBox("Error Al Guardar" & Chr(13) & TextBox2.Text, MsgBoxStyle.Information)
+                MsgBox("Error Al Guardar" & vbCr & TextBox2.Text, MsgBoxStyle.Information)
             End If
         End If
     End Sub

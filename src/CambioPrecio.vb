@@ -150,7 +150,7 @@ Public Class CambioPrecio
             If Respu.status = 100 Then
                 LlenarGrid()
             Else
-                MsgBox("Error Al Guardar" & Chr(13) & TextBox2.Text, MsgBoxStyle.Information)
+                MsgBox("Error Al Guardar" & vbCr & TextBox2.Text, MsgBoxStyle.Information)
                 TextBox1.Focus()
             End If
         End If

@@ -13,7 +13,7 @@ Partial Public Class Devolucion
             TextBox18.Text = d.Producto
             TextBox20.Focus()
         End If
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Convert.ToChar(Keys.Enter) Then
             Try
                 e.Handled = True
                 Dim login As String = UserActual.Login
@@ -146,7 +146,7 @@ Partial Public Class Devolucion
 
     End Sub
     Private Sub TextBox17_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox17.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Convert.ToChar(Keys.Enter) Then
             e.Handled = True
             llenarGridDocu()
         End If
@@ -156,7 +156,7 @@ Partial Public Class Devolucion
 
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        If MsgBox("DESEA VACIAR ESTA TRANSACCION", 4 + 16, Nothing) = MsgBoxResult.Yes Then
+        If MsgBox("DESEA VACIAR ESTA TRANSACCION", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, Nothing) = MsgBoxResult.Yes Then
             Dim Existe As Boolean = System.IO.File.Exists(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")
             If Existe Then
                 System.IO.File.Delete(IO.Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec")

@@ -196,7 +196,7 @@ Public Class EstadoResultado
             If resp.status = 100 Then
                 MsgBox("ARQUEO PROCESADO")
             Else
-                MsgBox("Error Al Guardar" & Chr(13) & TextBox2.Text, MsgBoxStyle.Information)
+                MsgBox("Error Al Guardar" & vbCr & TextBox2.Text, MsgBoxStyle.Information)
             End If
         End If
     End Sub
