@@ -3,7 +3,6 @@ Imports System.Data.OleDb
 Imports MySql.Data.MySqlClient
 Imports System.Management
 Imports System.Data.Sql
-Imports Newtonsoft.Json.Compact
 Imports Newtonsoft.Json
 Imports System.Web
 Partial Public Class Movimientos
