@@ -48,11 +48,11 @@ Partial Public Class Compras
     ''' is also left in TextBox2.
     ''' </summary>
     Public Function NewID()
-        Dim dt As ApiResponseProductosT
+        Dim respuesta As ApiResponseProductosT
         TextBox2.Text = ApiRest("submit=registrox&correo=" & Comercio.correorep & "&tabla=MelmeTecProducto a&campos=Max(a.CodIdBasico) as CodIdBasico &where=")
-        dt = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
-        If dt.status = 100 Then
-            Dim resultados As List(Of ProductosT) = dt.data
+        respuesta = JsonConvert.DeserializeObject(Of ApiResponseProductosT)(TextBox2.Text)
+        If respuesta.status = 100 Then
+            Dim resultados As List(Of ProductosT) = respuesta.data
             If resultados.Count > 0 Then
                 Return (resultados(0).CodIdBasico + 1)
             Else

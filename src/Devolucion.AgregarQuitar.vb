@@ -84,9 +84,9 @@ Partial Public Class Devolucion
 
                         Dim txt As Object
                         If existe Then
-                            Dim contents As New StreamReader(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
-                            txt = contents.ReadToEnd
-                            contents.Close()
+                            Dim reader As New StreamReader(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
+                            txt = reader.ReadToEnd
+                            reader.Close()
                         End If
                         Dim writer As New StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
                         writer.WriteLine(jsonstring)
@@ -168,9 +168,9 @@ Partial Public Class Devolucion
 
                         Dim txt As Object
                         If existe Then
-                            Dim contents As New StreamReader(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
-                            txt = contents.ReadToEnd
-                            contents.Close()
+                            Dim reader As New StreamReader(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
+                            txt = reader.ReadToEnd
+                            reader.Close()
                         End If
                         Dim writer As New StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
                         writer.WriteLine(jsonstring)
@@ -275,9 +275,9 @@ Partial Public Class Devolucion
 
                             Dim txt As Object
                             If existe Then
-                                Dim contents As New StreamReader(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
-                                txt = contents.ReadToEnd
-                                contents.Close()
+                                Dim reader As New StreamReader(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", True)
+                                txt = reader.ReadToEnd
+                                reader.Close()
                             End If
                             Dim writer As New StreamWriter(Path.GetDirectoryName(Application.ExecutablePath) & "\" & VtaActual.Text.Trim & ".melmetec", False)
                             writer.WriteLine(jsonstring)
