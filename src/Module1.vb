@@ -95,6 +95,7 @@ Partial Module Module1
     Public Function LoginAct()
         acceso = False
         ComprobadorLic.ShowDialog()
+        ComprobadorLic.Dispose()
         Return acceso
     End Function
 

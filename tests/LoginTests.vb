@@ -37,7 +37,6 @@ Public Class LoginTests
             Assert.Equal(1, dialogos.Mensajes.Count)
             Assert.Contains("licencia", dialogos.Mensajes(0), StringComparison.OrdinalIgnoreCase)
             Assert.Equal("", UserActual.Login)
-            Global.MelmeTec.My.MyProject.Forms.ComprobadorLic.Dispose()
         End Using
     End Sub
 
